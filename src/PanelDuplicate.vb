@@ -1,0 +1,197 @@
+''' <summary>
+''' Copies the panel open in the PanelSetting editor under the name typed here, together with its
+''' column and format rows, saves everything, and reopens the editor on the copy.
+''' </summary>
+Public Class PanelDuplicate
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Dim dsSecuritySave As New DataSet()
+        Dim dsSecurity As New DataSet()
+        Dim intRecordsAffected As Integer
+        Dim dr As DataRow = Nothing
+        Dim drNew As DataRow = Nothing
+        Dim dblBonusNetworkID As Integer
+        Dim Frm As Form
+        Dim frmPanelSetting As PanelSetting
+        Dim strPanelName As String
+        Dim dtColumn As New DataTable
+        Dim dtFormatCondition As New DataTable
+
+        drNew = Nothing
+        intRecordsAffected = 0
+        dblBonusNetworkID = 0
+
+        Try
+            For Each Frm In My.Application.OpenForms
+                If Frm.Name = "PanelSetting" Then
+                    Dim strPanelNameTemp As String
+                    Dim drOld As DataRow
+
+                    frmPanelSetting = Frm
+                    _gblnNewPanel = True
+                    strPanelName = txtNewPanelName.Text
+                    dsSecuritySave = DashboardDatabaseOpen("ALL", "")
+                    ' Source rows are read from this second copy, so rows added to dsSecuritySave
+                    ' never show up in the selections below.
+                    dsSecurity = DashboardDatabaseOpen("ALL", "")
+
+                    For Each dr In dsSecuritySave.Tables("tblSMDashboardPanel").Rows
+                        strPanelNameTemp = dr.Item("strPanelName")
+                        ' The name check ignores case and runs against every loaded panel row. On
+                        ' a clash the dialog stays open and nothing is saved.
+                        If strPanelNameTemp.ToLower = strPanelName.ToLower Then
+                            Beep()
+                            MsgBox("A panel already exists with this name." & vbNewLine & vbNewLine & "Please enter a unique Panel Name and try to save it again.", vbOKOnly, "Duplicate Panel Name")
+                            Exit Sub
+                        End If
+                    Next
+
+
+                    dr = dsSecuritySave.Tables("tblSMDashboardPanel").NewRow()
+                    dr.Item("strPanelName") = strPanelName
+                    ' Settings come from the editor's controls, not the stored row, so unsaved
+                    ' edits in the editor carry over to the copy.
+                    dr.Item("strPanelNameDuplicate") = frmPanelSetting.txtPanelNameDuplicate.EditValue
+                    dr.Item("strClass") = frmPanelSetting.cboClass.EditValue
+                    dr.Item("strCaption") = frmPanelSetting.txtCaption.EditValue
+                    dr.Item("strDatasource") = frmPanelSetting.cboDataSource.EditValue
+                    dr.Item("strDateCondition") = frmPanelSetting.cboDateCondition.EditValue
+                    dr.Item("strDateCondition2") = frmPanelSetting.cboDateCondition2.EditValue
+                    dr.Item("strDateFieldName") = frmPanelSetting.cboDateFieldName.EditValue
+                    dr.Item("strDateFieldName2") = frmPanelSetting.cboDateFieldName2.EditValue
+                    dr.Item("strDateVariable") = frmPanelSetting.cboDateVariable.EditValue
+                    dr.Item("strDateVariable2") = frmPanelSetting.cboDateVariable2.EditValue
+                    dr.Item("strDatasource2") = frmPanelSetting.cboDataSource2.EditValue
+                    dr.Item("strDescription") = frmPanelSetting.txtDescription.EditValue
+                    dr.Item("strConnectionName") = frmPanelSetting.cboConnectionName.EditValue
+                    ' The copy is always a user panel owned by the current user, whatever the
+                    ' source's type or owner.
+                    dr.Item("strPanelType") = "User"
+                    dr.Item("strStyle") = frmPanelSetting.cboStyle.EditValue
+                    dr.Item("intRowsReturned") = frmPanelSetting.cboRowsReturned.EditValue
+                    dr.Item("intRowsVisible") = frmPanelSetting.cboRowsVisible.EditValue
+                    dr.Item("strChart") = frmPanelSetting.cboChart.EditValue
+                    dr.Item("strChartPosition") = frmPanelSetting.cboChartPosition.EditValue
+                    dr.Item("strChartColor") = frmPanelSetting.cboChartColor.EditValue
+                    dr.Item("intChartZoom") = frmPanelSetting.cboChartZoom.EditValue
+                    dr.Item("intChartHeight") = frmPanelSetting.cboChartHeight.EditValue
+                    ' The checkbox is stored as a byte, with True as 1 and False as 0.
+                    dr.Item("ysnChartLegend") = Convert.ToByte(frmPanelSetting.chkChartLegend.Checked)
+                    dr.Item("strDrillDownPanel") = frmPanelSetting.cboDrillDownPanel.EditValue
+                    dr.Item("strUserName") = _gstrUserName
+
+                    ' _gblnNewPanel was set True above, so the row is always added.
+                    If _gblnNewPanel Then dsSecuritySave.Tables("tblSMDashboardPanel").Rows.Add(dr)
+
+                    frmPanelSetting.gvwFormatCondition.PostEditor()
+                    frmPanelSetting.gvwColumn.PostEditor()
+
+                    Try
+                        dtColumn = dsSecuritySave.Tables("tblSMDashboardPanelColumn")
+
+                        With dtColumn
+                            ' With intID as the key, Rows.Add throws ConstraintException if a
+                            ' generated ID already exists in the table.
+                            .PrimaryKey = New DataColumn() {dtColumn.Columns("intID")}
+                        End With
+
+                        ' Single quotes are doubled so names such as O'Brien still form a valid
+                        ' filter expression. Only rows of the original panel that belong to the
+                        ' current user are copied.
+                        For Each drOld In dsSecurity.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
+                            ' One counter supplies intID for both tables, in steps of 1,000,000.
+                            ' With 3 columns and 2 formats, the columns get 1000000 to 3000000 and
+                            ' the formats get 4000000 and 5000000. The 2148th copied row would
+                            ' pass Integer.MaxValue and throw.
+                            dblBonusNetworkID = dblBonusNetworkID + 1000000
+                            drNew = Nothing
+                            drNew = dtColumn.NewRow
+                            drNew.Item("strPanelName") = strPanelName
+                            drNew.Item("strColumn") = drOld.Item("strColumn")
+                            drNew.Item("strCaption") = drOld.Item("strCaption")
+                            drNew.Item("intWidth") = drOld.Item("intWidth")
+                            drNew.Item("strAlignment") = drOld.Item("strAlignment")
+                            drNew.Item("strFormat") = drOld.Item("strFormat")
+                            drNew.Item("strFormatTrue") = drOld.Item("strFormatTrue")
+                            drNew.Item("strFormatFalse") = drOld.Item("strFormatFalse")
+                            drNew.Item("strFooter") = drOld.Item("strFooter")
+                            drNew.Item("strDrillDownColumn") = drOld.Item("strDrillDownColumn")
+                            drNew.Item("ysnVisible") = drOld.Item("ysnVisible")
+                            drNew.Item("intSort") = drOld.Item("intSort")
+                            drNew.Item("strType") = drOld.Item("strType")
+                            drNew.Item("strArea") = drOld.Item("strArea")
+                            drNew.Item("strAxis") = drOld.Item("strAxis")
+                            drNew.Item("intID") = dblBonusNetworkID
+                            drNew.Item("strUserName") = _gstrUserName
+
+
+                            dtColumn.Rows.Add(drNew)
+                        Next
+
+                        dtFormatCondition = dsSecuritySave.Tables("tblSMDashboardPanelFormat")
+
+                        With dtFormatCondition
+                            .PrimaryKey = New DataColumn() {dtFormatCondition.Columns("intID")}
+                        End With
+
+                        For Each drOld In dsSecurity.Tables("tblSMDashboardPanelFormat").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
+                            dblBonusNetworkID = dblBonusNetworkID + 1000000
+                            drNew = Nothing
+                            drNew = dtFormatCondition.NewRow
+                            drNew.Item("strPanelName") = strPanelName
+                            drNew.Item("strColumn") = drOld.Item("strColumn")
+                            drNew.Item("strCondition") = drOld.Item("strCondition")
+                            drNew.Item("strValue1") = drOld.Item("strValue1")
+                            drNew.Item("strValue2") = drOld.Item("strValue2")
+                            drNew.Item("intBackColor") = drOld.Item("intBackColor")
+                            drNew.Item("strFontStyle") = drOld.Item("strFontStyle")
+                            drNew.Item("intFontColor") = drOld.Item("intFontColor")
+                            drNew.Item("strApplyTo") = drOld.Item("strApplyTo")
+                            drNew.Item("ysnVisible") = drOld.Item("ysnVisible")
+                            drNew.Item("intSort") = drOld.Item("intSort")
+                            drNew.Item("strType") = drOld.Item("strType")
+                            drNew.Item("intID") = dblBonusNetworkID
+                            drNew.Item("strUserName") = _gstrUserName
+
+                            dtFormatCondition.Rows.Add(drNew)
+                        Next
+                    Catch ex As Exception
+                        ' Failures while copying columns or formats are only logged. The panel row
+                        ' and any rows added before the failure are still saved below.
+                        Call UpdateLog(ex.Message, "")
+                    End Try
+
+                    DashboardDatabaseSave(dsSecuritySave, "ALL")
+                    Frm.Close()
+
+                    ' These are set before the new editor is constructed and shown.
+                    _gstrPanel = strPanelName
+                    _gblnSystemPanel = True
+                    Dim pnl As New PanelSetting
+                    pnl.Show()
+                    pnl.TopMost = True
+                    Me.Close()
+                    Beep()
+                    MessageBox.Show("The '" & txtOriginalPanelName.Text & "' panel has been successfully duplicated as '" & txtNewPanelName.Text & "'.", "Duplicate Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                    ' Closing the editor removes it from OpenForms while that collection is being
+                    ' enumerated, so the loop must end here. If no PanelSetting form is open,
+                    ' nothing is copied and this dialog stays open.
+                    Exit For
+                End If
+            Next
+
+        Catch ex As Exception
+            ' Errors raised before DashboardDatabaseSave leave nothing saved.
+            Call UpdateLog(ex.Message, "")
+            Beep()
+            MessageBox.Show("There was an error duplicating the panel name '" & txtOriginalPanelName.Text & "'. " & ex.Message & vbNewLine & vbNewLine & "Please correct this error and try again.", "Duplicate Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
+
+    End Sub
+
+End Class

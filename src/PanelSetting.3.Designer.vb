@@ -1,0 +1,57 @@
+Partial Class PanelSetting
+    Inherits iGuide._base
+
+    Friend WithEvents btnExport As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents btnImport As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents cboConnectionName As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblConnectionName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cboDateCondition As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblDateVariable As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDateField As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboDateFieldName As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboDateVariable As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblDateCondition As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPanelType As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblPanelType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tabPanelSetting As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents pgePanelSetting As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabPanelOptions As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents pgeGrid As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents pgeChart As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents pgeChart2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents chkDisplayTitleSeries2AxisX As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cboDataSource2 As DevExpress.XtraEditors.MemoExEdit
+    Friend WithEvents chkDisplayTitleSeries2AxisY As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblDataSource2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboFormatSeries2AxisX As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboFieldNameSeries2AxisX As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblFormatChart2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCaptionSeries2AxisX As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboFormatSeries2AxisY As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblDisplayTitleChart2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblFieldNameChart2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblAxisX2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboFieldNameSeries2AxisY As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtCaptionSeries2AxisY As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblTitleChart2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblAxisY2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDrillDownPanel As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboDrillDownPanel As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboClass As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblClass As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnDuplicate As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents txtPanelNameDuplicate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboDateVariable2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblDateCondition2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboDateFieldName2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblDateVariable2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDateField2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboDateCondition2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnUpload As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents grdColumn As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvwColumn As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCaption As DevExpress.XtraGrid.Columns.GridColumn
+End Class
