@@ -203,4 +203,12 @@ Namespace BCDashboardPanel
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Public Delegate Sub UploadDBPCompletedEventHandler(ByVal sender As Object, ByVal e As UploadDBPCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Public Delegate Sub UpdatePanelCompletedEventHandler(ByVal sender As Object, ByVal e As UpdatePanelCompletedEventArgs)
 End Namespace
