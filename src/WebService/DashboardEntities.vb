@@ -21,7 +21,7 @@ Friend Class DashBoardWS
     ''' </summary>
     Sub New(ByVal UserName As String, ByVal Password As String, ByVal MacAddress As String, Optional ByVal GetNewPanels As Boolean = False)
         _WS = New BCDashboard.ValidateDashboard
-        _WS.Url = "https://services.example/Dashboard/validatedashboard.asmx"
+        _WS.Url = My.MySettings.Default.Dashboard_BCDashboard_ValidateDashboard
         Dim Ds As New DataSet("ServiceCallResult")
         Ds = _WS.validateDashboardLicense(UserName, Password, MacAddress, GetNewPanels, Version.VersionNumber)
         _WS = Nothing

@@ -14,7 +14,7 @@ Friend Class DashboardPanel
     Private _WPnl As BCDashboardPanel.DashboardUploadPanel
     Sub New()
         _WPnl = New BCDashboardPanel.DashboardUploadPanel
-        _WPnl.Url = "https://services.example/Dashboard/DashboardUploadPanel.asmx"
+        _WPnl.Url = My.MySettings.Default.iGuide_BCDashboardPanel_DashboardUploadPanel
     End Sub
     Public Function UploadPanel(ByVal FileName As String, ByVal Data As Byte()) As String()
         Dim _ErrorList() As String
