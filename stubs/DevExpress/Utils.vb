@@ -92,6 +92,13 @@ Namespace DevExpress.Utils
             BackColor = source.BackColor : BackColor2 = source.BackColor2 : ForeColor = source.ForeColor
             BorderColor = source.BorderColor : Font = source.Font : Image = source.Image
         End Sub
+        ''' <summary>Shows the set font and colours on a control.</summary>
+        Public Sub ApplyTo(c As Control)
+            If Font IsNot Nothing Then c.Font = Font
+            If FontStyleDelta <> FontStyle.Regular Then c.Font = New Font(c.Font, c.Font.Style Or FontStyleDelta)
+            If Not ForeColor.IsEmpty Then c.ForeColor = ForeColor
+            If Not BackColor.IsEmpty Then c.BackColor = BackColor
+        End Sub
         Public Sub Reset()
             BackColor = Color.Empty : ForeColor = Color.Empty : Font = Nothing
         End Sub

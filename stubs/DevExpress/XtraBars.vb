@@ -525,7 +525,7 @@ Namespace DevExpress.XtraBars
                 Else
                     area.Controls.Add(strip)
                     strip.BringToFront()
-                    area.Height = area.Controls.OfType(Of ToolStrip).Sum(Function(t) t.PreferredSize.Height)
+                    area.Height = Math.Max(area.Height, area.Controls.OfType(Of ToolStrip).Sum(Function(t) t.PreferredSize.Height))
                 End If
             Next
         End Sub

@@ -91,6 +91,10 @@ Namespace DevExpress.XtraEditors
         Public Property LineVisible As Boolean
         Public Property SuperTip As SuperToolTip
         Public Property AllowHtmlString As Boolean
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            Appearance.ApplyTo(Me)
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -169,7 +173,7 @@ Namespace DevExpress.XtraEditors
         Public Event CloseUp As CloseUpEventHandler
         Public Event ButtonPressed As ButtonPressedEventHandler
         Public Event ButtonClick As ButtonPressedEventHandler
-        Private ReadOnly dropButton As New Button With {.Text = "...", .Dock = DockStyle.Right, .Width = 18, .TabStop = False, .Cursor = Cursors.Default}
+        Private ReadOnly dropButton As New Button With {.Image = TextImage("..."), .Dock = DockStyle.Right, .Width = 20, .TabStop = False, .Cursor = Cursors.Default, .FlatStyle = FlatStyle.Flat}
         Public Sub New()
             Controls.Add(dropButton)
             AddHandler dropButton.Click, Sub(s, e) Properties.RaiseButtonClick(New ButtonPressedEventArgs(Properties.Buttons(0)))
@@ -337,10 +341,11 @@ Namespace DevExpress.XtraEditors
             extraButtons.Clear()
             Dim right = Width - SystemInformation.VerticalScrollBarWidth - 2
             For Each eb In _properties.Buttons.Where(Function(x) x.Visible AndAlso Not x.IsDropDown).Reverse()
-                Dim btn As New Button With {.Text = eb.DisplayText(), .Image = eb.Image, .Width = 20, .Height = Math.Max(Height - 4, 14),
-                    .Top = 2, .Left = right - 20, .Anchor = AnchorStyles.Top Or AnchorStyles.Right, .TabStop = False,
-                    .Font = New Font(Font.FontFamily, 7), .Enabled = eb.Enabled, .Cursor = Cursors.Default}
-                right -= 20
+                Dim btn As New Button With {.Image = If(eb.Image, TextImage(eb.DisplayText())), .Width = 22, .Height = Math.Max(Height - 4, 14),
+                    .Top = 2, .Left = right - 22, .Anchor = AnchorStyles.Top Or AnchorStyles.Right, .TabStop = False,
+                    .FlatStyle = FlatStyle.Flat, .Padding = Padding.Empty, .Enabled = eb.Enabled, .Cursor = Cursors.Default}
+                btn.FlatAppearance.BorderSize = 0
+                right -= 22
                 Dim target = eb
                 AddHandler btn.Click, Sub(s, e) _properties.RaiseButtonClick(New ButtonPressedEventArgs(target))
                 extraButtons.Add(btn)
@@ -349,6 +354,18 @@ Namespace DevExpress.XtraEditors
             Next
         End Sub
     End Class
+
+    Public Module EditorImages
+        ''' <summary>A small image of a short text (a button's label).</summary>
+        Public Function TextImage(text As String) As Image
+            Dim b As New Bitmap(18, 13)
+            Using g = Graphics.FromImage(b), f As New Font(FontFamily.GenericSansSerif, 7, FontStyle.Bold)
+                g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
+                g.DrawString(text, f, Brushes.Black, New RectangleF(0, 0, 18, 13), New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center})
+            End Using
+            Return b
+        End Function
+    End Module
 
     Public Delegate Sub ClosedEventHandler(sender As Object, e As ClosedEventArgs)
 

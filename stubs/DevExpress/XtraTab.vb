@@ -173,7 +173,7 @@ Namespace DevExpress.XtraTab
         Friend Sub ShowPages()
             Dim wanted = _pages.Where(Function(p) p.PageVisible).ToList()
             Dim shown = MyBase.TabPages.Cast(Of TabPage).ToList()
-            If wanted.SequenceEqual(shown) Then Return
+            If shown.SequenceEqual(wanted.Cast(Of TabPage)()) Then Return
             Dim selected = SelectedTabPage
             showing = True
             Try
