@@ -130,7 +130,7 @@ Namespace DevExpress.XtraBars.Ribbon
                 For Each g In p.Groups.Where(Function(x) x.Visible)
                     If strip.Items.Count > 0 Then strip.Items.Add(New ToolStripSeparator)
                     For Each l In g.ItemLinks.Where(Function(x) x.Visible)
-                        If l.BeginGroup AndAlso strip.Items.Count > 0 Then strip.Items.Add(New ToolStripSeparator)
+                        If l.BeginGroup AndAlso strip.Items.Count > 0 AndAlso Not TypeOf strip.Items(strip.Items.Count - 1) Is ToolStripSeparator Then strip.Items.Add(New ToolStripSeparator)
                         strip.Items.Add(l.Item.CreateStripItem(l, (l.Item.RibbonStyle And RibbonItemStyles.Large) <> 0 OrElse l.Item.RibbonStyle = RibbonItemStyles.Default))
                     Next
                 Next

@@ -178,8 +178,11 @@ Namespace DevExpress.XtraTab
             showing = True
             Try
                 SuspendLayout()
-                MyBase.TabPages.Clear()
-                For Each p In wanted
+                If Not shown.SequenceEqual(wanted.Take(shown.Count).Cast(Of TabPage)()) Then
+                    MyBase.TabPages.Clear()
+                    shown.Clear()
+                End If
+                For Each p In wanted.Skip(shown.Count)
                     MyBase.TabPages.Add(p)
                 Next
                 If selected IsNot Nothing AndAlso wanted.Contains(selected) Then SelectedTab = selected
