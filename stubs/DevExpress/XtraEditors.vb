@@ -80,6 +80,9 @@ Namespace DevExpress.XtraEditors
         Public Property SuperTip As SuperToolTip
         Public Property ButtonStyle As BorderStyles
         Public Property AllowFocus As Boolean = True
+        Public Sub New()
+            TextImageRelation = TextImageRelation.ImageBeforeText
+        End Sub
     End Class
 
     Public Class LabelControl
@@ -399,9 +402,12 @@ Namespace DevExpress.XtraEditors
                 OldEditValue = EditValue
                 If v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso Not Date.TryParse(CStr(v), d)) Then
                     _isNull = True
+                    Format = DateTimePickerFormat.Custom
+                    CustomFormat = " "
                     RaiseEvent EditValueChanged(Me, EventArgs.Empty)
                 Else
                     _isNull = False
+                    Format = DateTimePickerFormat.Short
                     Value = If(TypeOf v Is Date, CDate(v), d)
                 End If
             End Set
@@ -416,6 +422,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             _isNull = False
+            Format = DateTimePickerFormat.Short
             MyBase.OnValueChanged(e)
             RaiseEvent EditValueChanged(Me, e)
             _properties.RaiseEditValueChanged(Me)
@@ -496,7 +503,7 @@ Namespace DevExpress.XtraEditors
         Public Property MenuManager As Object
         Public Sub New()
             _properties.Bind(Me)
-            SizeMode = PictureBoxSizeMode.Zoom
+            SizeMode = PictureBoxSizeMode.CenterImage
         End Sub
         Public ReadOnly Property Properties As RepositoryItemPictureEdit
             Get
@@ -667,7 +674,10 @@ Namespace DevExpress.XtraEditors
                 Return SplitterDistance
             End Get
             Set(value As Integer)
-                If value > 0 Then SplitterDistance = value
+                Try
+                    If value > 0 Then SplitterDistance = value
+                Catch ex As Exception
+                End Try
             End Set
         End Property
         Private Sub BeginInitX() Implements ISupportInitialize.BeginInit
