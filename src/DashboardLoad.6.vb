@@ -5,7 +5,7 @@ Imports DevExpress.XtraCharts
 Imports DevExpress.XtraPivotGrid
 Imports DevExpress.XtraReports.UI
 
-Module DashboardLoad
+Partial Module DashboardLoad
 
 #Region "Create Date Filter"
 

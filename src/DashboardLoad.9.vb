@@ -19,11 +19,10 @@ Imports iGuide.ImportData
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 
-Module DashboardLoad
+Partial Module DashboardLoad
 
 #Region "Variables"
 
-    Public _gblnSaveGridLayout As Boolean
 
 #End Region
 

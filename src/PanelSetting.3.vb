@@ -8,7 +8,7 @@ Imports DevExpress.XtraGrid.Columns
 Imports System.Windows.Forms
 
 Partial Public Class PanelSetting
-    Inherits DevExpress.XtraEditors.XtraForm
+    Inherits _base
 
 #Region "Configure Style "
     ''' <summary>

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
 
 Partial Public Class PanelSetting
-    Inherits DevExpress.XtraEditors.XtraForm
+    Inherits _base
 
     ''' <summary>
     ''' Validates the connection and name, then writes the panel header and its columns, formats or
