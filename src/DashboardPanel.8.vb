@@ -296,6 +296,40 @@ Partial Public Class DashboardPanel
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Puts series n's axis captions, their visibility and formats (collected by DisplayChart) on the
+    ''' chart: series 1 on the main axes, series 2 on its own Y axis (and on the X axis when series 1 has
+    ''' no data). Pie, doughnut, funnel and 3D charts have no such axes and keep their defaults.
+    ''' </summary>
+    Private Sub ChartSeries(ByVal chart As ChartControl, ByVal series As Series, ByVal intSeries As Integer)
+        Dim diagram As XYDiagram = TryCast(chart.Diagram, XYDiagram)
+        If diagram Is Nothing Then Exit Sub
+        If intSeries = 1 Then
+            ChartAxis(diagram.AxisX, mCaptionSeries1AxisX, mTitleVisibleSeries1AxisX, mFormatSeries1AxisX)
+            ChartAxis(diagram.AxisY, mCaptionSeries1AxisY, mTitleVisibleSeries1AxisY, mFormatSeries1AxisY)
+        Else
+            If mDataSource Is Nothing Then ChartAxis(diagram.AxisX, mCaptionSeries2AxisX, mTitleVisibleSeries2AxisX, mFormatSeries2AxisX)
+            Dim axisY2 As New SecondaryAxisY(series.Name)
+            diagram.SecondaryAxesY.Add(axisY2)
+            CType(series.View, XYDiagramSeriesViewBase).AxisY = axisY2
+            ChartAxis(axisY2, mCaptionSeries2AxisY, mTitleVisibleSeries2AxisY, mFormatSeries2AxisY)
+        End If
+    End Sub
+
+    Private Sub ChartAxis(ByVal axis As Axis, ByVal strCaption As String, ByVal blnVisible As Boolean, ByVal strFormat As String)
+        axis.Title.Text = strCaption
+        axis.Title.Visible = blnVisible
+        Select Case strFormat
+            Case "Currency", "Fixed Point", "General", "Number", "Percent", "Scientific"
+                axis.NumericOptions.Format = [Enum].Parse(GetType(NumericFormat), strFormat.Replace(" ", ""))
+            Case "Short Date"
+                axis.DateTimeOptions.Format = DateTimeFormat.ShortDate
+            Case "Day", "Month", "Year"
+                axis.DateTimeOptions.Format = DateTimeFormat.Custom
+                axis.DateTimeOptions.FormatString = If(strFormat = "Day", "d", If(strFormat = "Month", "MMM", "yyyy"))
+        End Select
+    End Sub
+
     Public Sub SetLoadTimeChart(ByVal intTime As Integer)
         ' The Integer is converted implicitly to its decimal text, e.g. 250 becomes "250".
         _Chart.AccessibleDescription = intTime
