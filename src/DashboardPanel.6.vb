@@ -343,12 +343,12 @@ Partial Public Class DashboardPanel
         End Try
     End Sub
 
-    Public Sub PanelEdit()
+    Private Sub PivotMenu_EditPanel(ByVal sender As Object, ByVal e As EventArgs)
 
         Try
             ' Removes the three-character "grd" prefix given in DisplayPivotGrid to recover the
             ' panel name. The global _gstrPanel is set before the call that reads it.
-            _gstrPanel = _Pivot.Name.Remove(0, 3)
+            _gstrPanel = sender.Tag.Name.Remove(0, 3)
             EditPanelSettings(_gstrPanel)
         Catch ex As Exception
             Call UpdateLog(ex.Message, "")
@@ -356,21 +356,21 @@ Partial Public Class DashboardPanel
 
     End Sub
 
-    Public Sub PanelRefresh()
+    Private Sub PivotMenu_RefreshPanel(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            _gstrPanel = _Pivot.Name.Remove(0, 3)
+            _gstrPanel = sender.Tag.Name.Remove(0, 3)
             RefreshPanel(_gstrPanel)
             ' Uses _Pivot.Parent, so the grid must already be placed in a container.
-            UpdateSkin(_gstrSkin, _Pivot.Parent)
+            UpdateSkin(_gstrSkin, sender.Tag.Parent)
         Catch ex As Exception
             Call UpdateLog(ex.Message, "")
         End Try
     End Sub
 
-    Public Sub PanelExport()
+    Private Sub PivotMenu_ExportPanel(ByVal sender As Object, ByVal e As EventArgs)
 
         Try
-            _gstrPanel = _Pivot.Name.Remove(0, 3)
+            _gstrPanel = sender.Tag.Name.Remove(0, 3)
             ExportPanel(_gstrPanel, True)
         Catch ex As Exception
             Call UpdateLog(ex.Message, "")
