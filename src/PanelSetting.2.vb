@@ -15,7 +15,7 @@ Imports DevExpress.XtraGrid.Views.Base
 
 Partial Public Class PanelSetting
     Inherits _base
-    Private Sub PanelSetting_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Public Sub PanelSetting_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim dr As DataRow
 
         _gblnNewPanel = False

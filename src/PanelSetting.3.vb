@@ -177,7 +177,7 @@ Partial Public Class PanelSetting
         End Try
     End Sub
 
-    Private Sub cboDateCondition2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDateCondition2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDateCondition2.EditValueChanged
         Try
             If cboDateCondition2.Text = "None" Then
                 cboDateFieldName2.Enabled = False

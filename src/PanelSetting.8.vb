@@ -66,7 +66,7 @@ Partial Public Class PanelSetting
         End Try
     End Sub
 
-    Public Sub repColumn_Leave()
+    Public Sub repColumnComboBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
         Catch ex As Exception
@@ -380,7 +380,7 @@ Partial Public Class PanelSetting
         End Try
     End Sub
 
-    Public Sub repFormatColumn_Leave()
+    Public Sub repFormatColumnComboBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
         Catch ex As Exception
