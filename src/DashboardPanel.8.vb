@@ -298,22 +298,14 @@ Partial Public Class DashboardPanel
 
     ''' <summary>
     ''' Puts series n's axis captions, their visibility and formats (collected by DisplayChart) on the
-    ''' chart: series 1 on the main axes, series 2 on its own Y axis (and on the X axis when series 1 has
-    ''' no data). Pie, doughnut, funnel and 3D charts have no such axes and keep their defaults.
+    ''' chart's axes. Both series share the axes: series 2's settings apply when series 1 has no data.
     ''' </summary>
     Private Sub ChartSeries(ByVal chart As ChartControl, ByVal series As Series, ByVal intSeries As Integer)
         Dim diagram As XYDiagram = TryCast(chart.Diagram, XYDiagram)
-        If diagram Is Nothing Then Exit Sub
-        If intSeries = 1 Then
-            ChartAxis(diagram.AxisX, mCaptionSeries1AxisX, mTitleVisibleSeries1AxisX, mFormatSeries1AxisX)
-            ChartAxis(diagram.AxisY, mCaptionSeries1AxisY, mTitleVisibleSeries1AxisY, mFormatSeries1AxisY)
-        Else
-            If mDataSource Is Nothing Then ChartAxis(diagram.AxisX, mCaptionSeries2AxisX, mTitleVisibleSeries2AxisX, mFormatSeries2AxisX)
-            Dim axisY2 As New SecondaryAxisY(series.Name)
-            diagram.SecondaryAxesY.Add(axisY2)
-            CType(series.View, XYDiagramSeriesViewBase).AxisY = axisY2
-            ChartAxis(axisY2, mCaptionSeries2AxisY, mTitleVisibleSeries2AxisY, mFormatSeries2AxisY)
-        End If
+        If diagram Is Nothing OrElse (intSeries = 2 AndAlso mDataSource IsNot Nothing) Then Exit Sub
+        Dim blnFirst As Boolean = (intSeries = 1)
+        ChartAxis(diagram.AxisX, If(blnFirst, mCaptionSeries1AxisX, mCaptionSeries2AxisX), If(blnFirst, mTitleVisibleSeries1AxisX, mTitleVisibleSeries2AxisX), If(blnFirst, mFormatSeries1AxisX, mFormatSeries2AxisX))
+        ChartAxis(diagram.AxisY, If(blnFirst, mCaptionSeries1AxisY, mCaptionSeries2AxisY), If(blnFirst, mTitleVisibleSeries1AxisY, mTitleVisibleSeries2AxisY), If(blnFirst, mFormatSeries1AxisY, mFormatSeries2AxisY))
     End Sub
 
     Private Sub ChartAxis(ByVal axis As Axis, ByVal strCaption As String, ByVal blnVisible As Boolean, ByVal strFormat As String)
