@@ -531,7 +531,7 @@ Namespace DevExpress.XtraCharts
             For Each t In Titles.Where(Function(x) x.Visible AndAlso x.Text <> "")
                 Dim f = If(t.Font, New Font(Font.FontFamily, 10, FontStyle.Bold))
                 Dim h = CInt(g.MeasureString(t.Text, f).Height)
-                TextRenderer.DrawText(g, t.Text, f, New Rectangle(area.X, area.Y, area.Width, h), If(t.TextColor.IsEmpty, Color.Black, t.TextColor), TextFormatFlags.HorizontalCenter)
+                DrawText(g, t.Text, f, New Rectangle(area.X, area.Y, area.Width, h), If(t.TextColor.IsEmpty, Color.Black, t.TextColor), StringAlignment.Center)
                 area = New Rectangle(area.X, area.Y + h, area.Width, area.Height - h)
             Next
             Dim visible = Series.Where(Function(s) s.Visible).ToList()
@@ -579,10 +579,16 @@ Namespace DevExpress.XtraCharts
                 Using b As New SolidBrush(entries(i).Value)
                     g.FillRectangle(b, mLegendRect.X + 4, y + (lineH - m.Height) \ 2, m.Width, m.Height)
                 End Using
-                TextRenderer.DrawText(g, entries(i).Key, f, New Rectangle(mLegendRect.X + 6 + m.Width + Legend.HorizontalIndent, y, w - m.Width - 8, lineH), Legend.TextColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+                DrawText(g, entries(i).Key, f, New Rectangle(mLegendRect.X + 6 + m.Width + Legend.HorizontalIndent, y, w - m.Width - 8, lineH), Legend.TextColor, StringAlignment.Near)
             Next
             Return New Rectangle(area.X, area.Y, area.Width - w - 6, area.Height)
         End Function
+
+        Private Shared Sub DrawText(g As Graphics, text As String, f As Font, r As Rectangle, c As Color, align As StringAlignment)
+            Using b As New SolidBrush(c), sf As New StringFormat With {.Alignment = align, .LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
+                g.DrawString(text, f, b, r, sf)
+            End Using
+        End Sub
 
         Private Sub AddHit(path As GraphicsPath, s As Series, p As SeriesPoint)
             mHits.Add(Tuple.Create(path, s, p))
@@ -596,7 +602,7 @@ Namespace DevExpress.XtraCharts
             If s.View.Kind = ViewKind.Funnel Then
                 Dim max = vals.Max(), h = r.Height / points.Count
                 For i = 0 To points.Count - 1
-                    Dim w = CSng(r.Width * vals(i) / max)
+                    Dim w = CSng((r.Width - 12) * vals(i) / max)
                     Dim path As New GraphicsPath
                     path.AddRectangle(New RectangleF(r.X + (r.Width - w) / 2, CSng(r.Y + i * h), w, CSng(h - 2)))
                     Using b As New SolidBrush(PaletteColor(i))
@@ -674,7 +680,7 @@ Namespace DevExpress.XtraCharts
                 yLabels.Add(If(full, v0.ToString("0") & "%", xy.AxisY.FormatValue(v0)))
                 v0 += stepV
             End While
-            Dim left = area.X + CInt(yLabels.Max(Function(t) g.MeasureString(t, fnt).Width)) + 4
+            Dim left = area.X + CInt(yLabels.Max(Function(t) g.MeasureString(t, fnt).Width)) + 8
             If xy.AxisY.Title.Visible AndAlso xy.AxisY.Title.Text <> "" Then left += fnt.Height + 4
             Dim bottom = area.Bottom - fnt.Height - 4
             If xy.AxisX.Title.Visible AndAlso xy.AxisX.Title.Text <> "" Then bottom -= fnt.Height + 4
@@ -686,12 +692,12 @@ Namespace DevExpress.XtraCharts
             For i = 0 To yLabels.Count - 1
                 Dim y = yOf(lo + i * stepV)
                 g.DrawLine(Pens.Gainsboro, plot.Left, y, plot.Right, y)
-                TextRenderer.DrawText(g, yLabels(i), fnt, New Rectangle(area.X, CInt(y) - fnt.Height \ 2, plot.Left - area.X - 3, fnt.Height), Color.DimGray, TextFormatFlags.Right)
+                DrawText(g, yLabels(i), fnt, New Rectangle(area.X, CInt(y) - fnt.Height \ 2, plot.Left - area.X - 3, fnt.Height), Color.DimGray, StringAlignment.Far)
             Next
             g.DrawLine(Pens.Gray, plot.Left, plot.Top, plot.Left, plot.Bottom)
             g.DrawLine(Pens.Gray, plot.Left, yOf(Math.Max(lo, 0)), plot.Right, yOf(Math.Max(lo, 0)))
             If xy.AxisX.Title.Visible AndAlso xy.AxisX.Title.Text <> "" Then
-                TextRenderer.DrawText(g, xy.AxisX.Title.Text, If(xy.AxisX.Title.Font, fnt), New Rectangle(plot.Left, area.Bottom - fnt.Height - 2, plot.Width, fnt.Height + 2), Color.Black, TextFormatFlags.HorizontalCenter)
+                DrawText(g, xy.AxisX.Title.Text, If(xy.AxisX.Title.Font, fnt), New Rectangle(plot.Left, area.Bottom - fnt.Height - 2, plot.Width, fnt.Height + 2), Color.Black, StringAlignment.Center)
             End If
             If xy.AxisY.Title.Visible AndAlso xy.AxisY.Title.Text <> "" Then
                 Dim st = g.Save()
@@ -707,7 +713,7 @@ Namespace DevExpress.XtraCharts
             Dim xOf = Function(c As Integer) CSng(plot.Left + (c + 0.5) * cw)
             Dim every = Math.Max(1, CInt(Math.Ceiling(cats.Max(Function(t) g.MeasureString(t, fnt).Width + 4) / cw)))
             For c = 0 To cats.Count - 1 Step every
-                TextRenderer.DrawText(g, cats(c), fnt, New Rectangle(CInt(xOf(c) - cw * every / 2), plot.Bottom + 2, CInt(cw * every), fnt.Height + 2), Color.DimGray, TextFormatFlags.HorizontalCenter Or TextFormatFlags.EndEllipsis)
+                DrawText(g, cats(c), fnt, New Rectangle(CInt(xOf(c) - cw * every / 2), plot.Bottom + 2, CInt(cw * every), fnt.Height + 2), Color.DimGray, StringAlignment.Center)
             Next
             ' Series: side-by-side bars share the category width; stacked bars share one slot.
             Dim barSlots = visible.Where(Function(s) s.View.Kind = ViewKind.Bar AndAlso s.View.Stack = 0).ToList()

@@ -382,6 +382,7 @@ Namespace DevExpress.XtraPivotGrid
                 If rk = "*" Then gr.DefaultCellStyle.Font = New Font(Grid.Font, FontStyle.Bold)
             Next
             Grid.ResumeLayout()
+            Grid.ClearSelection()
             BuildHeaders()
         End Sub
 
