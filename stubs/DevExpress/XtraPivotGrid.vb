@@ -51,6 +51,12 @@ Namespace DevExpress.XtraPivotGrid
         Public Property AllowEdit As Boolean = True
     End Class
 
+    ''' <summary>A field's format: FormatType, FormatString and an optional format provider (e.g. for Boolean texts).</summary>
+    Public Class PivotFormatInfo
+        Inherits FormatInfo
+        Public Property Format As IFormatProvider
+    End Class
+
     Public Class PivotGridField
         Private mCaption As String = ""
         Public Property Name As String = ""
@@ -63,10 +69,10 @@ Namespace DevExpress.XtraPivotGrid
         Public Property SortOrder As PivotSortOrder = PivotSortOrder.Ascending
         ''' <summary>The field's editor (a repository item); a hyperlink editor makes its cells open on click.</summary>
         Public Property FieldEdit As Object
-        Public ReadOnly Property CellFormat As New FormatInfo
-        Public ReadOnly Property ValueFormat As New FormatInfo
-        Public ReadOnly Property TotalCellFormat As New FormatInfo
-        Public ReadOnly Property TotalValueFormat As New FormatInfo
+        Public ReadOnly Property CellFormat As New PivotFormatInfo
+        Public ReadOnly Property ValueFormat As New PivotFormatInfo
+        Public ReadOnly Property TotalCellFormat As New PivotFormatInfo
+        Public ReadOnly Property TotalValueFormat As New PivotFormatInfo
         Public ReadOnly Property Appearance As New PivotGridFieldAppearances
         Public ReadOnly Property Options As New PivotGridFieldOptions
         Public Sub New()
@@ -444,7 +450,7 @@ Namespace DevExpress.XtraPivotGrid
         End Function
 
         ''' <summary>A value as text by a field's format: the format provider, else FormatString for numbers and dates.</summary>
-        Friend Shared Function Fmt(fi As FormatInfo, v As Object) As String
+        Friend Shared Function Fmt(fi As PivotFormatInfo, v As Object) As String
             If v Is Nothing OrElse IsDBNull(v) Then Return ""
             If fi IsNot Nothing AndAlso fi.Format IsNot Nothing Then
                 Return String.Format(fi.Format, If(fi.FormatString = "", "{0}", "{0:" & fi.FormatString & "}"), v)
