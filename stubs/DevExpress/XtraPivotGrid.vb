@@ -125,7 +125,8 @@ Namespace DevExpress.XtraPivotGrid
         Public Property ApplyToCustomTotalCell As Boolean
         Public Property ApplyToGrandTotalCell As Boolean
         Public Property ApplyToTotalCell As Boolean
-        Public Property Condition As XtraGrid.FormatConditionEnum
+        ''' <summary>A DevExpress.XtraGrid.FormatConditionEnum value (Equal, NotEqual, Greater, GreaterOrEqual, Less, LessOrEqual, Between); read by its name.</summary>
+        Public Property Condition As Object
         ''' <summary>The data field whose cells the rule checks; Nothing checks every data field.</summary>
         Public Property Field As PivotGridField
         Public Property Value1 As Object
@@ -133,14 +134,14 @@ Namespace DevExpress.XtraPivotGrid
 
         Friend Function Matches(v As Object) As Boolean
             If v Is Nothing OrElse IsDBNull(v) Then Return False
-            Select Case Condition
-                Case XtraGrid.FormatConditionEnum.Equal : Return Compare(v, Value1) = 0
-                Case XtraGrid.FormatConditionEnum.NotEqual : Return Compare(v, Value1) <> 0
-                Case XtraGrid.FormatConditionEnum.Greater : Return Compare(v, Value1) > 0
-                Case XtraGrid.FormatConditionEnum.GreaterOrEqual : Return Compare(v, Value1) >= 0
-                Case XtraGrid.FormatConditionEnum.Less : Return Compare(v, Value1) < 0
-                Case XtraGrid.FormatConditionEnum.LessOrEqual : Return Compare(v, Value1) <= 0
-                Case XtraGrid.FormatConditionEnum.Between : Return Compare(v, Value1) >= 0 AndAlso Compare(v, Value2) <= 0
+            Select Case Convert.ToString(Condition)
+                Case "Equal" : Return Compare(v, Value1) = 0
+                Case "NotEqual" : Return Compare(v, Value1) <> 0
+                Case "Greater" : Return Compare(v, Value1) > 0
+                Case "GreaterOrEqual" : Return Compare(v, Value1) >= 0
+                Case "Less" : Return Compare(v, Value1) < 0
+                Case "LessOrEqual" : Return Compare(v, Value1) <= 0
+                Case "Between" : Return Compare(v, Value1) >= 0 AndAlso Compare(v, Value2) <= 0
             End Select
             Return False
         End Function
