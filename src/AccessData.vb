@@ -409,6 +409,21 @@ Module AccessData
     End Sub
 
     ''' <summary>
+    ''' Creates an empty database file at strPath (an empty file is an empty database to the
+    ''' provider). False when a file is already there or it cannot be written.
+    ''' </summary>
+    Public Function DashboardDatabaseCreate(ByVal strPath As String) As Boolean
+        Try
+            If IO.File.Exists(strPath) Then Return False
+            IO.File.WriteAllBytes(strPath, New Byte() {})
+            Return True
+        Catch ex As Exception
+            Log.UpdateLog("DashboardDatabaseCreate - " & ex.Message, "")
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' This seeds the rows a newly added user needs: a connection, a Home tab and a settings
     ''' row with a fresh 30-day key. Unlike table creation, every insert here names its columns,
     ''' so the column order in the table does not matter.

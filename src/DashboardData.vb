@@ -1341,14 +1341,14 @@ Public Module DashboardData
                 ' 12345678 passes this test but fails the exact parse below because month 56 does
                 ' not exist, so that column is left alone.
                 If IsNumeric(value) And value.Length = 8 Then
-                    If DateTime.TryParseExact(value, "yyyyMMdd", CultureInfo.CurrentInfo, DateTimeStyles.AdjustToUniversal, dat) Then
+                    If DateTime.TryParseExact(value, "yyyyMMdd", CultureInfo.CurrentCulture, DateTimeStyles.AdjustToUniversal, dat) Then
                         strField = col.ToString
                         ' A source column already named SortDate makes this Add throw, and the
                         ' outer Catch then returns the table as converted so far. The new column
                         ' is appended, so a converted column moves to the end of the column order.
                         dt.Columns.Add("SortDate", GetType(System.DateTime))
                         For Each rw In dt.Rows
-                            If DateTime.TryParseExact(rw(col), "yyyyMMdd", CultureInfo.CurrentInfo, DateTimeStyles.AdjustToUniversal, dat) Then
+                            If DateTime.TryParseExact(rw(col), "yyyyMMdd", CultureInfo.CurrentCulture, DateTimeStyles.AdjustToUniversal, dat) Then
                                 rw("SortDate") = dat
                             Else
                                 rw("SortDate") = rw(col)
@@ -1378,7 +1378,7 @@ Public Module DashboardData
     Public Function ConvertDateFormat(ByVal strDate As String, Optional ByVal strFormat As String = "yyyyMMdd") As Date
         Dim tempDate As Date
 
-        If DateTime.TryParseExact(strDate, strFormat, CultureInfo.CurrentInfo, DateTimeStyles.AdjustToUniversal, tempDate) Then
+        If DateTime.TryParseExact(strDate, strFormat, CultureInfo.CurrentCulture, DateTimeStyles.AdjustToUniversal, tempDate) Then
             Return tempDate.Date
         Else
             Return Nothing

@@ -45,13 +45,13 @@ Partial Public Class DashboardPanel
 
         If dtPanelsDownloaded.Rows.Count > 0 Then
             'open tables here
-            Dim oleConnDashBoard As OleDb.OleDbConnection
-            Dim oleCmdDashBoard As OleDb.OleDbCommand
+            Dim oleConnDashBoard As OleDbConnection
+            Dim oleCmdDashBoard As OleDbCommand
 
             Try
                 ' This connection is used only for the INSERTs into the tab and panel-user tables.
                 ' The dataset load and save go through DashboardData.
-                oleConnDashBoard = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + My.Application.Info.DirectoryPath + "\Dashboard.ddb")
+                oleConnDashBoard = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + My.Application.Info.DirectoryPath + "\Dashboard.ddb")
 
                 oleCmdDashBoard = oleConnDashBoard.CreateCommand
                 Dim sbSQL As New System.Text.StringBuilder

@@ -332,7 +332,7 @@ Partial Public Class DashboardPanel
         Dim blnDisposePanel As Boolean
         Dim strPanel, strStyle As String
         Dim cb As DevExpress.XtraEditors.ComboBoxEdit
-        Dim CN As System.Data.OleDb.OleDbConnection
+        Dim CN As OleDbConnection
         Dim nDisplayOrder As Integer
 
         Try
@@ -382,7 +382,7 @@ Partial Public Class DashboardPanel
                 ' cleared and reloaded.
                 If blnDisposePanel Then
                     ' Update the style value
-                    CN = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
+                    CN = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
                     CN.Open()
                     AccessData.DashboardDatabaseUpdateData(CN, "tblSMDashboardPanel", "strStyle", strStyle, False, "strPanelName", strPanel)
                     CN.Close()

@@ -636,7 +636,7 @@ Public Class PanelLayoutAdvanced
 
         ' The Jet 4.0 OLE DB provider is available only to 32-bit processes.
         Dim strConn As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb"
-        Dim con As New OleDb.OleDbConnection(strConn)
+        Dim con As New OleDbConnection(strConn)
 
         ' Outside the Try, so an open failure reaches btnOk_Click's Catch, and the dashboard clear
         ' and reload there are skipped.

@@ -13,7 +13,7 @@ Public Class ReportGroup : Inherits _base
     Try
       LookAndFeel.SkinName = _gstrSkin
       LookAndFeel.UseWindowsXPTheme = _gblnXPTheme
-      Dim tmpCon As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
+      Dim tmpCon As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
       tmpCon.Open()
       AccessData.DashboardDatabaseUpdateData(tmpCon, "tblSMReportGroup", "tblSMReportGroup.strRenameGroup", "tblSMReportGroup.strGroup", True, "", "")
       tmpCon.Close()
@@ -223,9 +223,9 @@ Public Class ReportGroup : Inherits _base
     Dim list As New List(Of String)
     Dim strOldGroup, strNewGroup As String
     Dim blnDefaultGroup As Boolean = True
-    Dim tmpConnection As OleDb.OleDbConnection
+    Dim tmpConnection As OleDbConnection
 
-    tmpConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
+    tmpConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
     tmpConnection.Open()
     ' The user's stored groups are deleted before the dataset is reopened, so the grid rows
     ' imported below replace them instead of sitting beside them. Quotes are doubled for the SQL
@@ -277,7 +277,7 @@ Public Class ReportGroup : Inherits _base
       ReportDatabaseSave(dsSub, "ALL")
 
       'Update Default Group Name
-      tmpConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
+      tmpConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
       tmpConnection.Open()
       AccessData.DashboardDatabaseUpdateData(tmpConnection, "tblSMDashboardSetting", "strDefaultGroupName", cboDefaultGroup.Text, False, "", "")
       tmpConnection.Close()

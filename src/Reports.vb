@@ -140,8 +140,8 @@ Module Reports
             Dim brdtColumns As New System.Data.DataTable
             Dim brdtNewFilters As New System.Data.DataTable
 
-            Dim objOleConnection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strImportFile)
-            Dim objOleCommand As System.Data.OleDb.OleDbCommand = objOleConnection.CreateCommand
+            Dim objOleConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strImportFile)
+            Dim objOleCommand As OleDbCommand = objOleConnection.CreateCommand
             Dim builder As New System.Text.StringBuilder
 
             If AccessData.DashboardDatabaseCreate(strImportFile) = True Then
@@ -193,11 +193,11 @@ Module Reports
                 objOleConnection.Close()
             End If
 
-            Dim oleConnectDb As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strImportFile)
-            Dim oleDaAllRpt As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM tblSMReport", oleConnectDb)
+            Dim oleConnectDb As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strImportFile)
+            Dim oleDaAllRpt As New OleDbDataAdapter("SELECT * FROM tblSMReport", oleConnectDb)
             oleDaAllRpt.Fill(brdsNewDatabase)
             'Set the command for the above DataAdapter
-            Dim oleCbAllRpt As New System.Data.OleDb.OleDbCommandBuilder(oleDaAllRpt)
+            Dim oleCbAllRpt As New OleDbCommandBuilder(oleDaAllRpt)
 
             brdsDashboarddb = DashboardData.ReportDatabaseOpen("ALL")
 
@@ -235,10 +235,10 @@ Module Reports
             'Set up an oleDB data set for working with the database
             Dim brdsNewFilterDatabase As New System.Data.DataSet
 
-            Dim oleDaAllRptFilters As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM tblSMReportFilter", oleConnectDb)
+            Dim oleDaAllRptFilters As New OleDbDataAdapter("SELECT * FROM tblSMReportFilter", oleConnectDb)
             oleDaAllRptFilters.Fill(brdsNewFilterDatabase)
             'Set the command for the above DataAdapter
-            Dim oleCbAllFilters As New System.Data.OleDb.OleDbCommandBuilder(oleDaAllRptFilters)
+            Dim oleCbAllFilters As New OleDbCommandBuilder(oleDaAllRptFilters)
 
             Dim intCount As Integer = 0
             Dim drNewFilter As DataRow = Nothing
@@ -300,11 +300,11 @@ Module Reports
                 End If
             Next
 
-            Dim oleConnect As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strReportFile)
-            Dim oleDaAllRpt As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM tblSMReport", oleConnect)
+            Dim oleConnect As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strReportFile)
+            Dim oleDaAllRpt As New OleDbDataAdapter("SELECT * FROM tblSMReport", oleConnect)
             oleDaAllRpt.Fill(brdsWorkSpace)
             'Set the command for the above DataAdapter
-            Dim oleCbAllRpt As New System.Data.OleDb.OleDbCommandBuilder(oleDaAllRpt)
+            Dim oleCbAllRpt As New OleDbCommandBuilder(oleDaAllRpt)
 
             Dim bytReport() As Byte = Nothing
             Dim drReport As System.Data.DataRow = Nothing
@@ -339,10 +339,10 @@ Module Reports
                 Exit For ' Only one report is being imported
             Next
 
-            Dim oleDaAllRptFilters As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM tblSMReportFilter", oleConnect)
+            Dim oleDaAllRptFilters As New OleDbDataAdapter("SELECT * FROM tblSMReportFilter", oleConnect)
             oleDaAllRptFilters.Fill(brdsNewDatabase)
             'Set the command for the above DataAdapter
-            Dim oleCbAllFilters As New System.Data.OleDb.OleDbCommandBuilder(oleDaAllRptFilters)
+            Dim oleCbAllFilters As New OleDbCommandBuilder(oleDaAllRptFilters)
 
             Dim drNewFilter As DataRow = Nothing
 

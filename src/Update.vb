@@ -16,9 +16,9 @@ Module Update
         Dim strTrim As String
 
         Try
-            Using conn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\Dashboard.ddb")
+            Using conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\Dashboard.ddb")
 
-                Dim da As New OleDb.OleDbDataAdapter("SELECT * FROM tblSMDashboardSetting", conn)
+                Dim da As New OleDbDataAdapter("SELECT * FROM tblSMDashboardSetting", conn)
                 da.Fill(ds, "tblSMDashboardSetting")
 
             End Using
@@ -54,9 +54,9 @@ Module Update
 
             ' This connection is not in a Using block. It is closed on both the success path and
             ' the catch path below.
-            Dim objConnection As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
+            Dim objConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Dashboard.ddb")
             objConnection.Open()
-            Dim objCommand As OleDb.OleDbCommand = objConnection.CreateCommand
+            Dim objCommand As OleDbCommand = objConnection.CreateCommand
             Dim strSQL As New Text.StringBuilder
             Dim strLicenseKey As String
             Dim strMacAddress As String
