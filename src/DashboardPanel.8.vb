@@ -296,6 +296,32 @@ Partial Public Class DashboardPanel
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Puts series n's axis captions, their visibility and formats (collected by DisplayChart) on the
+    ''' chart's axes. Both series share the axes: series 2's settings apply when series 1 has no data.
+    ''' </summary>
+    Private Sub ChartSeries(ByVal chart As ChartControl, ByVal series As Series, ByVal intSeries As Integer)
+        Dim diagram As XYDiagram = TryCast(chart.Diagram, XYDiagram)
+        If diagram Is Nothing OrElse (intSeries = 2 AndAlso mDataSource IsNot Nothing) Then Exit Sub
+        Dim blnFirst As Boolean = (intSeries = 1)
+        ChartAxis(diagram.AxisX, If(blnFirst, mCaptionSeries1AxisX, mCaptionSeries2AxisX), If(blnFirst, mTitleVisibleSeries1AxisX, mTitleVisibleSeries2AxisX), If(blnFirst, mFormatSeries1AxisX, mFormatSeries2AxisX))
+        ChartAxis(diagram.AxisY, If(blnFirst, mCaptionSeries1AxisY, mCaptionSeries2AxisY), If(blnFirst, mTitleVisibleSeries1AxisY, mTitleVisibleSeries2AxisY), If(blnFirst, mFormatSeries1AxisY, mFormatSeries2AxisY))
+    End Sub
+
+    Private Sub ChartAxis(ByVal axis As Axis, ByVal strCaption As String, ByVal blnVisible As Boolean, ByVal strFormat As String)
+        axis.Title.Text = strCaption
+        axis.Title.Visible = blnVisible
+        Select Case strFormat
+            Case "Currency", "Fixed Point", "General", "Number", "Percent", "Scientific"
+                axis.NumericOptions.Format = [Enum].Parse(GetType(NumericFormat), strFormat.Replace(" ", ""))
+            Case "Short Date"
+                axis.DateTimeOptions.Format = DateTimeFormat.ShortDate
+            Case "Day", "Month", "Year"
+                axis.DateTimeOptions.Format = DateTimeFormat.Custom
+                axis.DateTimeOptions.FormatString = If(strFormat = "Day", "d", If(strFormat = "Month", "MMM", "yyyy"))
+        End Select
+    End Sub
+
     Public Sub SetLoadTimeChart(ByVal intTime As Integer)
         ' The Integer is converted implicitly to its decimal text, e.g. 250 becomes "250".
         _Chart.AccessibleDescription = intTime
