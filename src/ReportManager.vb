@@ -597,8 +597,8 @@ Public Class ReportManager
                 frmRD.XrDesignDockManager(DesignDockPanelType.FieldList).Show()
                 frmRD.Show()
                 frmRD._strReportName = strReportName
-                frmRD._strReportName = strDataSource
-                frmRD._strReportName = strConnectionName
+                frmRD._strDataSource = strDataSource
+                frmRD._strConnection = strConnectionName
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 _gblnNewReport = False
 
@@ -638,8 +638,8 @@ Public Class ReportManager
                 frmRD.Show()
 
                 frmRD._strReportName = strReportName
-                frmRD._strReportName = strDataSource
-                frmRD._strReportName = strConnectionName
+                frmRD._strDataSource = strDataSource
+                frmRD._strConnection = strConnectionName
                 Me.Cursor = System.Windows.Forms.Cursors.Default
             End If
 

@@ -85,8 +85,8 @@ Partial Public Class ReportSetting
                 dsReportDesigner.XrDesignMdiController.OpenReport(xtraReportTemplate)
                 dsReportDesigner.Show()
                 dsReportDesigner._strReportName = strReportName
-                dsReportDesigner._strReportName = strDataSource
-                dsReportDesigner._strReportName = strConnectionName
+                dsReportDesigner._strDataSource = strDataSource
+                dsReportDesigner._strConnection = strConnectionName
                 Me.Cursor = Cursors.Default
 
             Else
@@ -132,8 +132,8 @@ Partial Public Class ReportSetting
                 dtReportDesigner.XrDesignDockManager(DesignDockPanelType.FieldList).Show()
                 dtReportDesigner.Show()
                 dtReportDesigner._strReportName = strReportName
-                dtReportDesigner._strReportName = strDataSource
-                dtReportDesigner._strReportName = strConnectionName
+                dtReportDesigner._strDataSource = strDataSource
+                dtReportDesigner._strConnection = strConnectionName
                 Me.Cursor = Cursors.Default
                 DashboardData._gblnNewReport = False
                 dtReportDesigner.BringToFront()
