@@ -32,4 +32,35 @@ Partial Public Class ReportDesigner
         MyBase.Dispose(disposing)
     End Sub
 
+    ''' <summary>
+    ''' Takes the design panel that XrDesignMdiController opened for the report and registers the
+    ''' file's SaveCommandHandler on it.
+    ''' </summary>
+    Private Sub ReportDesigner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        _DesignPanel = XrDesignMdiController.ActiveDesignPanel
+        If _DesignPanel IsNot Nothing Then _DesignPanel.AddCommandHandler(New SaveCommandHandler(_DesignPanel))
+    End Sub
+
+    ''' <summary>
+    ''' Stores the designed layout in tblSMReport.oleReport (with dtmDateModified and strSize) of the
+    ''' user's report being edited; the report's own Name when no caller set _strReportName.
+    ''' </summary>
+    Private Sub ReportDesigner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Try
+            If _DesignPanel Is Nothing OrElse _DesignPanel.Report Is Nothing Then Exit Sub
+            Dim strReport As String = If(_strReportName <> "", _strReportName, _DesignPanel.Report.Name)
+            Dim ds As DataSet = DashboardData.ReportDatabaseOpen("tblSMReport")
+            Dim rows() As DataRow = ds.Tables("tblSMReport").Select("strReportName = '" & Replace(strReport, "'", "''") & "'")
+            If rows.Length = 0 Then Exit Sub
+            Dim ms As New IO.MemoryStream
+            _DesignPanel.Report.SaveLayout(ms)
+            rows(0)("oleReport") = ms.ToArray
+            rows(0)("dtmDateModified") = Now
+            rows(0)("strSize") = CStr(Math.Ceiling(ms.Length / 1024)) & " KB"
+            DashboardData.ReportDatabaseSave(ds, "tblSMReport")
+        Catch ex As Exception
+            Log.UpdateLog(ex.Message, "")
+        End Try
+    End Sub
+
 End Class
