@@ -29,7 +29,7 @@ Partial Public Class ReportDesigner
     ''' Loads a .repx layout chosen by the user, binds it to data from _strDataSource over
     ''' _strConnection, and opens it for editing. Cancelling the dialog does nothing.
     ''' </summary>
-    Private Sub btnImportReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub btnImportReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnImportReport.ItemClick
         Dim xrReport As New XtraReport()
         'Call the OpenFileDialog.
         Dim FILE_NAME As String = ""
@@ -88,7 +88,7 @@ Partial Public Class ReportDesigner
     ''' Writes the report currently in _DesignPanel to the chosen file. Cancelling the dialog writes
     ''' nothing.
     ''' </summary>
-    Private Sub btnExportReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub btnExportReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnExportReport.ItemClick
         Dim FILE_NAME As String = ""
         Dim dlgSaveFile As New System.Windows.Forms.SaveFileDialog()
         'Windows save file dialog
