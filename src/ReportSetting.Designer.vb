@@ -322,7 +322,7 @@ Partial Class ReportSetting
         Me.cboReportTemplate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.cboReportTemplate.Properties.DropDownRows = 35
         Me.cboReportTemplate.Properties.ImmediatePopup = True
-        Me.cboReportTemplate.Properties.Items.AddRange(New Object() {"Blank Report", "Standard Report", "Table Report"})
+        Me.cboReportTemplate.Properties.Items.AddRange(New Object() {"Empty Report", "Standard Report", "Table Report"})
         Me.cboReportTemplate.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
         Me.cboReportTemplate.Size = New System.Drawing.Size(266, 20)
         Me.cboReportTemplate.TabIndex = 3
