@@ -33,7 +33,7 @@ Partial Public Class ReportPreview
     ''' Maps the chosen preset to a From/To range and writes both editors as MM-dd-yyyy strings. It
     ''' does nothing while blnFilterFirstDate is True.
     ''' </summary>
-    Public Sub cboDateCondition_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub cboDateCondition_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDateCondition.SelectedIndexChanged
         Try
             Dim dtmFromDate As Date
             Dim dtmToDate As Date
@@ -277,7 +277,7 @@ Partial Public Class ReportPreview
         End Try
     End Sub
 
-    Private Sub txtDateFrom_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDateFrom_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateFrom.Closed
         Try
             ' The refresh runs only when the picked date differs from the previous one. Focus then
             ' moves on to the To date.
@@ -290,7 +290,7 @@ Partial Public Class ReportPreview
         End Try
     End Sub
 
-    Private Sub txtDateTo_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDateTo_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateTo.Closed
         Try
             ' As with From, the refresh runs only on a real change, and focus then returns to the
             ' preset list.
@@ -304,7 +304,7 @@ Partial Public Class ReportPreview
     End Sub
 
 
-    Private Sub btnFilter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub btnFilter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnFilter.ItemClick
         Try
             Dim frmfilter As New ReportFilter
             frmfilter.Show()
@@ -335,7 +335,7 @@ Partial Public Class ReportPreview
     ''' <summary>
     ''' The ItemClick handler reads neither sender nor e, so passing Nothing is enough.
     ''' </summary>
-    Private Sub btnFilterReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFilterReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFilterReport.Click
         btnFilter_ItemClick(Nothing, Nothing)
     End Sub
 
@@ -343,7 +343,7 @@ Partial Public Class ReportPreview
     ''' With a date column, the filter panel is shown and the print control is laid out by hand
     ''' below it. Without one, the print control fills the form.
     ''' </summary>
-    Public Sub ReportPreview_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub ReportPreview_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Try
             Dim intOffset As Integer = 0
             ' If pstrDateColumn is Nothing, Length throws. The catch logs it and the layout stays
