@@ -23,6 +23,12 @@ Partial Public Class ReportPreview
     ''' </summary>
     Dim blnFilterFirstDate As Boolean
 
+    Public pstrConnectionName As String
+    Public pstrConnectionType As String
+    Public pstrDataSource As String
+    Public prptByteArr As Byte()
+    Public prpt As XtraReport
+
     Friend WithEvents PrintControl1 As DevExpress.XtraPrinting.Control.PrintControl
     Friend WithEvents txtDateTo As DevExpress.XtraEditors.DateEdit
     Friend WithEvents txtDateFrom As DevExpress.XtraEditors.DateEdit
@@ -378,6 +384,76 @@ Partial Public Class ReportPreview
             End If
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs pstrDataSource on pstrConnectionName with the WHERE clause built from the report's filter
+    ''' rows, binds the rows to prpt and shows its pages in PrintControl1. blnFilter False: the saved
+    ''' rows of tblSMReportFilter; True with dtFilter: the filter dialog's rows; True with Nothing: the
+    ''' current rows, the first Date row taking the date combo (and the From/To dates for Custom).
+    ''' </summary>
+    Public Sub RefreshReport(ByVal blnFilter As Boolean, ByVal dtFilter As DataTable)
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            If Not blnFilter Then
+                dtSave = DashboardData.ReportDatabaseOpen("tblSMReportFilter").Tables("tblSMReportFilter")
+                If cboDateCondition.Properties.Items.Count = 0 Then cboDateCondition.Properties.Items.AddRange(Reports.FilterConditionList("Date").ToArray)
+                If pdtmDateFrom = Date.MinValue Then pdtmDateFrom = Today : pdtmDateTo = Today
+            ElseIf dtFilter IsNot Nothing Then
+                dtSave = dtFilter
+            End If
+
+            Dim strWhere As String = ""
+            pstrDateColumn = ""
+            For Each drRow As DataRow In dtSave.Select("strReportName = '" & Replace(pstrReportName, "'", "''") & "'", "intSort")
+                If drRow("strDataType").ToString = "Date" AndAlso pstrDateColumn = "" Then
+                    pstrDateColumn = drRow("strColumn").ToString
+                    If blnFilter AndAlso dtFilter Is Nothing Then
+                        ' The date combo and the From/To dates replace the row's condition.
+                        drRow("strCondition") = cboDateCondition.Text
+                        If cboDateCondition.Text = "Custom" Then
+                            pdtmDateFrom = CDate(txtDateFrom.EditValue)
+                            pdtmDateTo = CDate(txtDateTo.EditValue)
+                            Dim strFormat As String = If(pstrConnectionType = "MySQL" Or pstrConnectionType = "DB2", "yyyy-MM-dd", "MM-dd-yyyy")
+                            drRow("strCriteria") = Format(pdtmDateFrom, strFormat)
+                            drRow("strCriteria2") = Format(pdtmDateTo, strFormat)
+                        End If
+                    Else
+                        ' The row's condition is shown in the date combo, which fills the From/To dates.
+                        If drRow("strCondition").ToString = "Custom" Then
+                            Date.TryParse(drRow("strCriteria").ToString, pdtmDateFrom)
+                            Date.TryParse(drRow("strCriteria2").ToString, pdtmDateTo)
+                        End If
+                        pblnDateConditionSet = False
+                        cboDateCondition.Text = drRow("strCondition").ToString
+                        cboDateCondition_SelectedIndexChanged(Nothing, Nothing)
+                    End If
+                End If
+                strWhere &= Reports.BuildWhereClause(pstrConnectionType, drRow("strColumn").ToString, drRow("strDataType").ToString, drRow("strCondition").ToString, _
+                                                     drRow("strCriteria").ToString, drRow("strCriteria2").ToString, drRow("strJoin").ToString)
+            Next
+
+            ' The last row's join word ends the clause and is dropped.
+            strWhere = strWhere.Trim
+            If strWhere.EndsWith(" AND") Then strWhere = strWhere.Substring(0, strWhere.Length - 4)
+            If strWhere.EndsWith(" OR") Then strWhere = strWhere.Substring(0, strWhere.Length - 3)
+            Dim strSQL As String = pstrDataSource
+            If strWhere <> "" Then strSQL = DashboardLoad.AddWhereClause(strSQL, "(" & strWhere & ")")
+
+            Dim dt As DataTable = DashboardData.GetDashboardData(DashboardData.DashboardDatabaseOpen("tblSMDashboardConnection", ""), strSQL, pstrConnectionName, 0, "Report", True)
+            If dt IsNot Nothing Then dt.TableName = "Query"
+            prpt.DataSource = dt
+            prpt.DataAdapter = Nothing
+            prpt.DataMember = "Table"
+            prpt.CreateDocument()
+            PrintControl1.PrintingSystem = prpt.PrintingSystem
+            lblTotalRecords.Text = If(dt Is Nothing OrElse dt.Rows.Count = 0, "No records returned", dt.Rows.Count & " records returned")
+        Catch ex As Exception
+            Log.UpdateLog(ex.Message, "")
+        Finally
+            pblnDateConditionSet = True
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
