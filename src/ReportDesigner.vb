@@ -52,7 +52,7 @@ Partial Public Class ReportDesigner
             Dim ds As DataSet = DashboardData.ReportDatabaseOpen("tblSMReport")
             Dim rows() As DataRow = ds.Tables("tblSMReport").Select("strReportName = '" & Replace(strReport, "'", "''") & "'")
             If rows.Length = 0 Then Exit Sub
-            Dim ms As New IO.MemoryStream
+            Dim ms As New System.IO.MemoryStream
             _DesignPanel.Report.SaveLayout(ms)
             rows(0)("oleReport") = ms.ToArray
             rows(0)("dtmDateModified") = Now
