@@ -3,8 +3,6 @@
 ' printed controls into those pages, with the page header and footer; PrintDocument prints them.
 Imports System.ComponentModel
 Imports System.Drawing.Printing
-Imports Chart = System.Windows.Forms.DataVisualization.Charting.Chart
-Imports ChartImageFormat = System.Windows.Forms.DataVisualization.Charting.ChartImageFormat
 
 Namespace DevExpress.XtraPrinting
 
@@ -355,8 +353,7 @@ Namespace DevExpress.XtraPrinting
         End Sub
     End Class
 
-    ''' <summary>Prints a control: the rows of the grid it shows (column captions first), or the
-    ''' picture of its chart, or of itself.</summary>
+    ''' <summary>Prints a control: the rows of the grid it shows (column captions first), or else its picture.</summary>
     Public Class PrintableComponentLink
         Inherits LinkBase
         Public Property Component As Object
@@ -371,21 +368,12 @@ Namespace DevExpress.XtraPrinting
             Dim c As System.Windows.Forms.Control = TryCast(Component, System.Windows.Forms.Control)
             If c Is Nothing Then Exit Sub
             Dim grid As DataGridView = Find(Of DataGridView)(c)
-            Dim chart As Chart = Find(Of Chart)(c)
             If grid IsNot Nothing Then
                 AddGrid(ps, grid)
-            ElseIf chart IsNot Nothing OrElse c.Width > 0 Then
-                Dim img As Image
-                If chart IsNot Nothing Then
-                    Dim ms As New IO.MemoryStream()
-                    If chart.Width = 0 Then chart.Size = New Size(600, 400)
-                    chart.SaveImage(ms, ChartImageFormat.Png)
-                    img = Image.FromStream(ms)
-                Else
-                    img = New Bitmap(c.Width, Math.Max(1, c.Height))
-                    c.DrawToBitmap(CType(img, Bitmap), New Rectangle(Point.Empty, img.Size))
-                End If
-                ' Pixels at 96 dpi, shrunk to the page when wider or taller.
+            ElseIf c.Width > 0 AndAlso c.Height > 0 Then
+                ' A chart or other control prints as its picture: pixels at 96 dpi, shrunk to the page.
+                Dim img As New Bitmap(c.Width, c.Height)
+                c.DrawToBitmap(img, New Rectangle(Point.Empty, img.Size))
                 Dim w As Single = img.Width / 0.96F, h As Single = img.Height / 0.96F
                 Dim k As Single = Math.Min(1, Math.Min(ps.ContentWidth / w, (ps.PageSize.Height - ps.Margins.Top - ps.Margins.Bottom) / h))
                 ps.AddBlock({New ImageBrick With {.Image = img, .Rect = New RectangleF(0, 0, w * k, h * k)}}, h * k + 10)
