@@ -408,7 +408,7 @@ Namespace DevExpress.XtraCharts
 
     Public Class ChartControl
         Inherits Control
-        Implements ISupportInitialize
+        Implements ISupportInitialize, DevExpress.XtraPrinting.IPrintable
 
         Public Event ObjectHotTracked As HotTrackEventHandler
 

@@ -228,7 +228,7 @@ Namespace DevExpress.XtraPivotGrid
 
     Public Class PivotGridControl
         Inherits Control
-        Implements ISupportInitialize
+        Implements ISupportInitialize, DevExpress.XtraPrinting.IPrintable
 
         Public Event PopupMenuShowing(sender As Object, e As PopupMenuShowingEventArgs)
 
