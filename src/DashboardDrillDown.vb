@@ -51,7 +51,7 @@ Public Class DashboardDrillDown
             AddHandler panelSpace.CreateDetailArea, AddressOf panelSpace_CreateDetailArea
 
 
-            For Each c As Control In scrDrillDownScrollable.Controls
+            For Each c As System.Windows.Forms.Control In scrDrillDownScrollable.Controls
 
                 If TypeOf (c) Is DevExpress.XtraGrid.GridControl Or TypeOf (c) Is DevExpress.XtraCharts.ChartControl Then
                     If c.Visible = True Then

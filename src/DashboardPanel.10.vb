@@ -235,7 +235,7 @@ Partial Public Class DashboardPanel
                 args.SuperTip = superTip
                 args.ToolTipType = ToolTipType.SuperTip
 
-                _ToolTip1.ShowHint(args, Control.MousePosition)
+                _ToolTip1.ShowHint(args, System.Windows.Forms.Control.MousePosition)
                 Return
             End If
             _ToolTip1.HideHint()

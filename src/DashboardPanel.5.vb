@@ -19,7 +19,7 @@ Partial Public Class DashboardPanel
         Dim item As DXMenuItem = CType(sender, DXMenuItem)
         Dim menu As GridViewColumnMenu = CType(item.Tag, GridViewColumnMenu)
         Dim panelGrid As New GridControl
-        Dim _Panel As Control
+        Dim _Panel As System.Windows.Forms.Control
         Dim _PanelCombo As ComboBoxEdit
 
         Try

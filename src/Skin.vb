@@ -129,12 +129,12 @@ Module Skin
             If frm.Name = "Dashboard" Then
 
                 'Modifying combo box backcolor
-                For Each p As Control In frm.Controls.Item("tabDashboard").Controls.Item(_gstrTabPage).Controls.Item(_gstrScrollable).Controls
+                For Each p As System.Windows.Forms.Control In frm.Controls.Item("tabDashboard").Controls.Item(_gstrTabPage).Controls.Item(_gstrScrollable).Controls
                     strControl = p.Name
                     ' Only combo boxes that are direct children of a PanelControl are recoloured.
                     ' Combos nested deeper, or placed straight on the scrollable, are left alone.
                     If TypeOf (p) Is PanelControl Then
-                        For Each c As Control In p.Controls
+                        For Each c As System.Windows.Forms.Control In p.Controls
 
                             If TypeOf (c) Is ComboBoxEdit Then
                                 strControl = c.Name
@@ -173,10 +173,10 @@ Module Skin
 
                 ' A non-dashboard form must contain a control named "scrDrillDownScrollable".
                 ' Otherwise the exception handler logs the error and no combos are recoloured.
-                For Each p As Control In frm.Controls.Item("scrDrillDownScrollable").Controls
+                For Each p As System.Windows.Forms.Control In frm.Controls.Item("scrDrillDownScrollable").Controls
                     strControl = p.Name
                     If TypeOf (p) Is PanelControl Then
-                        For Each c As Control In p.Controls
+                        For Each c As System.Windows.Forms.Control In p.Controls
                             If TypeOf (c) Is ComboBoxEdit Then
                                 strControl = c.Name
                                 ' Same table as the dashboard branch above.
