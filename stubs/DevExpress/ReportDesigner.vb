@@ -248,7 +248,7 @@ Namespace DevExpress.XtraReports.UserDesigner
             Dim b As XRBinding = c.DataBindings("Text")
             Dim lbl As New Label() With {.Text = If(b Is Nothing, c.Text, "[" & b.DataMember & "]"), .AutoSize = False, .Tag = c,
                 .Location = New Point(CInt(c.LeftF), CInt(c.TopF)), .Size = New Size(CInt(c.WidthF), CInt(c.HeightF)),
-                .Font = If(c.Font, _report.Font), .ForeColor = c.ForeColor, .BackColor = If(c.BackColor.A = 0, Color.White, c.BackColor),
+                .Font = If(c.Font, _report.Font), .ForeColor = c.ForeColor, .BackColor = If(c Is _selected, Color.LightYellow, If(c.BackColor.A = 0, Color.White, c.BackColor)),
                 .BorderStyle = If(c Is _selected, BorderStyle.Fixed3D, BorderStyle.FixedSingle)}
             Dim start As Point, origin As Point, moved As Boolean
             AddHandler lbl.MouseDown, Sub(s, e)

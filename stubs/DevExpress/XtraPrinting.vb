@@ -180,6 +180,7 @@ Namespace DevExpress.XtraPrinting
         Friend Margins As New Margins(100, 100, 100, 100)
         Friend EachPage As New List(Of Brick)      ' drawn on every page, page coordinates
         Private y As Single
+        Private ReadOnly pending As New List(Of Tuple(Of IEnumerable(Of Brick), Single))
 
         Public Sub New()
         End Sub
@@ -201,21 +202,28 @@ Namespace DevExpress.XtraPrinting
             Pages.Clear()
             EachPage.Clear()
             Pages.Add(New List(Of Brick))
+            pending.Clear()
             y = 0
         End Sub
 
         ''' <summary>Places a block of bricks (block coordinates) below the last one, on a new page
-        ''' when it does not fit.</summary>
-        Friend Sub AddBlock(bricks As IEnumerable(Of Brick), height As Single)
+        ''' when it does not fit. A keepWithNext block (a title, column captions) waits for the next
+        ''' block and moves with it.</summary>
+        Friend Sub AddBlock(bricks As IEnumerable(Of Brick), height As Single, Optional keepWithNext As Boolean = False)
+            pending.Add(Tuple.Create(bricks, height))
+            If keepWithNext Then Exit Sub
             Dim room As Single = PageSize.Height - Margins.Top - Margins.Bottom
-            If y > 0 AndAlso y + height > room Then
+            If y > 0 AndAlso y + pending.Sum(Function(p) p.Item2) > room Then
                 Pages.Add(New List(Of Brick))
                 y = 0
             End If
-            For Each b As Brick In bricks
-                Pages(Pages.Count - 1).Add(b.Moved(Margins.Left, Margins.Top + y))
+            For Each p In pending
+                For Each b As Brick In p.Item1
+                    Pages(Pages.Count - 1).Add(b.Moved(Margins.Left, Margins.Top + y))
+                Next
+                y += p.Item2
             Next
-            y += height
+            pending.Clear()
         End Sub
 
         Friend Shared Function Height(bricks As IEnumerable(Of Brick)) As Single
@@ -228,6 +236,7 @@ Namespace DevExpress.XtraPrinting
 
         ''' <summary>Ends the document: the page header and footer and the bricks drawn on every page.</summary>
         Friend Sub Finish(hf As PageHeaderFooter)
+            AddBlock(New List(Of Brick), 0)
             For i As Integer = 0 To Pages.Count - 1
                 Pages(i).AddRange(EachPage)
                 If hf Is Nothing Then Continue For
@@ -249,20 +258,20 @@ Namespace DevExpress.XtraPrinting
             Next
         End Sub
 
-        ''' <summary>Draws page index on g, whose unit is set here to 1/100 inch.</summary>
+        ''' <summary>Draws page index on g, whose unit is 1/100 inch (a printer's Display unit).</summary>
         Friend Sub DrawPage(g As Graphics, index As Integer)
-            g.PageUnit = GraphicsUnit.Inch
-            g.PageScale = 0.01F
             For Each b As Brick In Pages(index)
                 b.Draw(g, b.Rect)
             Next
         End Sub
 
+        ''' <summary>The page as a picture at 100 dpi times zoom.</summary>
         Friend Function PageImage(index As Integer, zoom As Single) As Bitmap
-            Dim bmp As New Bitmap(CInt(PageSize.Width * 0.96F * zoom), CInt(PageSize.Height * 0.96F * zoom))
-            bmp.SetResolution(96 * zoom, 96 * zoom)
+            Dim bmp As New Bitmap(CInt(PageSize.Width * zoom), CInt(PageSize.Height * zoom))
+            bmp.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.Clear(Color.White)
+                g.ScaleTransform(zoom, zoom)
                 If index < Pages.Count Then DrawPage(g, index)
             End Using
             Return bmp
@@ -318,7 +327,7 @@ Namespace DevExpress.XtraPrinting
             Dim g As New BrickGraphics()
             RaiseEvent CreateReportHeaderArea(Me, New CreateAreaEventArgs(g))
             RaiseEvent CreateDetailArea(Me, New CreateAreaEventArgs(g))
-            If g.Bricks.Count > 0 Then ps.AddBlock(g.Bricks, DevExpress.XtraPrinting.PrintingSystem.Height(g.Bricks) + 5)
+            If g.Bricks.Count > 0 Then ps.AddBlock(g.Bricks, DevExpress.XtraPrinting.PrintingSystem.Height(g.Bricks) + 5, True)
         End Sub
 
         Public Sub CreateDocument()
@@ -412,7 +421,7 @@ Namespace DevExpress.XtraPrinting
                            Next
                            Return bricks
                        End Function
-            ps.AddBlock(line(cols.Select(Function(col) col.HeaderText).ToList(), bold, Color.Gainsboro), rowH)
+            ps.AddBlock(line(cols.Select(Function(col) col.HeaderText).ToList(), bold, Color.Gainsboro), rowH, True)
             For Each row As DataGridViewRow In grid.Rows
                 If row.IsNewRow OrElse Not row.Visible Then Continue For
                 ps.AddBlock(line(cols.Select(Function(col) Convert.ToString(row.Cells(col.Index).FormattedValue)).ToList(), font, Color.Transparent), rowH)

@@ -290,7 +290,6 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Public Sub SaveLayout(stream As Stream)
-            Dim fc As New FontConverter()
             Using w As XmlWriter = XmlWriter.Create(stream, New XmlWriterSettings With {.Indent = True, .CloseOutput = False})
                 w.WriteStartElement("XtraReport")
                 w.WriteAttributeString("Type", Me.GetType().FullName & ", " & Me.GetType().Assembly.GetName().Name)
@@ -298,7 +297,7 @@ Namespace DevExpress.XtraReports.UI
                 w.WriteAttributeString("DisplayName", DisplayName)
                 w.WriteAttributeString("Landscape", Landscape.ToString())
                 w.WriteAttributeString("DataMember", DataMember)
-                w.WriteAttributeString("Font", fc.ConvertToInvariantString(Font))
+                w.WriteAttributeString("Font", FontText(Font))
                 For Each band As Band In Bands
                     w.WriteStartElement("Band")
                     w.WriteAttributeString("Type", band.GetType().Name)
@@ -312,7 +311,7 @@ Namespace DevExpress.XtraReports.UI
                         For Each p As String In {"LeftF", "TopF", "WidthF", "HeightF"}
                             w.WriteAttributeString(p, CSng(CallByName(c, p, CallType.Get)).ToString(Globalization.CultureInfo.InvariantCulture))
                         Next
-                        If c.Font IsNot Nothing Then w.WriteAttributeString("Font", fc.ConvertToInvariantString(c.Font))
+                        If c.Font IsNot Nothing Then w.WriteAttributeString("Font", FontText(c.Font))
                         w.WriteAttributeString("ForeColor", ColorTranslator.ToHtml(c.ForeColor))
                         w.WriteAttributeString("BackColor", If(c.BackColor.A = 0, "", ColorTranslator.ToHtml(c.BackColor)))
                         w.WriteAttributeString("TextAlignment", c.TextAlignment.ToString())
@@ -328,6 +327,12 @@ Namespace DevExpress.XtraReports.UI
                 w.WriteEndElement()
             End Using
         End Sub
+
+        ''' <summary>"Tahoma, 9pt, style=Bold": the font as the code named it (not its substitute).</summary>
+        Private Shared Function FontText(f As Font) As String
+            Return String.Format(Globalization.CultureInfo.InvariantCulture, "{0}, {1}pt{2}", If(f.OriginalFontName, f.Name), f.SizeInPoints,
+                                 If(f.Style = FontStyle.Regular, "", ", style=" & f.Style.ToString()))
+        End Function
 
         Public Sub LoadLayout(fileName As String)
             Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read)
