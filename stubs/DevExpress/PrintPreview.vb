@@ -19,6 +19,7 @@ Namespace DevExpress.XtraPrinting.Control
 
         Public Property IsMetric As Boolean
         Public Property TooltipFont As Font
+        Friend Event DocumentChanged As EventHandler
 
         Public Sub New()
             _view.Controls.Add(_pic)
@@ -44,6 +45,7 @@ Namespace DevExpress.XtraPrinting.Control
                 _ps = value
                 _page = 0
                 ShowPage()
+                RaiseEvent DocumentChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
@@ -101,7 +103,29 @@ Namespace DevExpress.XtraPrinting.Preview
     Public Class PrintRibbonController
         Inherits Component
         Implements ISupportInitialize
+        Friend ReadOnly Items As New List(Of PrintPreviewBarItem)
+        Private _control As DevExpress.XtraPrinting.Control.PrintControl
+
+        ''' <summary>The control whose commands the items run; they are enabled once it shows a document.</summary>
         Public Property PrintControl As DevExpress.XtraPrinting.Control.PrintControl
+            Get
+                Return _control
+            End Get
+            Set(value As DevExpress.XtraPrinting.Control.PrintControl)
+                _control = value
+                AddHandler value.DocumentChanged,
+                    Sub()
+                        For Each item As PrintPreviewBarItem In Items
+                            If Array.IndexOf(Runnable, item.Command) >= 0 Then item.Enabled = True
+                        Next
+                    End Sub
+            End Set
+        End Property
+
+        Private Shared ReadOnly Runnable() As PrintingSystemCommand = {PrintingSystemCommand.ShowFirstPage, PrintingSystemCommand.ShowPrevPage,
+            PrintingSystemCommand.ShowNextPage, PrintingSystemCommand.ShowLastPage, PrintingSystemCommand.ZoomIn, PrintingSystemCommand.ZoomOut,
+            PrintingSystemCommand.Print, PrintingSystemCommand.PrintDirect, PrintingSystemCommand.ClosePreview}
+
         Public Property RibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
         Public Property RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
         Public Sub New()
@@ -119,7 +143,16 @@ Namespace DevExpress.XtraPrinting.Preview
     Public Class PrintPreviewBarItem
         Inherits DevExpress.XtraBars.BarButtonItem
         Public Property Command As PrintingSystemCommand
+        Private _context As Object
         Public Property ContextSpecifier As Object
+            Get
+                Return _context
+            End Get
+            Set(value As Object)
+                _context = value
+                If TypeOf value Is PrintRibbonController Then CType(value, PrintRibbonController).Items.Add(Me)
+            End Set
+        End Property
         Public Sub New()
             AddHandler ItemClick, Sub()
                                       Dim c As PrintRibbonController = TryCast(ContextSpecifier, PrintRibbonController)

@@ -240,7 +240,7 @@ Namespace DevExpress.XtraReports.UI
         End Function
 
         ''' <summary>Renders the report into PrintingSystem: the report header once, the detail band once
-        ''' per data row (once when there is no data), the margin bands on every page.</summary>
+        ''' per data row (once when there is no data; never while it holds no control), the margin bands on every page.</summary>
         Public Sub CreateDocument()
             Dim top As TopMarginBand = Bands.OfKind(Of TopMarginBand)()
             Dim bottom As BottomMarginBand = Bands.OfKind(Of BottomMarginBand)()
@@ -257,8 +257,8 @@ Namespace DevExpress.XtraReports.UI
                     ps.EachPage.AddRange(BandBricks(band, first).Select(Function(b) b.Moved(ps.Margins.Left, 0)))
                 ElseIf TypeOf band Is BottomMarginBand Then
                     ps.EachPage.AddRange(BandBricks(band, first).Select(Function(b) b.Moved(ps.Margins.Left, ps.PageSize.Height - ps.Margins.Bottom)))
-                ElseIf TypeOf band Is DetailBand AndAlso dt IsNot Nothing Then
-                    For Each row As DataRow In rows
+                ElseIf TypeOf band Is DetailBand AndAlso (dt IsNot Nothing OrElse band.Controls.Count = 0) Then
+                    For Each row As DataRow In If(band.Controls.Count = 0, New List(Of DataRow), rows)
                         ps.AddBlock(BandBricks(band, row), band.HeightF)
                     Next
                 Else
