@@ -3,8 +3,6 @@
 ' printed controls into those pages, with the page header and footer; PrintDocument prints them.
 Imports System.ComponentModel
 Imports System.Drawing.Printing
-Imports Chart = System.Windows.Forms.DataVisualization.Charting.Chart
-Imports ChartImageFormat = System.Windows.Forms.DataVisualization.Charting.ChartImageFormat
 
 Namespace DevExpress.XtraPrinting
 
@@ -182,6 +180,7 @@ Namespace DevExpress.XtraPrinting
         Friend Margins As New Margins(100, 100, 100, 100)
         Friend EachPage As New List(Of Brick)      ' drawn on every page, page coordinates
         Private y As Single
+        Private ReadOnly pending As New List(Of Tuple(Of IEnumerable(Of Brick), Single))
 
         Public Sub New()
         End Sub
@@ -203,21 +202,28 @@ Namespace DevExpress.XtraPrinting
             Pages.Clear()
             EachPage.Clear()
             Pages.Add(New List(Of Brick))
+            pending.Clear()
             y = 0
         End Sub
 
         ''' <summary>Places a block of bricks (block coordinates) below the last one, on a new page
-        ''' when it does not fit.</summary>
-        Friend Sub AddBlock(bricks As IEnumerable(Of Brick), height As Single)
+        ''' when it does not fit. A keepWithNext block (a title, column captions) waits for the next
+        ''' block and moves with it.</summary>
+        Friend Sub AddBlock(bricks As IEnumerable(Of Brick), height As Single, Optional keepWithNext As Boolean = False)
+            pending.Add(Tuple.Create(bricks, height))
+            If keepWithNext Then Exit Sub
             Dim room As Single = PageSize.Height - Margins.Top - Margins.Bottom
-            If y > 0 AndAlso y + height > room Then
+            If y > 0 AndAlso y + pending.Sum(Function(p) p.Item2) > room Then
                 Pages.Add(New List(Of Brick))
                 y = 0
             End If
-            For Each b As Brick In bricks
-                Pages(Pages.Count - 1).Add(b.Moved(Margins.Left, Margins.Top + y))
+            For Each p In pending
+                For Each b As Brick In p.Item1
+                    Pages(Pages.Count - 1).Add(b.Moved(Margins.Left, Margins.Top + y))
+                Next
+                y += p.Item2
             Next
-            y += height
+            pending.Clear()
         End Sub
 
         Friend Shared Function Height(bricks As IEnumerable(Of Brick)) As Single
@@ -230,6 +236,7 @@ Namespace DevExpress.XtraPrinting
 
         ''' <summary>Ends the document: the page header and footer and the bricks drawn on every page.</summary>
         Friend Sub Finish(hf As PageHeaderFooter)
+            AddBlock(New List(Of Brick), 0)
             For i As Integer = 0 To Pages.Count - 1
                 Pages(i).AddRange(EachPage)
                 If hf Is Nothing Then Continue For
@@ -251,20 +258,20 @@ Namespace DevExpress.XtraPrinting
             Next
         End Sub
 
-        ''' <summary>Draws page index on g, whose unit is set here to 1/100 inch.</summary>
+        ''' <summary>Draws page index on g, whose unit is 1/100 inch (a printer's Display unit).</summary>
         Friend Sub DrawPage(g As Graphics, index As Integer)
-            g.PageUnit = GraphicsUnit.Inch
-            g.PageScale = 0.01F
             For Each b As Brick In Pages(index)
                 b.Draw(g, b.Rect)
             Next
         End Sub
 
+        ''' <summary>The page as a picture at 100 dpi times zoom.</summary>
         Friend Function PageImage(index As Integer, zoom As Single) As Bitmap
-            Dim bmp As New Bitmap(CInt(PageSize.Width * 0.96F * zoom), CInt(PageSize.Height * 0.96F * zoom))
-            bmp.SetResolution(96 * zoom, 96 * zoom)
+            Dim bmp As New Bitmap(CInt(PageSize.Width * zoom), CInt(PageSize.Height * zoom))
+            bmp.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.Clear(Color.White)
+                g.ScaleTransform(zoom, zoom)
                 If index < Pages.Count Then DrawPage(g, index)
             End Using
             Return bmp
@@ -320,7 +327,7 @@ Namespace DevExpress.XtraPrinting
             Dim g As New BrickGraphics()
             RaiseEvent CreateReportHeaderArea(Me, New CreateAreaEventArgs(g))
             RaiseEvent CreateDetailArea(Me, New CreateAreaEventArgs(g))
-            If g.Bricks.Count > 0 Then ps.AddBlock(g.Bricks, DevExpress.XtraPrinting.PrintingSystem.Height(g.Bricks) + 5)
+            If g.Bricks.Count > 0 Then ps.AddBlock(g.Bricks, DevExpress.XtraPrinting.PrintingSystem.Height(g.Bricks) + 5, True)
         End Sub
 
         Public Sub CreateDocument()
@@ -355,8 +362,7 @@ Namespace DevExpress.XtraPrinting
         End Sub
     End Class
 
-    ''' <summary>Prints a control: the rows of the grid it shows (column captions first), or the
-    ''' picture of its chart, or of itself.</summary>
+    ''' <summary>Prints a control: the rows of the grid it shows (column captions first), or else its picture.</summary>
     Public Class PrintableComponentLink
         Inherits LinkBase
         Public Property Component As Object
@@ -371,21 +377,12 @@ Namespace DevExpress.XtraPrinting
             Dim c As System.Windows.Forms.Control = TryCast(Component, System.Windows.Forms.Control)
             If c Is Nothing Then Exit Sub
             Dim grid As DataGridView = Find(Of DataGridView)(c)
-            Dim chart As Chart = Find(Of Chart)(c)
             If grid IsNot Nothing Then
                 AddGrid(ps, grid)
-            ElseIf chart IsNot Nothing OrElse c.Width > 0 Then
-                Dim img As Image
-                If chart IsNot Nothing Then
-                    Dim ms As New IO.MemoryStream()
-                    If chart.Width = 0 Then chart.Size = New Size(600, 400)
-                    chart.SaveImage(ms, ChartImageFormat.Png)
-                    img = Image.FromStream(ms)
-                Else
-                    img = New Bitmap(c.Width, Math.Max(1, c.Height))
-                    c.DrawToBitmap(CType(img, Bitmap), New Rectangle(Point.Empty, img.Size))
-                End If
-                ' Pixels at 96 dpi, shrunk to the page when wider or taller.
+            ElseIf c.Width > 0 AndAlso c.Height > 0 Then
+                ' A chart or other control prints as its picture: pixels at 96 dpi, shrunk to the page.
+                Dim img As New Bitmap(c.Width, c.Height)
+                c.DrawToBitmap(img, New Rectangle(Point.Empty, img.Size))
                 Dim w As Single = img.Width / 0.96F, h As Single = img.Height / 0.96F
                 Dim k As Single = Math.Min(1, Math.Min(ps.ContentWidth / w, (ps.PageSize.Height - ps.Margins.Top - ps.Margins.Bottom) / h))
                 ps.AddBlock({New ImageBrick With {.Image = img, .Rect = New RectangleF(0, 0, w * k, h * k)}}, h * k + 10)
@@ -424,7 +421,7 @@ Namespace DevExpress.XtraPrinting
                            Next
                            Return bricks
                        End Function
-            ps.AddBlock(line(cols.Select(Function(col) col.HeaderText).ToList(), bold, Color.Gainsboro), rowH)
+            ps.AddBlock(line(cols.Select(Function(col) col.HeaderText).ToList(), bold, Color.Gainsboro), rowH, True)
             For Each row As DataGridViewRow In grid.Rows
                 If row.IsNewRow OrElse Not row.Visible Then Continue For
                 ps.AddBlock(line(cols.Select(Function(col) Convert.ToString(row.Cells(col.Index).FormattedValue)).ToList(), font, Color.Transparent), rowH)

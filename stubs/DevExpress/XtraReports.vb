@@ -240,7 +240,7 @@ Namespace DevExpress.XtraReports.UI
         End Function
 
         ''' <summary>Renders the report into PrintingSystem: the report header once, the detail band once
-        ''' per data row (once when there is no data), the margin bands on every page.</summary>
+        ''' per data row (once when there is no data; never while it holds no control), the margin bands on every page.</summary>
         Public Sub CreateDocument()
             Dim top As TopMarginBand = Bands.OfKind(Of TopMarginBand)()
             Dim bottom As BottomMarginBand = Bands.OfKind(Of BottomMarginBand)()
@@ -257,8 +257,8 @@ Namespace DevExpress.XtraReports.UI
                     ps.EachPage.AddRange(BandBricks(band, first).Select(Function(b) b.Moved(ps.Margins.Left, 0)))
                 ElseIf TypeOf band Is BottomMarginBand Then
                     ps.EachPage.AddRange(BandBricks(band, first).Select(Function(b) b.Moved(ps.Margins.Left, ps.PageSize.Height - ps.Margins.Bottom)))
-                ElseIf TypeOf band Is DetailBand AndAlso dt IsNot Nothing Then
-                    For Each row As DataRow In rows
+                ElseIf TypeOf band Is DetailBand AndAlso (dt IsNot Nothing OrElse band.Controls.Count = 0) Then
+                    For Each row As DataRow In If(band.Controls.Count = 0, New List(Of DataRow), rows)
                         ps.AddBlock(BandBricks(band, row), band.HeightF)
                     Next
                 Else
@@ -290,7 +290,6 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Public Sub SaveLayout(stream As Stream)
-            Dim fc As New FontConverter()
             Using w As XmlWriter = XmlWriter.Create(stream, New XmlWriterSettings With {.Indent = True, .CloseOutput = False})
                 w.WriteStartElement("XtraReport")
                 w.WriteAttributeString("Type", Me.GetType().FullName & ", " & Me.GetType().Assembly.GetName().Name)
@@ -298,7 +297,7 @@ Namespace DevExpress.XtraReports.UI
                 w.WriteAttributeString("DisplayName", DisplayName)
                 w.WriteAttributeString("Landscape", Landscape.ToString())
                 w.WriteAttributeString("DataMember", DataMember)
-                w.WriteAttributeString("Font", fc.ConvertToInvariantString(Font))
+                w.WriteAttributeString("Font", FontText(Font))
                 For Each band As Band In Bands
                     w.WriteStartElement("Band")
                     w.WriteAttributeString("Type", band.GetType().Name)
@@ -312,7 +311,7 @@ Namespace DevExpress.XtraReports.UI
                         For Each p As String In {"LeftF", "TopF", "WidthF", "HeightF"}
                             w.WriteAttributeString(p, CSng(CallByName(c, p, CallType.Get)).ToString(Globalization.CultureInfo.InvariantCulture))
                         Next
-                        If c.Font IsNot Nothing Then w.WriteAttributeString("Font", fc.ConvertToInvariantString(c.Font))
+                        If c.Font IsNot Nothing Then w.WriteAttributeString("Font", FontText(c.Font))
                         w.WriteAttributeString("ForeColor", ColorTranslator.ToHtml(c.ForeColor))
                         w.WriteAttributeString("BackColor", If(c.BackColor.A = 0, "", ColorTranslator.ToHtml(c.BackColor)))
                         w.WriteAttributeString("TextAlignment", c.TextAlignment.ToString())
@@ -328,6 +327,12 @@ Namespace DevExpress.XtraReports.UI
                 w.WriteEndElement()
             End Using
         End Sub
+
+        ''' <summary>"Tahoma, 9pt, style=Bold": the font as the code named it (not its substitute).</summary>
+        Private Shared Function FontText(f As Font) As String
+            Return String.Format(Globalization.CultureInfo.InvariantCulture, "{0}, {1}pt{2}", If(f.OriginalFontName, f.Name), f.SizeInPoints,
+                                 If(f.Style = FontStyle.Regular, "", ", style=" & f.Style.ToString()))
+        End Function
 
         Public Sub LoadLayout(fileName As String)
             Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read)
