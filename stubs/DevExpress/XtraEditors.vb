@@ -80,6 +80,9 @@ Namespace DevExpress.XtraEditors
         Public Property SuperTip As SuperToolTip
         Public Property ButtonStyle As BorderStyles
         Public Property AllowFocus As Boolean = True
+        Public Sub New()
+            TextImageRelation = TextImageRelation.ImageBeforeText
+        End Sub
     End Class
 
     Public Class LabelControl
@@ -91,6 +94,10 @@ Namespace DevExpress.XtraEditors
         Public Property LineVisible As Boolean
         Public Property SuperTip As SuperToolTip
         Public Property AllowHtmlString As Boolean
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            Appearance.ApplyTo(Me)
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -169,7 +176,7 @@ Namespace DevExpress.XtraEditors
         Public Event CloseUp As CloseUpEventHandler
         Public Event ButtonPressed As ButtonPressedEventHandler
         Public Event ButtonClick As ButtonPressedEventHandler
-        Private ReadOnly dropButton As New Button With {.Text = "...", .Dock = DockStyle.Right, .Width = 18, .TabStop = False, .Cursor = Cursors.Default}
+        Private ReadOnly dropButton As New Button With {.Image = TextImage("..."), .Dock = DockStyle.Right, .Width = 20, .TabStop = False, .Cursor = Cursors.Default, .FlatStyle = FlatStyle.Flat}
         Public Sub New()
             Controls.Add(dropButton)
             AddHandler dropButton.Click, Sub(s, e) Properties.RaiseButtonClick(New ButtonPressedEventArgs(Properties.Buttons(0)))
@@ -337,10 +344,11 @@ Namespace DevExpress.XtraEditors
             extraButtons.Clear()
             Dim right = Width - SystemInformation.VerticalScrollBarWidth - 2
             For Each eb In _properties.Buttons.Where(Function(x) x.Visible AndAlso Not x.IsDropDown).Reverse()
-                Dim btn As New Button With {.Text = eb.DisplayText(), .Image = eb.Image, .Width = 20, .Height = Math.Max(Height - 4, 14),
-                    .Top = 2, .Left = right - 20, .Anchor = AnchorStyles.Top Or AnchorStyles.Right, .TabStop = False,
-                    .Font = New Font(Font.FontFamily, 7), .Enabled = eb.Enabled, .Cursor = Cursors.Default}
-                right -= 20
+                Dim btn As New Button With {.Image = If(eb.Image, TextImage(eb.DisplayText())), .Width = 22, .Height = Math.Max(Height - 4, 14),
+                    .Top = 2, .Left = right - 22, .Anchor = AnchorStyles.Top Or AnchorStyles.Right, .TabStop = False,
+                    .FlatStyle = FlatStyle.Flat, .Padding = Padding.Empty, .Enabled = eb.Enabled, .Cursor = Cursors.Default}
+                btn.FlatAppearance.BorderSize = 0
+                right -= 22
                 Dim target = eb
                 AddHandler btn.Click, Sub(s, e) _properties.RaiseButtonClick(New ButtonPressedEventArgs(target))
                 extraButtons.Add(btn)
@@ -349,6 +357,18 @@ Namespace DevExpress.XtraEditors
             Next
         End Sub
     End Class
+
+    Public Module EditorImages
+        ''' <summary>A small image of a short text (a button's label).</summary>
+        Public Function TextImage(text As String) As Image
+            Dim b As New Bitmap(18, 13)
+            Using g = Graphics.FromImage(b), f As New Font(FontFamily.GenericSansSerif, 7, FontStyle.Bold)
+                g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
+                g.DrawString(text, f, Brushes.Black, New RectangleF(0, 0, 18, 13), New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center})
+            End Using
+            Return b
+        End Function
+    End Module
 
     Public Delegate Sub ClosedEventHandler(sender As Object, e As ClosedEventArgs)
 
@@ -382,9 +402,12 @@ Namespace DevExpress.XtraEditors
                 OldEditValue = EditValue
                 If v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso Not Date.TryParse(CStr(v), d)) Then
                     _isNull = True
+                    Format = DateTimePickerFormat.Custom
+                    CustomFormat = " "
                     RaiseEvent EditValueChanged(Me, EventArgs.Empty)
                 Else
                     _isNull = False
+                    Format = DateTimePickerFormat.Short
                     Value = If(TypeOf v Is Date, CDate(v), d)
                 End If
             End Set
@@ -399,6 +422,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             _isNull = False
+            Format = DateTimePickerFormat.Short
             MyBase.OnValueChanged(e)
             RaiseEvent EditValueChanged(Me, e)
             _properties.RaiseEditValueChanged(Me)
@@ -479,7 +503,7 @@ Namespace DevExpress.XtraEditors
         Public Property MenuManager As Object
         Public Sub New()
             _properties.Bind(Me)
-            SizeMode = PictureBoxSizeMode.Zoom
+            SizeMode = PictureBoxSizeMode.CenterImage
         End Sub
         Public ReadOnly Property Properties As RepositoryItemPictureEdit
             Get
@@ -650,7 +674,10 @@ Namespace DevExpress.XtraEditors
                 Return SplitterDistance
             End Get
             Set(value As Integer)
-                If value > 0 Then SplitterDistance = value
+                Try
+                    If value > 0 Then SplitterDistance = value
+                Catch ex As Exception
+                End Try
             End Set
         End Property
         Private Sub BeginInitX() Implements ISupportInitialize.BeginInit

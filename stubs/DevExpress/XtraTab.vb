@@ -173,13 +173,16 @@ Namespace DevExpress.XtraTab
         Friend Sub ShowPages()
             Dim wanted = _pages.Where(Function(p) p.PageVisible).ToList()
             Dim shown = MyBase.TabPages.Cast(Of TabPage).ToList()
-            If wanted.SequenceEqual(shown) Then Return
+            If shown.SequenceEqual(wanted.Cast(Of TabPage)()) Then Return
             Dim selected = SelectedTabPage
             showing = True
             Try
                 SuspendLayout()
-                MyBase.TabPages.Clear()
-                For Each p In wanted
+                If Not shown.SequenceEqual(wanted.Take(shown.Count).Cast(Of TabPage)()) Then
+                    MyBase.TabPages.Clear()
+                    shown.Clear()
+                End If
+                For Each p In wanted.Skip(shown.Count)
                     MyBase.TabPages.Add(p)
                 Next
                 If selected IsNot Nothing AndAlso wanted.Contains(selected) Then SelectedTab = selected
