@@ -5,6 +5,8 @@
 Imports System.ComponentModel
 Imports DevExpress.Data
 Imports DevExpress.Utils
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Menu
 Imports DevExpress.XtraGrid.Localization
@@ -594,6 +596,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private _syncing As Boolean
         Private _syncPending As Boolean
+        Private _hoverRow As Integer = -1
         Private ReadOnly _exprCache As New Dictionary(Of StyleFormatCondition, HashSet(Of DataRow))
 
         Public ReadOnly Property Appearance As New GridViewAppearances
@@ -973,11 +976,92 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return column.SummaryItem.GetDisplayText(CalcSummary(column.SummaryItem.SummaryType, If(column.SummaryItem.FieldName <> "", column.SummaryItem.FieldName, column.FieldName)))
         End Function
 
+        ''' <summary>The editor buttons shown in a cell of a button-edit column (left ones from the left edge).</summary>
+        Private Shared Function CellButtons(col As GridColumn, cell As Rectangle) As List(Of Tuple(Of EditorButton, Rectangle))
+            Dim res As New List(Of Tuple(Of EditorButton, Rectangle))
+            Dim ri = TryCast(col.ColumnEdit, RepositoryItemButtonEdit)
+            If ri Is Nothing OrElse TypeOf ri Is RepositoryItemHyperLinkEdit OrElse col.ShowButtonMode = Base.ShowButtonModeEnum.ShowOnlyInEditor Then Return res
+            Dim l = cell.Left + 1, r = cell.Right - 1
+            For i = 0 To ri.Buttons.Count - 1
+                Dim b = ri.Buttons(i)
+                b.Index = i
+                If Not b.Visible Then Continue For
+                Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
+                If b.IsLeft Then
+                    res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
+                Else
+                    r -= w : res.Add(Tuple.Create(b, New Rectangle(r, cell.Top + 1, w, cell.Height - 3)))
+                End If
+            Next
+            Return res
+        End Function
+
+        Private Shared Function ButtonText(b As EditorButton) As String
+            If b.Caption <> "" Then Return b.Caption
+            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
+            Select Case b.Kind
+                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down : Return "v"
+                Case ButtonPredefines.Delete, ButtonPredefines.Close : Return "X"
+                Case ButtonPredefines.OK : Return "OK"
+                Case ButtonPredefines.Right : Return ">"
+            End Select
+            Return "..."
+        End Function
+
+        Friend Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not IsValidRowHandle(e.RowIndex) Then Return
+            Dim col = CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn)
+            If col Is Nothing Then Return
+            Dim bs = CellButtons(col, e.CellBounds)
+            If bs.Count = 0 Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+            For Each t In bs
+                ControlPaint.DrawButton(e.Graphics, t.Item2, ButtonState.Normal)
+                TextRenderer.DrawText(e.Graphics, ButtonText(t.Item1), Control.DefaultFont, t.Item2, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            Next
+            e.Handled = True
+        End Sub
+
+        ''' <summary>A click on a cell's editor button: a combo's drop-down offers its items; other buttons raise ButtonClick
+        ''' (sender: the grid's in-cell editor, whose Parent is the grid and EditValue the cell's value).</summary>
+        Private Function ClickCellButton(rowHandle As Integer, col As GridColumn, cell As Rectangle, pt As Point) As Boolean
+            Dim hit = CellButtons(col, cell).FirstOrDefault(Function(t) t.Item2.Contains(pt))
+            If hit Is Nothing Then Return False
+            FocusedRowHandle = rowHandle
+            Dim ed = GridControl.Editor
+            ed.EditValue = GetRowCellValue(rowHandle, col) : ed.OldEditValue = ed.EditValue
+            Dim ri = CType(col.ColumnEdit, RepositoryItemButtonEdit)
+            ri.OwnerEdit = ed
+            Dim combo = TryCast(ri, RepositoryItemComboBox)
+            If combo Is Nothing OrElse Not hit.Item1.IsDropDown Then
+                ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))
+                Return True
+            End If
+            Dim ce As New CancelEventArgs
+            combo.RaiseQueryPopUp(ed, ce)
+            If ce.Cancel Then Return True
+            Dim m As New ContextMenuStrip
+            For Each it In combo.Items
+                Dim v = it
+                m.Items.Add(Convert.ToString(it), Nothing, Sub(s, e)
+                                                             ed.EditValue = v
+                                                             SetRowCellValue(rowHandle, col, v)
+                                                             combo.RaiseSelectedIndexChanged(ed)
+                                                             combo.RaiseSelectedValueChanged(ed)
+                                                             combo.RaiseEditValueChanged(ed)
+                                                             combo.RaiseCloseUp(ed, New CloseUpEventArgs(v, True))
+                                                         End Sub)
+            Next
+            m.Show(Dgv(), New Point(cell.Left, cell.Bottom))
+            Return True
+        End Function
+
         Friend Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not IsValidRowHandle(e.RowIndex) Then Return
             Dim g = Dgv()
             Dim col = CType(g.Columns(e.ColumnIndex).Tag, GridColumn)
             Dim r = g.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
+            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso ClickCellButton(e.RowIndex, col, r, New Point(r.X + e.X, r.Y + e.Y)) Then Return
             Dim me2 As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X, r.Y + e.Y, e.Delta)
             RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(me2, e.RowIndex, col, GetRowCellValue(e.RowIndex, col)))
         End Sub
@@ -1011,6 +1095,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Sub OnGridMouseMove(e As MouseEventArgs)
             RaiseEvent MouseMove(Me, e)
+            Dim h = CalcHitInfo(e.Location).RowHandle
+            If h <> _hoverRow Then
+                RefreshRow(_hoverRow) : RefreshRow(h)
+                _hoverRow = h
+            End If
         End Sub
 
         Friend Sub OnGridClick(e As EventArgs, dbl As Boolean)

@@ -174,6 +174,21 @@ Namespace DevExpress.XtraGrid
         End Function
     End Class
 
+    ''' <summary>The grid's in-cell editor as event sender: Parent = the grid, EditValue = the cell's value.</summary>
+    Public Class GridCellEditor
+        Inherits Control
+        Public Property EditValue As Object
+        Public Property OldEditValue As Object
+        Public Overrides Property Text As String
+            Get
+                Return Convert.ToString(EditValue)
+            End Get
+            Set(value As String)
+                EditValue = value
+            End Set
+        End Property
+    End Class
+
     ''' <summary>The grid control: hosts its views' display (a DataGridView) and holds the data source.</summary>
     Public Class GridControl
         Inherits UserControl
@@ -188,6 +203,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly GroupStrip As New Label
         Friend ReadOnly FilterStrip As New Label
         Friend ReadOnly FooterStrip As New Panel
+        Friend ReadOnly Editor As New GridCellEditor With {.Visible = False}
 
         Public ReadOnly Property ViewCollection As New ViewCollection
         Public ReadOnly Property RepositoryItems As New GridRepositoryItemCollection
@@ -223,6 +239,7 @@ Namespace DevExpress.XtraGrid
             Controls.Add(GroupStrip)
             Controls.Add(FilterStrip)
             Controls.Add(FooterStrip)
+            Controls.Add(Editor)
             Size = New Size(400, 200)
             AddHandler Grid.CellFormatting, Sub(s, e) If View() IsNot Nothing Then View.OnCellFormatting(e)
             AddHandler Grid.CurrentCellChanged, Sub(s, e) If View() IsNot Nothing Then View.OnCurrentCellChanged()
@@ -238,6 +255,7 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.ColumnWidthChanged, Sub(s, e) If View() IsNot Nothing Then View.OnColumnResized(e)
             AddHandler Grid.ColumnDisplayIndexChanged, Sub(s, e) If View() IsNot Nothing Then View.OnColumnMoved()
             AddHandler Grid.EditingControlShowing, Sub(s, e) If View() IsNot Nothing Then View.OnEditingControlShowing(e)
+            AddHandler Grid.CellPainting, Sub(s, e) If View() IsNot Nothing Then View.OnCellPainting(e)
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
             AddHandler Grid.Scroll, Sub(s, e) FooterStrip.Invalidate()
             AddHandler FooterStrip.Paint, Sub(s, e) If View() IsNot Nothing Then View.PaintFooter(e.Graphics)
