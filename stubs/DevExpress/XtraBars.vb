@@ -339,6 +339,9 @@ Namespace DevExpress.XtraBars
             RaiseEvent LinkAdded(Me, New BarItemLinkEventArgs(l))
             Return l
         End Function
+        Public Overloads Function Add(item As BarItem, beginGroup As Boolean, keyTip As String, dropDownKeyTip As String, ensureVisible As Boolean) As BarItemLink
+            Return Add(item, beginGroup)
+        End Function
         Public Sub AddRange(items As IEnumerable(Of BarItem))
             For Each i In items
                 Add(i)

@@ -428,8 +428,15 @@ Namespace DevExpress.XtraEditors
             _properties.RaiseEditValueChanged(Me)
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
+            OldEditValue = EditValue
             RaiseEvent QueryPopUp(Me, New CancelEventArgs)
             MyBase.OnDropDown(e)
+        End Sub
+        ' The calendar closed: Closed follows, with OldEditValue the value it opened on.
+        Public Event Closed As EventHandler
+        Protected Overrides Sub OnCloseUp(e As EventArgs)
+            MyBase.OnCloseUp(e)
+            RaiseEvent Closed(Me, e)
         End Sub
     End Class
 
