@@ -2,31 +2,6 @@ Imports System.Windows.Forms
 
 ' The program's local-database jobs (AccessData, DashboardData, Update, Misc) on the Jet stand-in.
 Public Class JetJobTests
-    Private Shared ReadOnly strDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
-    Private Shared ReadOnly strDashboard As String = strDir & "/Dashboard.ddb"
-
-    ' Runs action and answers each message box it shows with result.
-    Private Shared Sub Answering(result As DialogResult, action As Action)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                       f.DialogResult = result
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-    End Sub
-
-    ' A new Dashboard.ddb as Login makes it for a first user.
-    Private Shared Sub NewDashboard(blnSamplePanels As Boolean)
-        File.Delete(strDashboard)
-        DashboardData._gstrUserName = "demo"
-        Assert.True(AccessData.DashboardDatabaseCreate(strDir & "\Dashboard.ddb"))
-        Assert.False(AccessData.DashboardDatabaseCreate(strDir & "\Dashboard.ddb"))
-        Answering(If(blnSamplePanels, DialogResult.Yes, DialogResult.No), AddressOf AccessData.DashboardDatabaseCreateTables)
-    End Sub
-
     Private Shared Function Values(dt As DataTable, strColumn As String) As String()
         Return dt.Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted).Select(Function(r) CStr(r(strColumn))).OrderBy(Function(s) s).ToArray()
     End Function

@@ -1,0 +1,29 @@
+Imports System.Windows.Forms
+
+' What the tests share: answering the program's message boxes and dialogs, and a new Dashboard.ddb.
+Public Module TestSupport
+    Public ReadOnly strDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+    Public ReadOnly strDashboard As String = strDir & "/Dashboard.ddb"
+
+    ' Runs action and answers each modal window it shows with result.
+    Public Sub Answering(result As DialogResult, action As Action)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       f.DialogResult = result
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+    End Sub
+
+    ' A new Dashboard.ddb as Login makes it for the first user, demo.
+    Public Sub NewDashboard(blnSamplePanels As Boolean)
+        File.Delete(strDashboard)
+        DashboardData._gstrUserName = "demo"
+        Assert.True(AccessData.DashboardDatabaseCreate(strDir & "\Dashboard.ddb"))
+        Assert.False(AccessData.DashboardDatabaseCreate(strDir & "\Dashboard.ddb"))
+        Answering(If(blnSamplePanels, DialogResult.Yes, DialogResult.No), AddressOf AccessData.DashboardDatabaseCreateTables)
+    End Sub
+End Module
