@@ -254,7 +254,7 @@ Partial Public Class PanelSetting
                     ' Assigning the Boolean comparison to a String stores "True" when the style is
                     ' Grid and "False" for anything else, so strType is matched against those two
                     ' words.
-                    iHasRecord = cboStyle.Text = "Grid"
+                    iHasRecord = cboStyle.Text
                     ' The name is quote-doubled so an apostrophe cannot end the RowFilter string
                     ' early; "Region's Sales" becomes "Region''s Sales". CurrentRows leaves out
                     ' rows marked deleted, and intSort fixes the display order.

@@ -798,7 +798,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             If g Is Nothing OrElse Not GridControl.IsHandleCreated Then Return
             _syncPending = True
-            GridControl.BeginInvoke(New MethodInvoker(AddressOf SyncDisplay))
+            GridControl.BeginInvoke(New MethodInvoker(Sub() If _syncPending Then SyncDisplay()))
         End Sub
 
         ''' <summary>Shows the data and the visible columns with the view's options in the DataGridView.</summary>

@@ -276,6 +276,8 @@ Namespace DevExpress.XtraGrid
                 For Each v In ViewCollection
                     v.RefreshData()
                 Next
+                ' Rebound at once: a handler of Enter may set it while the grid is taking a click.
+                If View() IsNot Nothing AndAlso IsHandleCreated Then View.SyncDisplay()
             End Set
         End Property
 
