@@ -96,7 +96,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _baseFilter As String = ""
         Private _baseSort As String = ""
         Private _filter As String = ""
-        Private _newRow As DataRowView
+        Protected _newRow As DataRowView
+        Private _initNew As Boolean
         Private _count As Integer
         Protected _focused As Integer = XtraGrid.GridControl.InvalidRowHandle
 
@@ -205,7 +206,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property DataRowCount As Integer
             Get
-                Return If(Data() Is Nothing, 0, _dv.Count)
+                Return If(Data() Is Nothing, 0, _dv.Count - If(_initNew, 1, 0))
             End Get
         End Property
 
@@ -216,7 +217,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
-            Return rowHandle >= 0 AndAlso rowHandle < DataRowCount
+            Return rowHandle >= 0 AndAlso Data() IsNot Nothing AndAlso rowHandle < _dv.Count
         End Function
 
         Public Function GetRow(rowHandle As Integer) As Object
@@ -286,7 +287,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Property FocusedRowHandle As Integer
             Get
-                Dim n = DataRowCount
+                Dim n = If(Data() Is Nothing, 0, _dv.Count)
                 If n = 0 Then Return XtraGrid.GridControl.InvalidRowHandle
                 If _focused >= n Then _focused = n - 1
                 If _focused < 0 Then _focused = 0
@@ -320,7 +321,13 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Protected Sub OnNewRow(rowHandle As Integer)
             _focused = rowHandle
-            RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
+            ' As in the new-item row, the row being initialised is not yet among the DataRowCount rows.
+            _initNew = True
+            Try
+                RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
+            Finally
+                _initNew = False
+            End Try
         End Sub
 
         Private Sub CommitNewRow()
@@ -787,9 +794,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _exprCache.Clear()
             Dim g = Dgv()
             If g IsNot Nothing Then
+                If g.IsHandleCreated AndAlso g.Rows.Count <> Data().Count Then g.BeginInvoke(New MethodInvoker(AddressOf ResyncRows))
                 g.Invalidate()
                 GridControl.FooterStrip.Invalidate()
             End If
+        End Sub
+
+        ''' <summary>Mono's DataGridView keeps stray rows after a new row is committed to a sorted DataView: rebinds its rows.</summary>
+        Private Sub ResyncRows()
+            Dim g = Dgv()
+            If g Is Nothing OrElse g.IsCurrentCellInEditMode OrElse g.Rows.Count = Data().Count Then Return
+            CType(g.BindingContext(g.DataSource), CurrencyManager).Refresh()
+            OnFocusedRowMoved()
         End Sub
 
         ''' <summary>Schedules one rebuild of the DataGridView's columns and settings.</summary>
@@ -834,7 +850,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.AllowUserToOrderColumns = OptionsCustomization.AllowColumnMoving
                 g.AllowUserToResizeColumns = OptionsCustomization.AllowColumnResizing
                 g.AllowUserToResizeRows = OptionsCustomization.AllowRowSizing
-                g.AllowUserToAddRows = OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.Editable
+                ' The new-item row is a strip above or below the rows (Mono's own add-row loops on a bound DataView).
+                GridControl.NewRowStrip.Visible = OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.Editable
+                GridControl.NewRowStrip.Dock = If(OptionsView.NewItemRowPosition = NewItemRowPosition.Top, DockStyle.Top, DockStyle.Bottom)
                 g.ReadOnly = Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly
                 g.MultiSelect = OptionsSelection.MultiSelect
                 If RowHeight > 0 Then g.RowTemplate.Height = Math.Max(RowHeight, g.Font.Height + 4)
@@ -1014,7 +1032,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If col Is Nothing Then Return
             Dim bs = CellButtons(col, e.CellBounds)
             If bs.Count = 0 Then Return
-            e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            ' The cell's text between the left and the right buttons.
+            Dim l = bs.Where(Function(t) t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), r = bs.Where(Function(t) Not t.Item1.IsLeft).Sum(Function(t) t.Item2.Width)
+            Dim sel = (e.State And DataGridViewElementStates.Selected) <> 0
+            TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), If(e.CellStyle.Font, Control.DefaultFont), New Rectangle(e.CellBounds.X + l + 2, e.CellBounds.Y, e.CellBounds.Width - l - r - 4, e.CellBounds.Height),
+                                  If(sel, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
             For Each t In bs
                 ControlPaint.DrawButton(e.Graphics, t.Item2, ButtonState.Normal)
                 TextRenderer.DrawText(e.Graphics, ButtonText(t.Item1), Control.DefaultFont, t.Item2, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
@@ -1027,6 +1050,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Function ClickCellButton(rowHandle As Integer, col As GridColumn, cell As Rectangle, pt As Point) As Boolean
             Dim hit = CellButtons(col, cell).FirstOrDefault(Function(t) t.Item2.Contains(pt))
             If hit Is Nothing Then Return False
+            If _newRow IsNot Nothing Then UpdateCurrentRow() ' a new row is added before its buttons act on it
             FocusedRowHandle = rowHandle
             Dim ed = GridControl.Editor
             ed.EditValue = GetRowCellValue(rowHandle, col) : ed.OldEditValue = ed.EditValue
@@ -1116,6 +1140,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _syncing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim col = CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn)
             OnCellValueChanged(New Base.CellValueChangedEventArgs(e.RowIndex, col, Dgv()(e.ColumnIndex, e.RowIndex).Value))
+        End Sub
+
+        ''' <summary>A click on the new-item strip: a new row (InitNewRow raised), its first editable cell in edit mode.</summary>
+        Friend Sub AddNewRowAndEdit()
+            UpdateCurrentRow()
+            AddNewRow()
+            Dim g = Dgv()
+            If g Is Nothing OrElse FocusedRowHandle < 0 OrElse FocusedRowHandle >= g.Rows.Count Then Return
+            Dim dc = g.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not c.ReadOnly).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault()
+            g.Focus()
+            If dc Is Nothing Then Return
+            g.CurrentCell = g(dc.Index, FocusedRowHandle)
+            g.BeginEdit(True)
         End Sub
 
         Friend Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
