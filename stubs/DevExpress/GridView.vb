@@ -125,7 +125,9 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub Bind(src As Object)
             _src = src
-            _newRow = Nothing
+            ' A new row still being entered is kept, and the focused row stays focused, when the grid is rebound.
+            CommitNewRow()
+            Dim keep As DataRow = If(_dv IsNot Nothing AndAlso _focused >= 0 AndAlso _focused < _dv.Count, _dv(_focused).Row, Nothing)
             If _dv IsNot Nothing Then RemoveHandler _dv.ListChanged, AddressOf OnListChanged
             _dv = Nothing : _baseFilter = "" : _baseSort = ""
             Dim inner = src
@@ -145,6 +147,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler _dv.ListChanged, AddressOf OnListChanged
             ApplyFilterSort()
             _focused = If(_dv.Count > 0, 0, XtraGrid.GridControl.InvalidRowHandle)
+            For i = 0 To _dv.Count - 1
+                If _dv(i).Row Is keep Then _focused = i
+            Next
         End Sub
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
@@ -1144,9 +1149,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>A click on the new-item strip: a new row (InitNewRow raised), its first editable cell in edit mode.</summary>
         Friend Sub AddNewRowAndEdit()
+            ' The grid is entered first: a handler of Enter may rebind it, or refuse and move the focus away.
+            Dim g = Dgv()
+            If g Is Nothing Then Return
+            g.Focus()
+            If Not g.Focused Then Return
             UpdateCurrentRow()
             AddNewRow()
-            Dim g = Dgv()
             If g Is Nothing OrElse FocusedRowHandle < 0 OrElse FocusedRowHandle >= g.Rows.Count Then Return
             Dim dc = g.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not c.ReadOnly).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault()
             g.Focus()

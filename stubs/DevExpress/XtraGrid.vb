@@ -341,6 +341,21 @@ Namespace DevExpress.XtraGrid
             MyBase.OnHandleCreated(e)
             If View() IsNot Nothing Then View.SyncDisplay()
         End Sub
+
+        ' Mono raises Enter again when the cell editor is removed while the grid keeps the focus; it is
+        ' raised only when the focus comes from outside (PanelSetting rebinds its grids on Enter).
+        Private _entered As Boolean
+
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            If _entered Then Return
+            _entered = True
+            MyBase.OnEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            _entered = False
+            MyBase.OnLeave(e)
+        End Sub
     End Class
 
 End Namespace
