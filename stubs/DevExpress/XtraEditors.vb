@@ -319,12 +319,15 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
             Dim q As New CancelEventArgs
+            Dim wasEmpty = Items.Count = 0
             RaiseEvent QueryPopUp(Me, q)
             _properties.RaiseQueryPopUp(Me, q)
             If q.Cancel Then
                 BeginInvoke(New MethodInvoker(Sub() DroppedDown = False))
                 Return
             End If
+            ' Mono opens no list for an empty combo: one filled by QueryPopUp is opened again.
+            If wasEmpty AndAlso Items.Count > 0 Then BeginInvoke(New MethodInvoker(Sub() DroppedDown = True))
             MyBase.OnDropDown(e)
             _properties.RaisePopup(Me)
         End Sub

@@ -263,6 +263,8 @@ Namespace DevExpress.XtraGrid
             AddHandler FooterStrip.Paint, Sub(s, e) If View() IsNot Nothing Then View.PaintFooter(e.Graphics)
             AddHandler GroupStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ShowGroupChooser()
             AddHandler NewRowStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.AddNewRowAndEdit()
+            ' A click on the blank area below the rows, where the new-item row would be, does the same (the strip may be clipped).
+            AddHandler Grid.MouseClick, Sub(s, e) If View() IsNot Nothing AndAlso NewRowStrip.Visible AndAlso Grid.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.None AndAlso e.Y > Grid.ColumnHeadersHeight Then View.AddNewRowAndEdit()
             AddHandler Leave, Sub(s, e) If View() IsNot Nothing Then View.UpdateCurrentRow()
             AddHandler FilterStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ActiveFilterString = ""
         End Sub
