@@ -1061,6 +1061,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ed.EditValue = GetRowCellValue(rowHandle, col) : ed.OldEditValue = ed.EditValue
             Dim ri = CType(col.ColumnEdit, RepositoryItemButtonEdit)
             ri.OwnerEdit = ed
+            If TypeOf ri Is RepositoryItemColorEdit AndAlso hit.Item1.IsDropDown Then
+                ' A colour editor's drop-down picks the colour in a ColorDialog; the cell keeps it as an ARGB integer.
+                Using dlg As New ColorDialog With {.FullOpen = True}
+                    Try
+                        dlg.Color = Color.FromArgb(CInt(ed.EditValue))
+                    Catch ex As Exception
+                    End Try
+                    If dlg.ShowDialog() = DialogResult.OK Then SetRowCellValue(rowHandle, col, dlg.Color.ToArgb())
+                End Using
+                Return True
+            End If
             Dim combo = TryCast(ri, RepositoryItemComboBox)
             If combo Is Nothing OrElse Not hit.Item1.IsDropDown Then
                 ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))
