@@ -267,6 +267,17 @@ Public Class OleDbCommandBuilder
         Return "@p" & parameterOrdinal
     End Function
 
+    ' A COUNTER column (a lone INTEGER key in SQLite) numbers new rows itself: it is left out of INSERT, as Jet's builder does.
+    Protected Overrides Function GetSchemaTable(sourceCommand As DbCommand) As DataTable
+        Dim t As DataTable = MyBase.GetSchemaTable(sourceCommand)
+        Dim keys As DataRow() = t.Select("IsKey = True")
+        If keys.Length = 1 AndAlso t.Columns.Contains("DataTypeName") AndAlso String.Equals(Convert.ToString(keys(0)("DataTypeName")), "INTEGER", StringComparison.OrdinalIgnoreCase) Then
+            t.Columns("IsAutoIncrement").ReadOnly = False
+            keys(0)("IsAutoIncrement") = True
+        End If
+        Return t
+    End Function
+
     Protected Overrides Sub SetRowUpdatingHandler(adapter As DbDataAdapter)
         Dim a As OleDbDataAdapter = CType(adapter, OleDbDataAdapter)
         a.Builder = If(a.Builder Is Me, Nothing, Me)
