@@ -60,7 +60,7 @@ Public Class SoapService
                 exceptions.Rows.Add("The licence for user '" & arg("UserName") & "' could not be validated: this licence service refuses every request.")
                 Return Result("validateDashboardLicense", DataSetXml(ds))
             Case "ForgotPassword"
-                Return Result("ForgotPassword", Strings("Error: no password can be emailed for user '" & arg("UserName") & "' by this service."))
+                Return Result("ForgotPassword", Strings("There was an error: no password can be emailed for user '" & arg("UserName") & "' by this service."))
             Case "UploadDBP"
                 Dim fileName As String = Path.GetFileName(arg("FileName"))
                 If fileName = "" Then Return Result("UploadDBP", Strings("Error", "No file name was sent."))

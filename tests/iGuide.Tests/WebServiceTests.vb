@@ -1,4 +1,5 @@
 Imports iGuideServices
+Imports System.Windows.Forms
 
 Public Class WebServiceTests
     Implements IDisposable
@@ -27,7 +28,32 @@ Public Class WebServiceTests
 
     <Fact>
     Public Sub ForgotPassword_AnswersWithAnErrorString()
-        Assert.Contains("Error", WebService.DashBoardWS.EmailPassword("demo")(0))
+        ' Login's link shows the answer as an error only when it contains "error".
+        Assert.Contains("error", WebService.DashBoardWS.EmailPassword("demo")(0))
+    End Sub
+
+    <Fact>
+    Public Sub PanelSettingUpload_TheStandInHoldsThePanelFile()
+        NewDashboard(True)
+        DashboardData._gstrPanel = "SAMPLE Top Customers"
+        Dim frm As New PanelSetting
+        frm.Show()
+        Answering(DialogResult.Yes, Sub() frm.btnUpload.PerformClick())
+        frm.Close()
+        Dim ds As New DataSet
+        ds.ReadXml(Path.Combine(_Folder, "SAMPLE Top Customers"))
+        Assert.Equal("SAMPLE Top Customers", ds.Tables("tblSMDashboardPanel").Rows(0)("strPanelName"))
+    End Sub
+
+    <Fact>
+    Public Sub PanelListDownload_IsRefusedAndAddsNoPanel()
+        NewDashboard(True)
+        Dim intPanels As Integer = CInt(AccessData.GetDefaultValue("SELECT Count(*) FROM tblSMDashboardPanel"))
+        Dim frm As New PanelList
+        frm.Show()
+        Answering(DialogResult.Yes, Sub() frm.btnDownloadPanels.PerformClick())
+        frm.Close()
+        Assert.Equal(intPanels, CInt(AccessData.GetDefaultValue("SELECT Count(*) FROM tblSMDashboardPanel")))
     End Sub
 
     <Fact>
