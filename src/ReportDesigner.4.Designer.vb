@@ -360,7 +360,7 @@ Partial Class ReportDesigner
         Me.btnImportReport.Id = 131
         Me.btnImportReport.Name = "btnImportReport"
         Me.btnImportReport.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
-        Me.btnImportReport.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+        Me.btnImportReport.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
         '
         'btnExportReport
         '
@@ -369,7 +369,7 @@ Partial Class ReportDesigner
         Me.btnExportReport.Id = 132
         Me.btnExportReport.Name = "btnExportReport"
         Me.btnExportReport.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
-        Me.btnExportReport.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+        Me.btnExportReport.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
         '
         'XrDesignRibbonPage1
         '

@@ -520,7 +520,7 @@ Public Class ReportManager
             Dim strDataSource As String = ""
             Dim byteArr() As Byte = Nothing
 
-            Dim xrtReport As New XtraReport_Standard
+            Dim xrtReport As XtraReport = New XtraReport_Standard
 
             ' A fresh load of tblSMReport in a local ds, separate from the DataSet behind the
             ' grids.

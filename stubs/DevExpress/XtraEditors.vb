@@ -386,6 +386,17 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             _properties.Bind(Me)
             Format = DateTimePickerFormat.Short
+            ' Mono's picker raises DropDown without OnDropDown and never CloseUp: its calendar's hiding stands for it.
+            Dim cal As MonthCalendar = TryCast(GetType(DateTimePicker).GetField("month_calendar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), MonthCalendar)
+            If cal IsNot Nothing Then
+                AddHandler DropDown, Sub()
+                                         OldEditValue = EditValue
+                                         RaiseEvent QueryPopUp(Me, New CancelEventArgs)
+                                     End Sub
+                AddHandler cal.VisibleChanged, Sub()
+                                                   If Not cal.Visible Then OnCloseUp(EventArgs.Empty)
+                                               End Sub
+            End If
         End Sub
         Public ReadOnly Property Properties As RepositoryItemDateEdit
             Get
