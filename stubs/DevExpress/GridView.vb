@@ -143,7 +143,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             AddHandler _dv.ListChanged, AddressOf OnListChanged
             ApplyFilterSort()
+            Dim old = _focused
             _focused = If(_dv.Count > 0, 0, XtraGrid.GridControl.InvalidRowHandle)
+            ' Binding focuses the first row: handlers that fill editors for the focused row run.
+            If _focused <> old Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, _focused))
         End Sub
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
