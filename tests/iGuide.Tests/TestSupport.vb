@@ -5,18 +5,21 @@ Public Module TestSupport
     Public ReadOnly strDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     Public ReadOnly strDashboard As String = strDir & "/Dashboard.ddb"
 
-    ' Runs action and answers each modal window it shows with result.
-    Public Sub Answering(result As DialogResult, action As Action)
+    ' Runs action and answers each modal window it shows with result; gives the windows' captions.
+    Public Function Answering(result As DialogResult, action As Action) As List(Of String)
+        Dim captions As New List(Of String)
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       captions.Add(f.Text)
                                        f.DialogResult = result
                                    Next
                                End Sub
             t.Start()
             action()
         End Using
-    End Sub
+        Return captions
+    End Function
 
     ' A new Dashboard.ddb as Login makes it for the first user, demo.
     Public Sub NewDashboard(blnSamplePanels As Boolean)
