@@ -839,7 +839,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.MultiSelect = OptionsSelection.MultiSelect
                 If RowHeight > 0 Then g.RowTemplate.Height = Math.Max(RowHeight, g.Font.Height + 4)
                 If ColumnPanelRowHeight > 0 Then g.ColumnHeadersHeight = Math.Max(ColumnPanelRowHeight, g.Font.Height + 6)
-                g.ScrollBars = If(HorzScrollVisibility = Base.ScrollVisibility.Never, If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.None, ScrollBars.Vertical),
+                g.ScrollBars = If(HorzScrollVisibility = Base.ScrollVisibility.Never OrElse OptionsView.ColumnAutoWidth, If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.None, ScrollBars.Vertical),
                                   If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.Horizontal, ScrollBars.Both))
                 g.CellBorderStyle = If(OptionsView.ShowHorzLines OrElse OptionsView.ShowVertLines, DataGridViewCellBorderStyle.Single, DataGridViewCellBorderStyle.None)
                 If Appearance.HorzLine.BackColor <> Color.Empty Then g.GridColor = Appearance.HorzLine.BackColor
