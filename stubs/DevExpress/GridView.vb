@@ -914,6 +914,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 e.Value = col.DisplayFormat.GetDisplayText(e.Value)
             End If
             e.FormattingApplied = True
+            Dim bs = CellButtons(col, New Rectangle(0, 0, g.Columns(e.ColumnIndex).Width, g.RowTemplate.Height))
+            If bs.Count > 0 Then e.CellStyle.Padding = New Padding(bs.Where(Function(t) t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), 0, bs.Where(Function(t) Not t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), 0)
             Dim app As New AppearanceObject With {.BackColor = e.CellStyle.BackColor, .ForeColor = e.CellStyle.ForeColor, .Font = If(e.CellStyle.Font, g.Font)}
             For Each fc In FormatConditions
                 If fc.Enabled AndAlso (fc.ApplyToRow OrElse fc.Column Is Nothing OrElse fc.Column Is col) AndAlso ConditionMet(fc, row) Then
@@ -981,11 +983,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim res As New List(Of Tuple(Of EditorButton, Rectangle))
             Dim ri = TryCast(col.ColumnEdit, RepositoryItemButtonEdit)
             If ri Is Nothing OrElse TypeOf ri Is RepositoryItemHyperLinkEdit OrElse col.ShowButtonMode = Base.ShowButtonModeEnum.ShowOnlyInEditor Then Return res
-            Dim l = cell.Left + 1, r = cell.Right - 1
+            Dim l = cell.Left + 1, r = cell.Right - 1, drop = False
             For i = 0 To ri.Buttons.Count - 1
                 Dim b = ri.Buttons(i)
                 b.Index = i
-                If Not b.Visible Then Continue For
+                If Not b.Visible OrElse (drop AndAlso b.IsDropDown) Then Continue For
+                drop = drop OrElse (TypeOf ri Is RepositoryItemComboBox AndAlso b.IsDropDown)
                 Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
                 If b.IsLeft Then
                     res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
