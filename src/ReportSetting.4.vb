@@ -403,6 +403,9 @@ Partial Public Class ReportSetting
             dtReportDesigner.XrDesignMdiController.OpenReport(xtraReportTemplate)
             dtReportDesigner.XrDesignDockManager(DesignDockPanelType.FieldList).Show()
             dtReportDesigner.Show()
+            dtReportDesigner._strReportName = xtraReportTemplate.Name
+            dtReportDesigner._strDataSource = strDataSource
+            dtReportDesigner._strConnection = strConnectionName
             Me.Cursor = Cursors.Default
             DashboardData._gblnNewReport = False
             dtReportDesigner.BringToFront()
