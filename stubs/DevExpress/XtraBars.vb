@@ -284,6 +284,9 @@ Namespace DevExpress.XtraBars
             StripItems.Remove(holder)
             host.Text = Convert.ToString(_editValue)
             host.ToolTipText = holder.ToolTipText
+            ' Disposed now: finalized later, Mono's ToolStripItem stops animating its image (a glyph maybe
+            ' disposed by then) and GDI+ throws InvalidParameter on the finalizer thread.
+            holder.Dispose()
             StripItems.Add(host)
             Return host
         End Function
