@@ -29,12 +29,12 @@ Public Class Connection
             BindingSource1.DataSource = ds.Tables("tblSMDashboardConnection")
             BindingNavigator1.BindingSource = BindingSource1
 
-            txtConnectionName.DataBindings.Add(New Binding("Text", BindingSource1, "strConnectionName", True))
-            cboServerType.DataBindings.Add(New Binding("Text", BindingSource1, "strDataType", True))
-            cboTimeout.DataBindings.Add(New Binding("Text", BindingSource1, "intTimeout", True))
-            txtDSN.DataBindings.Add(New Binding("Text", BindingSource1, "strDSN", True))
-            cboAuthentication.DataBindings.Add(New Binding("Text", BindingSource1, "strAuthentication", True))
-            txtDatabase.DataBindings.Add(New Binding("Text", BindingSource1, "strDatabase", True))
+            txtConnectionName.DataBindings.Add(New Binding("Text", BindingSource1, "strConnectionName", True, DataSourceUpdateMode.OnPropertyChanged))
+            cboServerType.DataBindings.Add(New Binding("Text", BindingSource1, "strDataType", True, DataSourceUpdateMode.OnPropertyChanged))
+            cboTimeout.DataBindings.Add(New Binding("Text", BindingSource1, "intTimeout", True, DataSourceUpdateMode.OnPropertyChanged))
+            txtDSN.DataBindings.Add(New Binding("Text", BindingSource1, "strDSN", True, DataSourceUpdateMode.OnPropertyChanged))
+            cboAuthentication.DataBindings.Add(New Binding("Text", BindingSource1, "strAuthentication", True, DataSourceUpdateMode.OnPropertyChanged))
+            txtDatabase.DataBindings.Add(New Binding("Text", BindingSource1, "strDatabase", True, DataSourceUpdateMode.OnPropertyChanged))
 
             ' Start from the first bound row's name. The block below replaces it when a particular
             ' connection was asked for.
@@ -120,6 +120,17 @@ Public Class Connection
     End Sub
 
     Private Sub BindingSource1_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingSource1.CurrentChanged
+        ' Mono raises this before the bound boxes show the new row and without asking about the
+        ' edits of the row left, so ask here and show the row first. Its bindings write each
+        ' change at once (OnPropertyChanged, as it never pulls them on a move), so the row is put
+        ' in edit mode for Undo.
+        If Dirty.IsDirty Then BindingSource1_CurrentItemChanged(Nothing, Nothing)
+        For Each c As Control In XtraTabPage1.Controls
+            For Each b As Binding In c.DataBindings
+                b.ReadValue()
+            Next
+        Next
+        If BindingSource1.Current IsNot Nothing Then BindingSource1.Current.BeginEdit()
         ' Keep the name the row had when it became current, before any edit, so save and delete
         ' still find it after a rename.
         _pstrConnectionName = txtConnectionName.Text
@@ -403,6 +414,7 @@ Public Class Connection
         ' name.
         DashboardData._gblnNewConnection = True
         BindingSource1.AddNew()
+        BindingSource1.MoveLast()
 
         ' Defaults for the blank row. Credentials are unbound, so they are cleared by hand.
         cboServerType.Text = "XDBC"
