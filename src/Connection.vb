@@ -446,11 +446,11 @@ Public Class Connection
                     Next
                 Next
 
-                BindingSource1.RemoveCurrent()
                 For Each drChanges As DataRow In ds.Tables("tblSMDashboardConnection").Select("strConnectionName = '" & Replace(_pstrConnectionName, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     drChanges.Delete()
                     Exit For
                 Next
+                BindingSource1.RemoveCurrent()
                 DashboardData.DashboardDatabaseSave(ds, "ALL")
                 Dirty.IsDirty = False
             Catch ex As Exception
