@@ -31,7 +31,7 @@ Public Class Connection
 
             txtConnectionName.DataBindings.Add(New Binding("Text", BindingSource1, "strConnectionName", True, DataSourceUpdateMode.OnPropertyChanged))
             cboServerType.DataBindings.Add(New Binding("Text", BindingSource1, "strDataType", True, DataSourceUpdateMode.OnPropertyChanged))
-            cboTimeout.DataBindings.Add(New Binding("Text", BindingSource1, "intTimeout", True, DataSourceUpdateMode.OnPropertyChanged))
+            cboTimeout.DataBindings.Add(New Binding("Text", BindingSource1, "intTimeout", True))
             txtDSN.DataBindings.Add(New Binding("Text", BindingSource1, "strDSN", True, DataSourceUpdateMode.OnPropertyChanged))
             cboAuthentication.DataBindings.Add(New Binding("Text", BindingSource1, "strAuthentication", True, DataSourceUpdateMode.OnPropertyChanged))
             txtDatabase.DataBindings.Add(New Binding("Text", BindingSource1, "strDatabase", True, DataSourceUpdateMode.OnPropertyChanged))
@@ -121,9 +121,9 @@ Public Class Connection
 
     Private Sub BindingSource1_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingSource1.CurrentChanged
         ' Mono raises this before the bound boxes show the new row and without asking about the
-        ' edits of the row left, so ask here and show the row first. Its bindings write each
-        ' change at once (OnPropertyChanged, as it never pulls them on a move), so the row is put
-        ' in edit mode for Undo.
+        ' edits of the row left, so ask here and show the row first. The text bindings write each
+        ' change at once (OnPropertyChanged: Mono never pulls them on a move; not the Int32
+        ' timeout, whose empty text Mono cannot parse), so the row is put in edit mode for Undo.
         If Dirty.IsDirty Then BindingSource1_CurrentItemChanged(Nothing, Nothing)
         For Each c As Control In XtraTabPage1.Controls
             For Each b As Binding In c.DataBindings
