@@ -149,7 +149,9 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class EditorButtonCollection
         Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
         Public Event CollectionChanged As EventHandler
+        Friend Initial As EditorButton ' the editor's own default button, which a designer's AddRange lists again
         Public Sub AddRange(buttons As IEnumerable(Of EditorButton))
+            If Count = 1 AndAlso Item(0) Is Initial Then Clear()
             For Each b In buttons
                 Add(b)
             Next
@@ -411,7 +413,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event ButtonClick As ButtonPressedEventHandler
         Public Event ButtonPressed As ButtonPressedEventHandler
         Public Sub New()
-            Buttons.Add(New EditorButton)
+            Buttons.Initial = New EditorButton
+            Buttons.Add(Buttons.Initial)
         End Sub
         ''' <summary>Raises ButtonPressed and ButtonClick for one of the editor's buttons (sender: the editor).</summary>
         Public Sub RaiseButtonClick(e As ButtonPressedEventArgs)
