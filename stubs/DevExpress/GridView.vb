@@ -1080,7 +1080,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             Dim combo = TryCast(ri, RepositoryItemComboBox)
             If combo Is Nothing OrElse Not hit.Item1.IsDropDown Then
-                ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))
+                ' Raised after the click is done: a handler may delete the clicked row, which the grid's own click handling still reads.
+                Dgv().BeginInvoke(New Action(Sub() ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))))
                 Return True
             End If
             Dim ce As New CancelEventArgs
