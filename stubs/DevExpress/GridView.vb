@@ -206,7 +206,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property DataRowCount As Integer
             Get
-                Return If(Data() Is Nothing, 0, _dv.Count - If(_initNew, 1, 0))
+                ' As in the new-item row, a new row being initialised or not yet committed is not among them.
+                Return If(Data() Is Nothing, 0, _dv.Count - If(_initNew OrElse (_newRow IsNot Nothing AndAlso _newRow.IsNew), 1, 0))
             End Get
         End Property
 
@@ -314,14 +315,16 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub AddNewRow()
             CommitNewRow()
             If Data() Is Nothing Then Return
+            Dim old = If(_dv.Count = 0, XtraGrid.GridControl.InvalidRowHandle, FocusedRowHandle)
             _newRow = _dv.AddNew()
-            FocusedRowHandle = _dv.Count - 1
+            _focused = _dv.Count - 1
+            OnFocusedRowMoved()
+            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, _focused))
             OnNewRow(_dv.Count - 1)
         End Sub
 
         Protected Sub OnNewRow(rowHandle As Integer)
             _focused = rowHandle
-            ' As in the new-item row, the row being initialised is not yet among the DataRowCount rows.
             _initNew = True
             Try
                 RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
@@ -604,6 +607,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _syncing As Boolean
         Private _syncPending As Boolean
         Private _hoverRow As Integer = -1
+        Private _resyncPending As Boolean
         Private ReadOnly _exprCache As New Dictionary(Of StyleFormatCondition, HashSet(Of DataRow))
 
         Public ReadOnly Property Appearance As New GridViewAppearances
@@ -673,7 +677,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim g = Dgv()
                 If g IsNot Nothing AndAlso g.EditingControl IsNot Nothing Then Return g.EditingControl.Text
                 Dim c = FocusedColumn
-                Return If(c Is Nothing, Nothing, GetFocusedRowCellValue(c))
+                Dim v = If(c Is Nothing, Nothing, GetFocusedRowCellValue(c))
+                Return If(IsDBNull(v), Nothing, v) ' an empty cell's editor holds no value
             End Get
         End Property
 
@@ -794,7 +799,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _exprCache.Clear()
             Dim g = Dgv()
             If g IsNot Nothing Then
-                If g.IsHandleCreated AndAlso g.Rows.Count <> Data().Count Then g.BeginInvoke(New MethodInvoker(AddressOf ResyncRows))
+                If g.IsHandleCreated AndAlso Not _resyncPending Then
+                    _resyncPending = True
+                    g.BeginInvoke(New MethodInvoker(AddressOf ResyncRows))
+                End If
                 g.Invalidate()
                 GridControl.FooterStrip.Invalidate()
             End If
@@ -802,6 +810,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>Mono's DataGridView keeps stray rows after a new row is committed to a sorted DataView: rebinds its rows.</summary>
         Private Sub ResyncRows()
+            _resyncPending = False
             Dim g = Dgv()
             If g Is Nothing OrElse g.IsCurrentCellInEditMode OrElse g.Rows.Count = Data().Count Then Return
             CType(g.BindingContext(g.DataSource), CurrencyManager).Refresh()
@@ -1057,7 +1066,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim ri = CType(col.ColumnEdit, RepositoryItemButtonEdit)
             ri.OwnerEdit = ed
             Dim combo = TryCast(ri, RepositoryItemComboBox)
-            If combo Is Nothing OrElse Not hit.Item1.IsDropDown Then
+            If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex Then ' the action button opens the list
                 ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))
                 Return True
             End If
@@ -1152,7 +1161,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             g.Focus()
             If dc Is Nothing Then Return
             g.CurrentCell = g(dc.Index, FocusedRowHandle)
-            g.BeginEdit(True)
+            Dim be = TryCast(CType(dc.Tag, GridColumn).ColumnEdit, RepositoryItemButtonEdit)
+            If be Is Nothing OrElse be.TextEditStyle <> TextEditStyles.HideTextEditor Then g.BeginEdit(True)
         End Sub
 
         Friend Sub OnUserAddedRow(e As DataGridViewRowEventArgs)

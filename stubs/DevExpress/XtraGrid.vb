@@ -253,6 +253,7 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.DoubleClick, Sub(s, e) If View() IsNot Nothing Then View.OnGridClick(e, True)
             AddHandler Grid.CellBeginEdit, Sub(s, e) If View() IsNot Nothing Then View.OnCellBeginEdit(e)
             AddHandler Grid.CellValueChanged, Sub(s, e) If View() IsNot Nothing Then View.OnGridCellValueChanged(e)
+            AddHandler Grid.RowsAdded, Sub(s, e) If View() IsNot Nothing Then View.OnDataChanged()
             AddHandler Grid.UserAddedRow, Sub(s, e) If View() IsNot Nothing Then View.OnUserAddedRow(e)
             AddHandler Grid.ColumnWidthChanged, Sub(s, e) If View() IsNot Nothing Then View.OnColumnResized(e)
             AddHandler Grid.ColumnDisplayIndexChanged, Sub(s, e) If View() IsNot Nothing Then View.OnColumnMoved()

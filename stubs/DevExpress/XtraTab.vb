@@ -178,12 +178,14 @@ Namespace DevExpress.XtraTab
             showing = True
             Try
                 SuspendLayout()
-                If Not shown.SequenceEqual(wanted.Take(shown.Count).Cast(Of TabPage)()) Then
-                    MyBase.TabPages.Clear()
-                    shown.Clear()
-                End If
-                For Each p In wanted.Skip(shown.Count)
-                    MyBase.TabPages.Add(p)
+                ' Page by page (Mono's TabControl paints a stale tab after Clear while a page's child is active).
+                For Each p In shown.Where(Function(x) Not wanted.Contains(x))
+                    MyBase.TabPages.Remove(p)
+                Next
+                For i = 0 To wanted.Count - 1
+                    If i < MyBase.TabPages.Count AndAlso MyBase.TabPages(i) Is wanted(i) Then Continue For
+                    If MyBase.TabPages.Contains(wanted(i)) Then MyBase.TabPages.Remove(wanted(i))
+                    MyBase.TabPages.Insert(i, wanted(i))
                 Next
                 If selected IsNot Nothing AndAlso wanted.Contains(selected) Then SelectedTab = selected
                 ResumeLayout()
