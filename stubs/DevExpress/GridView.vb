@@ -1067,7 +1067,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ri.OwnerEdit = ed
             Dim combo = TryCast(ri, RepositoryItemComboBox)
             If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex Then ' the action button opens the list
-                ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))
+                ' After the grid's own mouse handling: the handler may delete the row under the mouse.
+                GridControl.BeginInvoke(New MethodInvoker(Sub() ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))))
                 Return True
             End If
             Dim ce As New CancelEventArgs
@@ -1142,7 +1143,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
             Dim ce As New CancelEventArgs
             RaiseShowingEditor(ce)
-            e.Cancel = ce.Cancel
+            Dim be = TryCast(CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn)?.ColumnEdit, RepositoryItemButtonEdit)
+            e.Cancel = ce.Cancel OrElse (be IsNot Nothing AndAlso be.TextEditStyle = TextEditStyles.HideTextEditor) ' no text editor: the value comes from the list
         End Sub
 
         Friend Sub OnGridCellValueChanged(e As DataGridViewCellEventArgs)
