@@ -214,7 +214,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property DataRowCount As Integer
             Get
-                Return If(Data() Is Nothing, 0, _dv.Count - If(_initNew, 1, 0))
+                ' As in the new-item row, a new row being initialised or not yet committed is not among them.
+                Return If(Data() Is Nothing, 0, _dv.Count - If(_initNew OrElse (_newRow IsNot Nothing AndAlso _newRow.IsNew), 1, 0))
             End Get
         End Property
 
@@ -322,14 +323,16 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub AddNewRow()
             CommitNewRow()
             If Data() Is Nothing Then Return
+            Dim old = If(_dv.Count = 0, XtraGrid.GridControl.InvalidRowHandle, FocusedRowHandle)
             _newRow = _dv.AddNew()
-            FocusedRowHandle = _dv.Count - 1
+            _focused = _dv.Count - 1
+            OnFocusedRowMoved()
+            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, _focused))
             OnNewRow(_dv.Count - 1)
         End Sub
 
         Protected Sub OnNewRow(rowHandle As Integer)
             _focused = rowHandle
-            ' As in the new-item row, the row being initialised is not yet among the DataRowCount rows.
             _initNew = True
             Try
                 RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
@@ -612,6 +615,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _syncing As Boolean
         Private _syncPending As Boolean
         Private _hoverRow As Integer = -1
+        Private _resyncPending As Boolean
         Private ReadOnly _exprCache As New Dictionary(Of StyleFormatCondition, HashSet(Of DataRow))
 
         Public ReadOnly Property Appearance As New GridViewAppearances
@@ -681,7 +685,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim g = Dgv()
                 If g IsNot Nothing AndAlso g.EditingControl IsNot Nothing Then Return g.EditingControl.Text
                 Dim c = FocusedColumn
-                Return If(c Is Nothing, Nothing, GetFocusedRowCellValue(c))
+                Dim v = If(c Is Nothing, Nothing, GetFocusedRowCellValue(c))
+                Return If(IsDBNull(v), Nothing, v) ' an empty cell's editor holds no value
             End Get
         End Property
 
@@ -802,7 +807,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _exprCache.Clear()
             Dim g = Dgv()
             If g IsNot Nothing Then
-                If g.IsHandleCreated AndAlso g.Rows.Count <> Data().Count Then g.BeginInvoke(New MethodInvoker(AddressOf ResyncRows))
+                If g.IsHandleCreated AndAlso Not _resyncPending Then
+                    _resyncPending = True
+                    g.BeginInvoke(New MethodInvoker(AddressOf ResyncRows))
+                End If
                 g.Invalidate()
                 GridControl.FooterStrip.Invalidate()
             End If
@@ -810,6 +818,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>Mono's DataGridView keeps stray rows after a new row is committed to a sorted DataView: rebinds its rows.</summary>
         Private Sub ResyncRows()
+            _resyncPending = False
             Dim g = Dgv()
             If g Is Nothing OrElse g.IsCurrentCellInEditMode OrElse g.Rows.Count = Data().Count Then Return
             CType(g.BindingContext(g.DataSource), CurrencyManager).Refresh()
@@ -1010,12 +1019,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim ri = TryCast(col.ColumnEdit, RepositoryItemButtonEdit)
             If ri Is Nothing OrElse TypeOf ri Is RepositoryItemHyperLinkEdit OrElse col.ShowButtonMode = Base.ShowButtonModeEnum.ShowOnlyInEditor Then Return res
             Dim l = cell.Left + 1, r = cell.Right - 1, drop = False
+            ' Buttons that together overflow a narrow cell share its width.
+            Dim shown = ri.Buttons.Where(Function(x) x.Visible)
+            Dim narrow = shown.Sum(Function(x) If(x.Width > 0, x.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(x), Control.DefaultFont).Width + 6))) > cell.Width - 2
             For i = 0 To ri.Buttons.Count - 1
                 Dim b = ri.Buttons(i)
                 b.Index = i
                 If Not b.Visible OrElse (drop AndAlso b.IsDropDown) Then Continue For
                 drop = drop OrElse (TypeOf ri Is RepositoryItemComboBox AndAlso b.IsDropDown)
-                Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
+                Dim w = If(narrow, (cell.Width - 2) \ shown.Count, If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6)))
                 If b.IsLeft Then
                     res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
                 Else
@@ -1051,7 +1063,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                   If(sel, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
             For Each t In bs
                 ControlPaint.DrawButton(e.Graphics, t.Item2, ButtonState.Normal)
-                TextRenderer.DrawText(e.Graphics, ButtonText(t.Item1), Control.DefaultFont, t.Item2, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                Dim txt = ButtonText(t.Item1)
+                If TextRenderer.MeasureText(txt, Control.DefaultFont).Width > t.Item2.Width Then txt = txt.Substring(0, 1) ' a squeezed button shows its initial
+                TextRenderer.DrawText(e.Graphics, txt, Control.DefaultFont, t.Item2, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             Next
             e.Handled = True
         End Sub
@@ -1079,9 +1093,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return True
             End If
             Dim combo = TryCast(ri, RepositoryItemComboBox)
-            If combo Is Nothing OrElse Not hit.Item1.IsDropDown Then
-                ' Raised after the click is done: a handler may delete the clicked row, which the grid's own click handling still reads.
-                Dgv().BeginInvoke(New Action(Sub() ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))))
+            ' Every button raises ButtonClick, after the grid's own mouse handling: the handler may delete the row under the mouse.
+            GridControl.BeginInvoke(New MethodInvoker(Sub() ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))))
+            If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex Then ' the action button also opens the list
                 Return True
             End If
             Dim ce As New CancelEventArgs
@@ -1099,7 +1113,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                                              combo.RaiseCloseUp(ed, New CloseUpEventArgs(v, True))
                                                          End Sub)
             Next
-            m.Show(Dgv(), New Point(cell.Left, cell.Bottom))
+            If m.Items.Count > 0 Then m.Show(Dgv(), New Point(cell.Left, cell.Bottom))
             Return True
         End Function
 
@@ -1156,7 +1170,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
             Dim ce As New CancelEventArgs
             RaiseShowingEditor(ce)
-            e.Cancel = ce.Cancel
+            Dim be = TryCast(CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn)?.ColumnEdit, RepositoryItemButtonEdit)
+            e.Cancel = ce.Cancel OrElse (be IsNot Nothing AndAlso be.TextEditStyle = TextEditStyles.HideTextEditor) ' no text editor: the value comes from the list
+            ' Mono edits the current cell when it is clicked: not when the click is on one of its buttons.
+            Dim p = Dgv().PointToClient(Control.MousePosition)
+            If be IsNot Nothing AndAlso Control.MouseButtons <> MouseButtons.None AndAlso CellButtons(CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn), Dgv().GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)).Any(Function(t) t.Item2.Contains(p)) Then e.Cancel = True
         End Sub
 
         Friend Sub OnGridCellValueChanged(e As DataGridViewCellEventArgs)
@@ -1179,7 +1197,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             g.Focus()
             If dc Is Nothing Then Return
             g.CurrentCell = g(dc.Index, FocusedRowHandle)
-            g.BeginEdit(True)
+            Dim be = TryCast(CType(dc.Tag, GridColumn).ColumnEdit, RepositoryItemButtonEdit)
+            If be Is Nothing OrElse be.TextEditStyle <> TextEditStyles.HideTextEditor Then g.BeginEdit(True)
         End Sub
 
         Friend Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
