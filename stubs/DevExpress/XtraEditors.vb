@@ -304,18 +304,42 @@ Namespace DevExpress.XtraEditors
             _properties.RaiseEditValueChanged(Me)
         End Sub
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            If quiet Then Return
             If SelectedIndex >= 0 AndAlso SelectedIndex < _properties.Items.Count Then SetEditValue(_properties.Items(SelectedIndex))
             MyBase.OnSelectedIndexChanged(e)
             _properties.RaiseSelectedIndexChanged(Me)
         End Sub
         Protected Overrides Sub OnSelectedValueChanged(e As EventArgs)
+            If quiet Then Return
+            ' Mono raises this before SelectedIndexChanged: the edit value (and OldEditValue) must be new already.
+            If SelectedIndex >= 0 AndAlso SelectedIndex < _properties.Items.Count Then SetEditValue(_properties.Items(SelectedIndex))
             MyBase.OnSelectedValueChanged(e)
             _properties.RaiseSelectedValueChanged(Me)
         End Sub
+        Private quiet As Boolean
         Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If quiet Then Return
+            If SelectedIndex >= 0 AndAlso SelectedIndex < _properties.Items.Count AndAlso Text <> Convert.ToString(_properties.Items(SelectedIndex)) Then
+                ' A text that is no item leaves no item selected, so choosing the former item again is a change.
+                Dim t = Text, ss = SelectionStart
+                quiet = True
+                SelectedIndex = -1
+                Text = t
+                SelectionStart = ss
+                quiet = False
+            End If
             If SelectedIndex < 0 OrElse SelectedIndex >= _properties.Items.Count OrElse
                Text <> Convert.ToString(_properties.Items(SelectedIndex)) Then SetEditValue(Text)
             MyBase.OnTextChanged(e)
+        End Sub
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            ' An edit value that is an item is the selected item (Mono would select it on drop-down, as a change).
+            If SelectedIndex < 0 AndAlso FindStringExact(Text) >= 0 Then
+                quiet = True
+                SelectedIndex = FindStringExact(Text)
+                quiet = False
+            End If
+            MyBase.OnMouseDown(e)
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
             Dim q As New CancelEventArgs
@@ -325,6 +349,8 @@ Namespace DevExpress.XtraEditors
                 BeginInvoke(New MethodInvoker(Sub() DroppedDown = False))
                 Return
             End If
+            ' The list is as wide as its longest item, also under a glyph-only editor.
+            DropDownWidth = Math.Max(Width, Items.Cast(Of Object).Select(Function(i) TextRenderer.MeasureText(GetItemText(i), Font).Width + 25).DefaultIfEmpty(0).Max())
             MyBase.OnDropDown(e)
             _properties.RaisePopup(Me)
         End Sub
