@@ -102,9 +102,8 @@ Public Class DateRange
                                 Combobox.Text = Format(dtmStartDate.DateTime, strFormat) + " to " + Format(dtmEndDate.DateTime, strFormat)
                                 strDateWhere = strDateFieldName + ">='" + Format(Me.dtmStartDate.DateTime, strFormat) + "' AND " + strDateFieldName + "<='" + Format(Me.dtmEndDate.DateTime, strFormat) + "'"
                             ElseIf strConnectionType = "MS Access" Or strConnectionType = "Sample" Then
-                                Combobox.Text = Format(dtmStartDate.DateTime, "MMddyyyy") + " to " + Format(dtmEndDate.DateTime, "MMddyyyy")
-                                ' The values are unquoted, e.g. 03052024.
-                                strDateWhere = strDateFieldName + ">=" + Format(Me.dtmStartDate.DateTime, "MMddyyyy") + " AND " + strDateFieldName + "<=" + Format(Me.dtmEndDate.DateTime, "MMddyyyy") + ""
+                                Combobox.Text = Format(dtmStartDate.DateTime, "MM-dd-yyyy") + " to " + Format(dtmEndDate.DateTime, "MM-dd-yyyy")
+                                strDateWhere = strDateFieldName + ">=" + Format(Me.dtmStartDate.DateTime, "#MM-dd-yyyy#") + " AND " + strDateFieldName + "<=" + Format(Me.dtmEndDate.DateTime, "#MM-dd-yyyy#") + ""
                             ElseIf strConnectionType = "XDBC" Or strConnectionType = "Acu4GL SQL" Then
                                 Combobox.Text = Format(dtmStartDate.DateTime, "yyyyMMdd") + " to " + Format(dtmEndDate.DateTime, "yyyyMMdd")
                                 ' yyyyMMdd, e.g. 20240305, sorts in the same order as the dates.

@@ -89,7 +89,20 @@ Namespace DevExpress.XtraEditors
         Inherits Label
         Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
+        Private _autoSizeMode As LabelAutoSizeMode
+        ' Default and Horizontal fit the label to its text, as a LabelControl does.
         Public Shadows Property AutoSizeMode As LabelAutoSizeMode
+            Get
+                Return _autoSizeMode
+            End Get
+            Set(value As LabelAutoSizeMode)
+                _autoSizeMode = value
+                AutoSize = (value = LabelAutoSizeMode.Default OrElse value = LabelAutoSizeMode.Horizontal)
+            End Set
+        End Property
+        Public Sub New()
+            AutoSize = True
+        End Sub
         Public Shadows Property BorderStyle As BorderStyles
         Public Property LineVisible As Boolean
         Public Property SuperTip As SuperToolTip
@@ -332,6 +345,13 @@ Namespace DevExpress.XtraEditors
                Text <> Convert.ToString(_properties.Items(SelectedIndex)) Then SetEditValue(Text)
             MyBase.OnTextChanged(e)
         End Sub
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            ' Mono shows its inner text box again when taking it out of a disposed combo, and that text box's
+            ' scrolling to its caret can then loop for ever: it is hidden first.
+            Dim tb = TryCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), Control)
+            If disposing AndAlso tb IsNot Nothing Then tb.Visible = False
+            MyBase.Dispose(disposing)
+        End Sub
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             ' An edit value that is an item is the selected item (Mono would select it on drop-down, as a change).
             If SelectedIndex < 0 AndAlso FindStringExact(Text) >= 0 Then
@@ -339,6 +359,8 @@ Namespace DevExpress.XtraEditors
                 SelectedIndex = FindStringExact(Text)
                 quiet = False
             End If
+            ' The list is as wide as its longest item, also under a glyph-only editor.
+            DropDownWidth = Math.Max(Width, Items.Cast(Of Object).Select(Function(i) TextRenderer.MeasureText(GetItemText(i), Font).Width + 25).DefaultIfEmpty(0).Max())
             MyBase.OnMouseDown(e)
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
@@ -349,8 +371,6 @@ Namespace DevExpress.XtraEditors
                 BeginInvoke(New MethodInvoker(Sub() DroppedDown = False))
                 Return
             End If
-            ' The list is as wide as its longest item, also under a glyph-only editor.
-            DropDownWidth = Math.Max(Width, Items.Cast(Of Object).Select(Function(i) TextRenderer.MeasureText(GetItemText(i), Font).Width + 25).DefaultIfEmpty(0).Max())
             MyBase.OnDropDown(e)
             _properties.RaisePopup(Me)
         End Sub
