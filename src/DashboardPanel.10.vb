@@ -149,7 +149,7 @@ Partial Public Class DashboardPanel
                         ' because intRowsReturned is not numeric, the error is logged and the
                         ' row's date condition is still recorded at the next step.
                         panelChart.Series.Item(strSeriesName1).DataSource = DashboardData.GetDashboardData(mDataSet, strDataSource, mDataRow.Item("strConnectionName").ToString, CInt(mDataRow.Item("intRowsReturned").ToString), strName, True)
-                        panelChart.Series.Item(strSeriesName2).DataSource = DashboardData.GetDashboardData(mDataSet, strDataSource2, mDataRow.Item("strConnectionName").ToString, CInt(mDataRow.Item("intRowsReturned").ToString), strName, True)
+                        If strDataSource2.Length > 0 Then panelChart.Series.Item(strSeriesName2).DataSource = DashboardData.GetDashboardData(mDataSet, strDataSource2, mDataRow.Item("strConnectionName").ToString, CInt(mDataRow.Item("intRowsReturned").ToString), strName, True)
 
                         System.Windows.Forms.Cursor.Current = Cursors.Default
                     Catch ex As Exception

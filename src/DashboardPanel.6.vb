@@ -360,8 +360,8 @@ Partial Public Class DashboardPanel
         Try
             _gstrPanel = sender.Tag.Name.Remove(0, 3)
             RefreshPanel(_gstrPanel)
-            ' Uses _Pivot.Parent, so the grid must already be placed in a container.
-            UpdateSkin(_gstrSkin, sender.Tag.Parent)
+            ' RefreshPanel rebuilds only on the main dashboard, so that is the form to skin.
+            UpdateSkin(_gstrSkin, Dashboard)
         Catch ex As Exception
             Call UpdateLog(ex.Message, "")
         End Try

@@ -25,7 +25,7 @@ Module Functions
                     strControlNameTag = "DashboardDrillDown"
                 End If
             Next pfrmForm
-            Dim grdPanelGrid As DevExpress.XtraGrid.GridControl
+            Dim grdPanelGrid As Control
             If strControlNameTag = "Dashboard" Then
                 grdPanelGrid = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls(strGridControlName)
             Else
