@@ -29,6 +29,7 @@ Partial Public Class DashboardPanel
             ' position belong together.
             PrintPanelList.Clear()
             PrintPanelListComboBox.Clear()
+            intPrintCount = 0
 
             With composite
 
@@ -36,7 +37,7 @@ Partial Public Class DashboardPanel
                 AddHandler panelSpace.CreateDetailArea, AddressOf panelSpace_CreateDetailArea
 
                 'add base form
-                PrintPanelList.Add(_Grid.Name.Remove(0, 3))
+                PrintPanelList.Add(menu.View.Name.Remove(0, 3))
 
                 'set-up detail panel
                 Dim strPanel As String = "grd" & menu.View.Name.Remove(0, 3)

@@ -15,10 +15,11 @@ Partial Public Class DashboardPanel
             ' Both lists are refilled here and read index for index by the caption handler.
             PrintPanelList.Clear()
             PrintPanelListComboBox.Clear()
+            intPrintCount = 0
             Dim pdl As New DevExpress.XtraPrinting.Link
             AddHandler pdl.CreateDetailArea, AddressOf panelSpacePivot_CreateDetailArea
             Dim ctlComboBoxName10 As DevExpress.XtraEditors.ComboBoxEdit
-            PrintPanelList.Add(_Pivot.Name.Remove(0, 3))
+            PrintPanelList.Add(_Pivot2.Name.Remove(0, 3))
             ' Names share the suffix after a three-character prefix, e.g. "pvtSales" gives
             ' "grdSales", "pnlSales" and "cboSales".
             Dim ctlName11 As String = "grd" & _Pivot2.Name.Remove(0, 3)

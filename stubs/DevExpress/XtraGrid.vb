@@ -192,7 +192,7 @@ Namespace DevExpress.XtraGrid
     ''' <summary>The grid control: hosts its views' display (a DataGridView) and holds the data source.</summary>
     Public Class GridControl
         Inherits UserControl
-        Implements ISupportInitialize
+        Implements ISupportInitialize, DevExpress.XtraPrinting.IPrintable
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
         Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
