@@ -335,6 +335,15 @@ Namespace DevExpress.XtraEditors
             _properties.RaiseCloseUp(Me, c)
             RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
         End Sub
+        ''' <summary>Mono's combo shows its text box again as it takes it off a hidden combo, and the text box then loops
+        ''' forever placing its caret when its text area is under 3 pixels wide (a 20-pixel glyph combo): hide it first.</summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then
+                Dim t As Control = TryCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), Control)
+                If t IsNot Nothing Then t.Visible = False
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
         ''' <summary>One small button per editor button that is not the drop-down arrow.</summary>
         Private Sub ShowButtons()
             For Each b In extraButtons
