@@ -14,8 +14,11 @@ Public Class PrintTests
     Private Shared Function NewDashboardWindow() As Dashboard
         NewDashboard(True)
         File.Copy(Path.Combine(strDir, "..", "..", "..", "..", "src", "bin", New DirectoryInfo(strDir).Name, "SampleData.ddb"), Path.Combine(strDir, "SampleData.ddb"), True)
+        ' As Login leaves it for demo: the last user, whom the main window opens for.
+        Misc.SaveUserName()
         DashboardLoad._gblnShowLogin = False
-        ' The main window as the program runs it: its code reaches itself as the default instance.
+        ' The main window as the program runs it: its code reaches itself as the default instance (a new one).
+        Global.iGuide.My.MyProject.Forms.Dashboard = Nothing
         Dim frm As Dashboard = Global.iGuide.My.MyProject.Forms.Dashboard
         frm.Show()
         Return frm
