@@ -203,6 +203,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly GroupStrip As New Label
         Friend ReadOnly FilterStrip As New Label
         Friend ReadOnly FooterStrip As New Panel
+        Friend ReadOnly NewRowStrip As New Label With {.Text = "  Click here to add a new row", .Height = 20, .Visible = False, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.Window, .BorderStyle = BorderStyle.FixedSingle}
         Friend ReadOnly Editor As New GridCellEditor With {.Visible = False}
 
         Public ReadOnly Property ViewCollection As New ViewCollection
@@ -239,6 +240,7 @@ Namespace DevExpress.XtraGrid
             Controls.Add(GroupStrip)
             Controls.Add(FilterStrip)
             Controls.Add(FooterStrip)
+            Controls.Add(NewRowStrip)
             Controls.Add(Editor)
             Size = New Size(400, 200)
             AddHandler Grid.CellFormatting, Sub(s, e) If View() IsNot Nothing Then View.OnCellFormatting(e)
@@ -260,6 +262,10 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.Scroll, Sub(s, e) FooterStrip.Invalidate()
             AddHandler FooterStrip.Paint, Sub(s, e) If View() IsNot Nothing Then View.PaintFooter(e.Graphics)
             AddHandler GroupStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ShowGroupChooser()
+            AddHandler NewRowStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.AddNewRowAndEdit()
+            ' A click on the blank area below the rows, where the new-item row would be, does the same (the strip may be clipped).
+            AddHandler Grid.MouseClick, Sub(s, e) If View() IsNot Nothing AndAlso NewRowStrip.Visible AndAlso Grid.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.None AndAlso e.Y > Grid.ColumnHeadersHeight Then View.AddNewRowAndEdit()
+            AddHandler Leave, Sub(s, e) If View() IsNot Nothing Then View.UpdateCurrentRow()
             AddHandler FilterStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ActiveFilterString = ""
         End Sub
 
@@ -276,6 +282,8 @@ Namespace DevExpress.XtraGrid
                 For Each v In ViewCollection
                     v.RefreshData()
                 Next
+                ' Rebound at once: a handler of Enter may set it while the grid is taking a click.
+                If View() IsNot Nothing AndAlso IsHandleCreated Then View.SyncDisplay()
             End Set
         End Property
 
@@ -334,6 +342,21 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
             If View() IsNot Nothing Then View.SyncDisplay()
+        End Sub
+
+        ' Mono raises Enter again when the cell editor is removed while the grid keeps the focus; it is
+        ' raised only when the focus comes from outside (PanelSetting rebinds its grids on Enter).
+        Private _entered As Boolean
+
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            If _entered Then Return
+            _entered = True
+            MyBase.OnEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            _entered = False
+            MyBase.OnLeave(e)
         End Sub
     End Class
 
