@@ -365,12 +365,15 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
             Dim q As New CancelEventArgs
+            Dim wasEmpty = Items.Count = 0
             RaiseEvent QueryPopUp(Me, q)
             _properties.RaiseQueryPopUp(Me, q)
             If q.Cancel Then
                 BeginInvoke(New MethodInvoker(Sub() DroppedDown = False))
                 Return
             End If
+            ' Mono opens no list for an empty combo: one filled by QueryPopUp is opened again.
+            If wasEmpty AndAlso Items.Count > 0 Then BeginInvoke(New MethodInvoker(Sub() DroppedDown = True))
             MyBase.OnDropDown(e)
             _properties.RaisePopup(Me)
         End Sub
@@ -380,6 +383,15 @@ Namespace DevExpress.XtraEditors
             RaiseEvent CloseUp(Me, c)
             _properties.RaiseCloseUp(Me, c)
             RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+        End Sub
+        ''' <summary>Mono's combo shows its text box again as it takes it off a hidden combo, and the text box then loops
+        ''' forever placing its caret when its text area is under 3 pixels wide (a 20-pixel glyph combo): hide it first.</summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then
+                Dim t As Control = TryCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), Control)
+                If t IsNot Nothing Then t.Visible = False
+            End If
+            MyBase.Dispose(disposing)
         End Sub
         ''' <summary>One small button per editor button that is not the drop-down arrow.</summary>
         Private Sub ShowButtons()
