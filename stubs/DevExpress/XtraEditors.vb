@@ -345,13 +345,6 @@ Namespace DevExpress.XtraEditors
                Text <> Convert.ToString(_properties.Items(SelectedIndex)) Then SetEditValue(Text)
             MyBase.OnTextChanged(e)
         End Sub
-        Protected Overrides Sub Dispose(disposing As Boolean)
-            ' Mono shows its inner text box again when taking it out of a disposed combo, and that text box's
-            ' scrolling to its caret can then loop for ever: it is hidden first.
-            Dim tb = TryCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), Control)
-            If disposing AndAlso tb IsNot Nothing Then tb.Visible = False
-            MyBase.Dispose(disposing)
-        End Sub
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             ' An edit value that is an item is the selected item (Mono would select it on drop-down, as a change).
             If SelectedIndex < 0 AndAlso FindStringExact(Text) >= 0 Then
