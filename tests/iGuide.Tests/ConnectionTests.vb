@@ -3,18 +3,6 @@ Imports System.Windows.Forms
 ' The Connection window and the rules it rests on: GetConnectionString and TestConnection, against the
 ' MariaDB on 127.0.0.1 and its DSN iGuideMariaDB (.ci/hosts) and a .ddb made by the Jet stand-in.
 Public Class ConnectionTests
-    Private Shared Sub Execute(strSQL As String, ParamArray values() As Object)
-        Using conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDashboard)
-            conn.Open()
-            Dim cmd As OleDbCommand = conn.CreateCommand()
-            cmd.CommandText = strSQL
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub AddConnection(strName As String, strType As String, strDSN As String, strUser As String, strPassword As String, strDatabase As String, Optional strAuthentication As String = "")
         Execute("INSERT INTO tblSMDashboardConnection (strConnectionName, strDataType, intTimeout, strDSN, strAuthentication, strUserID, strPassword, strDatabase, strUserName) VALUES (?, ?, 30, ?, ?, ?, ?, ?, 'demo')",
                 strName, strType, strDSN, strAuthentication, Crypto.Encrypt(strUser, 13231), Crypto.Encrypt(strPassword, 13231), strDatabase)

@@ -13,18 +13,6 @@ Imports DevExpress.XtraPivotGrid
 Public Class DashboardPanelTests
     Private Const SalesSql As String = "SELECT dtmDate, strRegion, dblAmount FROM tblSales WHERE @DATE@"
 
-    Private Shared Sub Execute(strSQL As String, ParamArray values() As Object)
-        Using conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDashboard)
-            conn.Open()
-            Dim cmd As OleDbCommand = conn.CreateCommand()
-            cmd.CommandText = strSQL
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ' The sample database, plus the MariaDB tab with its two panels, written as AccessData writes the samples.
     Private Shared Sub NewDashboardWithMariaDB()
         NewDashboard(True)

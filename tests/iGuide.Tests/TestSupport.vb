@@ -29,4 +29,17 @@ Public Module TestSupport
         Assert.False(AccessData.DashboardDatabaseCreate(strDir & "\Dashboard.ddb"))
         Answering(If(blnSamplePanels, DialogResult.Yes, DialogResult.No), AddressOf AccessData.DashboardDatabaseCreateTables)
     End Sub
+
+    ' Runs one statement with ? parameters on Dashboard.ddb.
+    Public Sub Execute(strSQL As String, ParamArray values() As Object)
+        Using conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDashboard)
+            conn.Open()
+            Dim cmd As OleDbCommand = conn.CreateCommand()
+            cmd.CommandText = strSQL
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("p" & i, values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
 End Module
