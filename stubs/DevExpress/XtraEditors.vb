@@ -89,7 +89,20 @@ Namespace DevExpress.XtraEditors
         Inherits Label
         Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
+        Private _autoSizeMode As LabelAutoSizeMode
+        ' Default and Horizontal fit the label to its text, as a LabelControl does.
         Public Shadows Property AutoSizeMode As LabelAutoSizeMode
+            Get
+                Return _autoSizeMode
+            End Get
+            Set(value As LabelAutoSizeMode)
+                _autoSizeMode = value
+                AutoSize = (value = LabelAutoSizeMode.Default OrElse value = LabelAutoSizeMode.Horizontal)
+            End Set
+        End Property
+        Public Sub New()
+            AutoSize = True
+        End Sub
         Public Shadows Property BorderStyle As BorderStyles
         Public Property LineVisible As Boolean
         Public Property SuperTip As SuperToolTip
@@ -304,18 +317,44 @@ Namespace DevExpress.XtraEditors
             _properties.RaiseEditValueChanged(Me)
         End Sub
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            If quiet Then Return
             If SelectedIndex >= 0 AndAlso SelectedIndex < _properties.Items.Count Then SetEditValue(_properties.Items(SelectedIndex))
             MyBase.OnSelectedIndexChanged(e)
             _properties.RaiseSelectedIndexChanged(Me)
         End Sub
         Protected Overrides Sub OnSelectedValueChanged(e As EventArgs)
+            If quiet Then Return
+            ' Mono raises this before SelectedIndexChanged: the edit value (and OldEditValue) must be new already.
+            If SelectedIndex >= 0 AndAlso SelectedIndex < _properties.Items.Count Then SetEditValue(_properties.Items(SelectedIndex))
             MyBase.OnSelectedValueChanged(e)
             _properties.RaiseSelectedValueChanged(Me)
         End Sub
+        Private quiet As Boolean
         Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If quiet Then Return
+            If SelectedIndex >= 0 AndAlso SelectedIndex < _properties.Items.Count AndAlso Text <> Convert.ToString(_properties.Items(SelectedIndex)) Then
+                ' A text that is no item leaves no item selected, so choosing the former item again is a change.
+                Dim t = Text, ss = SelectionStart
+                quiet = True
+                SelectedIndex = -1
+                Text = t
+                SelectionStart = ss
+                quiet = False
+            End If
             If SelectedIndex < 0 OrElse SelectedIndex >= _properties.Items.Count OrElse
                Text <> Convert.ToString(_properties.Items(SelectedIndex)) Then SetEditValue(Text)
             MyBase.OnTextChanged(e)
+        End Sub
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            ' An edit value that is an item is the selected item (Mono would select it on drop-down, as a change).
+            If SelectedIndex < 0 AndAlso FindStringExact(Text) >= 0 Then
+                quiet = True
+                SelectedIndex = FindStringExact(Text)
+                quiet = False
+            End If
+            ' The list is as wide as its longest item, also under a glyph-only editor.
+            DropDownWidth = Math.Max(Width, Items.Cast(Of Object).Select(Function(i) TextRenderer.MeasureText(GetItemText(i), Font).Width + 25).DefaultIfEmpty(0).Max())
+            MyBase.OnMouseDown(e)
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
             Dim q As New CancelEventArgs
@@ -337,6 +376,15 @@ Namespace DevExpress.XtraEditors
             RaiseEvent CloseUp(Me, c)
             _properties.RaiseCloseUp(Me, c)
             RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+        End Sub
+        ''' <summary>Mono's combo shows its text box again as it takes it off a hidden combo, and the text box then loops
+        ''' forever placing its caret when its text area is under 3 pixels wide (a 20-pixel glyph combo): hide it first.</summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then
+                Dim t As Control = TryCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), Control)
+                If t IsNot Nothing Then t.Visible = False
+            End If
+            MyBase.Dispose(disposing)
         End Sub
         ''' <summary>One small button per editor button that is not the drop-down arrow.</summary>
         Private Sub ShowButtons()
