@@ -311,7 +311,7 @@ Partial Public Class PanelSetting
                             ' are taken in intSort order, so a later row for the same slot
                             ' overwrites an earlier one.
                             For Each drwColumn As DataRow In dsPanel.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(strPanelName, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'", "intSort")
-                                strAlignment = drwColumn("strAlignment").ToString
+                                strAlignment = Misc.GetColumnValue(drwColumn, "strAxis", drwColumn("strAlignment").ToString)
                                 If strAlignment = "Series1AxisX" Then
                                     cboFieldNameSeries1AxisX.Text = drwColumn("strColumn").ToString
                                     txtCaptionSeries1AxisX.Text = drwColumn("strCaption").ToString
