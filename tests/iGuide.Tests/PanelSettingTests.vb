@@ -89,4 +89,92 @@ Public Class PanelSettingTests
         Assert.Equal(2, ds.Tables("tblSMDashboardPanelColumn").Rows.Count)
         File.Delete(strFile)
     End Sub
+    ' Runs action and answers its modal windows: a file dialog gets strFile and Open, any other OK.
+    Private Function Opening(strFile As String, action As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       captions.Add(f.Text)
+                                       Dim all = Descendants(f).ToList()
+                                       Dim open = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
+                                       If open Is Nothing Then f.DialogResult = DialogResult.OK : Continue For
+                                       all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                       open.PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return captions
+    End Function
+
+    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
+    End Function
+
+    <Fact>
+    Public Sub Import_ReadsAnExportedPanelBack_RefusesADuplicateNameAndAnUnreadableFile()
+        NewDashboard(False)
+        NewPanel("My Invoices").Close()
+        Dim strFile As String = Functions.ExportPanel("My Invoices", False)
+        Dim frm As New PanelSetting
+        frm.Show()
+        Assert.Contains("Duplicate Panel Name", Opening(strFile, AddressOf frm.btnImport.PerformClick))
+        Assert.Equal("", frm.txtPanelName.Text)
+        frm.Close()
+        NewDashboard(False)
+        frm = New PanelSetting
+        frm.Show()
+        Assert.Equal({"Import Dashboard Panel"}, Opening(strFile, AddressOf frm.btnImport.PerformClick))
+        frm.btnSave.PerformClick()
+        frm.Close()
+        Assert.Equal(2, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'My Invoices' AND strType = 'Grid'"))
+        File.WriteAllText(strFile, "not a panel")
+        frm = New PanelSetting
+        frm.Show()
+        Assert.Equal(2, Opening(strFile, AddressOf frm.btnImport.PerformClick).Count) ' the file dialog, then the error
+        Assert.Equal("", frm.txtPanelName.Text)
+        frm.Close()
+        File.Delete(strFile)
+    End Sub
+
+    <Fact>
+    Public Sub Delete_AsksFirst_ThenRemovesThePanelAndItsColumns()
+        NewDashboard(True)
+        DashboardData._gstrPanel = "SAMPLE Customer List"
+        Dim frm As New PanelSetting
+        frm.Show()
+        Assert.Contains("Delete Panel", Answering(DialogResult.No, AddressOf frm.btnDelete.PerformClick))
+        Assert.Equal(4, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'SAMPLE Customer List'"))
+        Answering(DialogResult.Yes, AddressOf frm.btnDelete.PerformClick)
+        Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'SAMPLE Customer List'"))
+        Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'SAMPLE Customer List'"))
+        Assert.False(frm.Visible)
+    End Sub
+
+    ' Panel List: a panel's Delete button (the second in its first cell), then Cancel or OK.
+    Private Sub DeleteFromList(strPanel As String, blnOk As Boolean)
+        Dim frm As New PanelList
+        frm.Show()
+        Application.DoEvents() ' the grid shows its columns
+        Dim g = frm.grdPanelList.Controls.OfType(Of DataGridView).Single()
+        Dim intRow = Enumerable.Range(0, frm.gvwPanelList.DataRowCount).First(Function(i) CStr(frm.gvwPanelList.GetDataRow(i)("strPanelName")) = strPanel)
+        Dim dc = g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible AndAlso c.DisplayIndex = 0)
+        Assert.Contains("Delete Panel", Answering(DialogResult.Yes, Sub()
+                                                                       frm.gvwPanelList.OnCellMouseClick(New DataGridViewCellMouseEventArgs(dc.Index, intRow, dc.Width - 4, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                                                                       Application.DoEvents()
+                                                                   End Sub))
+        If blnOk Then frm.btnOk.PerformClick() Else frm.btnCancel.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub PanelList_DeleteIsKeptOnlyOnOk()
+        NewDashboard(True)
+        DeleteFromList("SAMPLE Customer List", False)
+        Assert.Equal(1, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'SAMPLE Customer List'"))
+        DeleteFromList("SAMPLE Customer List", True)
+        Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'SAMPLE Customer List'"))
+        Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'SAMPLE Customer List'"))
+    End Sub
 End Class
