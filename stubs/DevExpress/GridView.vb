@@ -318,6 +318,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             OnNewRow(_dv.Count - 1)
         End Sub
 
+        ''' <summary>The new item row: a row is added, set up by InitNewRow and kept at once.</summary>
+        Friend Sub AddNewItemRow()
+            AddNewRow()
+            CommitNewRow()
+            OnFocusedRowMoved()
+        End Sub
+
         Protected Sub OnNewRow(rowHandle As Integer)
             _focused = rowHandle
             RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
@@ -834,7 +841,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.AllowUserToOrderColumns = OptionsCustomization.AllowColumnMoving
                 g.AllowUserToResizeColumns = OptionsCustomization.AllowColumnResizing
                 g.AllowUserToResizeRows = OptionsCustomization.AllowRowSizing
-                g.AllowUserToAddRows = OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.Editable
+                ' Mono's DataGridView loses a bound DataView's pending new row; the grid control's own strip adds rows instead.
+                g.AllowUserToAddRows = False
+                GridControl.NewRowStrip.Visible = OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.Editable
                 g.ReadOnly = Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly
                 g.MultiSelect = OptionsSelection.MultiSelect
                 If RowHeight > 0 Then g.RowTemplate.Height = Math.Max(RowHeight, g.Font.Height + 4)

@@ -203,6 +203,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly GroupStrip As New Label
         Friend ReadOnly FilterStrip As New Label
         Friend ReadOnly FooterStrip As New Panel
+        Friend ReadOnly NewRowStrip As New Label With {.Dock = DockStyle.Bottom, .Height = 18, .Visible = False, .Text = "  Click here to add a new row", .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.Window}
         Friend ReadOnly Editor As New GridCellEditor With {.Visible = False}
 
         Public ReadOnly Property ViewCollection As New ViewCollection
@@ -239,6 +240,7 @@ Namespace DevExpress.XtraGrid
             Controls.Add(GroupStrip)
             Controls.Add(FilterStrip)
             Controls.Add(FooterStrip)
+            Controls.Add(NewRowStrip)
             Controls.Add(Editor)
             Size = New Size(400, 200)
             AddHandler Grid.CellFormatting, Sub(s, e) If View() IsNot Nothing Then View.OnCellFormatting(e)
@@ -260,6 +262,10 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.Scroll, Sub(s, e) FooterStrip.Invalidate()
             AddHandler FooterStrip.Paint, Sub(s, e) If View() IsNot Nothing Then View.PaintFooter(e.Graphics)
             AddHandler GroupStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ShowGroupChooser()
+            AddHandler NewRowStrip.Click, Sub(s, e)
+                                           Grid.Focus()
+                                           If View() IsNot Nothing Then View.AddNewItemRow()
+                                       End Sub
             AddHandler FilterStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ActiveFilterString = ""
         End Sub
 
