@@ -106,12 +106,10 @@ Public Class ReportDuplicate
                         dtFilter = ds.Tables("tblSMReportFilter")
                         dtFilter.PrimaryKey = New DataColumn() {dtFilter.Columns("intID")}
 
-                        ' ToTable copies the rows as the grid's view presents them. intID runs
-                        ' 1000000, 2000000, 3000000 and so on. With intID as primary key, a clash
-                        ' throws and is only logged, and the save below still runs with the rows
-                        ' added before it.
+                        ' ToTable copies the rows as the grid's view presents them. Each copy takes
+                        ' the next intID after the highest one held.
                         For Each drFilter In CType(frmReportSetting.grdFilter.DataSource, DataView).ToTable().Rows
-                            item = item + 1000000
+                            item = Val(dtFilter.Compute("Max(intID)", "").ToString) + 1
 
                             dr = Nothing
                             dr = dtFilter.NewRow()

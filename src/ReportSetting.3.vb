@@ -384,10 +384,9 @@ Partial Public Class ReportSetting
                         intID = dsNewFilter("intID")
                         drNewReport = dt.Rows.Find(intID)
                     Else
-                        ' New filter rows get temporary intID values 1000000, 2000000, 3000000 and
-                        ' so on, in grid order. These are distinct from each other, so adding
-                        ' several new rows in one save does not collide on the intID primary key.
-                        intCount += 1000000
+                        ' New filter rows get the next intID after the highest one held, in grid
+                        ' order, so they collide neither with each other nor with earlier saves.
+                        intCount = Val(dt.Compute("Max(intID)", "").ToString) + 1
                         drNewReport = Nothing
                     End If
 

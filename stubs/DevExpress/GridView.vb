@@ -869,7 +869,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 GridControl.FooterStrip.Invalidate()
                 OnFocusedRowMoved()
             Catch ex As Exception
-                Diagnostics.Trace.WriteLine("GridView.SyncDisplay: " & ex.Message)
+                Diagnostics.Trace.WriteLine("GridView.SyncDisplay: " & ex.Message) : Console.WriteLine("SYNC " & ex.ToString())
             Finally
                 _syncing = False
             End Try
