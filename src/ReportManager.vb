@@ -258,7 +258,7 @@ Public Class ReportManager
     ''' Reorders by swapping the intSort values of the focused row and its neighbour, not by moving
     ''' rows. The report grid's DataView sorts on "intSort Asc", so the swap changes the display
     ''' order. Example: the focused row has intSort 4 and the row above has 3; after Move Up they
-    ''' hold 3 and 4. Only the in-memory DataRows change in this method.
+    ''' hold 3 and 4. The new order is saved at once.
     ''' </summary>
     Public Sub ReportSort(ByVal view As GridView, ByVal blnUp As Boolean)
         Dim newRow As Integer = 1
@@ -283,6 +283,7 @@ Public Class ReportManager
             ' If both rows carry the same intSort value, the swap leaves the order unchanged.
             rowBase("intSort") = intOrder2
             rowChange("intSort") = intOrder1
+            DashboardData.ReportDatabaseSave(ds, "tblSMReport")
 
             'Move to the next/previous Row
             view.FocusedRowHandle = selRow + newRow
