@@ -322,7 +322,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub AddNewItemRow()
             AddNewRow()
             CommitNewRow()
-            OnFocusedRowMoved()
         End Sub
 
         Protected Sub OnNewRow(rowHandle As Integer)

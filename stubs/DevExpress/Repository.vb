@@ -149,7 +149,10 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class EditorButtonCollection
         Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
         Public Event CollectionChanged As EventHandler
+        ''' <summary>True while the collection holds only the editor's default button, which the designer's AddRange replaces.</summary>
+        Friend DefaultOnly As Boolean
         Public Sub AddRange(buttons As IEnumerable(Of EditorButton))
+            If DefaultOnly Then DefaultOnly = False : Clear()
             For Each b In buttons
                 Add(b)
             Next
@@ -412,6 +415,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event ButtonPressed As ButtonPressedEventHandler
         Public Sub New()
             Buttons.Add(New EditorButton)
+            Buttons.DefaultOnly = True
         End Sub
         ''' <summary>Raises ButtonPressed and ButtonClick for one of the editor's buttons (sender: the editor).</summary>
         Public Sub RaiseButtonClick(e As ButtonPressedEventArgs)

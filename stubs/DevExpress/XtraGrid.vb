@@ -264,7 +264,13 @@ Namespace DevExpress.XtraGrid
             AddHandler GroupStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ShowGroupChooser()
             AddHandler NewRowStrip.Click, Sub(s, e)
                                            Grid.Focus()
-                                           If View() IsNot Nothing Then View.AddNewItemRow()
+                                           If View() Is Nothing Then Return
+                                           View.AddNewItemRow()
+                                           ' Mono's grid can keep stale rows from the view's add events: show the list afresh.
+                                           Dim h = View.FocusedRowHandle
+                                           If Grid.DataSource IsNot Nothing Then CType(Grid.BindingContext(Grid.DataSource), CurrencyManager).Refresh()
+                                           View.FocusedRowHandle = h
+                                           View.OnFocusedRowMoved()
                                        End Sub
             AddHandler FilterStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ActiveFilterString = ""
         End Sub
