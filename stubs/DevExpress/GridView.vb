@@ -1069,7 +1069,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             Dim col = CType(g.Columns(e.ColumnIndex).Tag, GridColumn)
             Dim r = g.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
-            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso ClickCellButton(e.RowIndex, col, r, New Point(r.X + e.X, r.Y + e.Y)) Then Return
+            Dim pt As New Point(r.X + e.X, r.Y + e.Y)
+            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso CellButtons(col, r).Any(Function(t) t.Item2.Contains(pt)) Then
+                ' After the grid's own click handling: the button's action may remove the clicked row.
+                g.BeginInvoke(New MethodInvoker(Sub() ClickCellButton(e.RowIndex, col, r, pt)))
+                Return
+            End If
             Dim me2 As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X, r.Y + e.Y, e.Delta)
             RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(me2, e.RowIndex, col, GetRowCellValue(e.RowIndex, col)))
         End Sub
