@@ -205,7 +205,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property DataRowCount As Integer
             Get
-                Return If(Data() Is Nothing, 0, _dv.Count)
+                ' A row being added (the last one until it is kept) is not yet a data row.
+                Return If(Data() Is Nothing, 0, _dv.Count - If(_newRow IsNot Nothing, 1, 0))
             End Get
         End Property
 
@@ -216,7 +217,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
-            Return rowHandle >= 0 AndAlso rowHandle < DataRowCount
+            Return rowHandle >= 0 AndAlso rowHandle < If(Data() Is Nothing, 0, _dv.Count)
         End Function
 
         Public Function GetRow(rowHandle As Integer) As Object
@@ -286,7 +287,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Property FocusedRowHandle As Integer
             Get
-                Dim n = DataRowCount
+                Dim n = If(Data() Is Nothing, 0, _dv.Count)
                 If n = 0 Then Return XtraGrid.GridControl.InvalidRowHandle
                 If _focused >= n Then _focused = n - 1
                 If _focused < 0 Then _focused = 0

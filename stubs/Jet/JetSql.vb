@@ -42,6 +42,11 @@ Friend Module JetSql
             ' An added auto-number column numbers the rows already there, as Jet does.
             m1 = Regex.Match(code, "^ALTER\s+TABLE\s+(\S+)\s+ADD\s+(?:COLUMN\s+)?(\S+)\s+(COUNTER|\w+\s+IDENTITY)", IC)
             If m1.Success Then code &= "; UPDATE " & m1.Groups(1).Value & " SET " & m1.Groups(2).Value & " = rowid"
+            ' A COUNTER that is the table's key never hands out a number again after a delete, as in Jet
+            m1 = Regex.Match(code, ",\s*CONSTRAINT\s+\[?\w+\]?\s+PRIMARY\s+KEY\s*\(\s*(\w+)\s*\)", IC)
+            If m1.Success AndAlso Regex.IsMatch(code, "\b" & m1.Groups(1).Value & "\s+COUNTER\b", IC) Then
+                code = Regex.Replace(code.Remove(m1.Index, m1.Length), "\b" & m1.Groups(1).Value & "\s+COUNTER\b", m1.Groups(1).Value & " INTEGER PRIMARY KEY AUTOINCREMENT", IC)
+            End If
             ' COUNTER: an INTEGER primary key numbers new rows by itself
             code = Regex.Replace(code, "\b(COUNTER|\w+\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?)", "INTEGER", IC)
             ' Jet compares text without regard to case
