@@ -70,7 +70,7 @@ Public Class ReportDuplicate
                     Dim drReport2() As DataRow = ds.Tables("tblSMReport").Select("strReportName = '" & Replace(Me.txtOriginalReportName.Text, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     For xx As Integer = 0 To drReport2.Length - 1
                         drReport = drReport2(xx)
-                        bytReport = drReport("oleReport")
+                        bytReport = TryCast(drReport("oleReport"), Byte())
                         Exit For
                     Next
 

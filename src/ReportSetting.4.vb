@@ -167,8 +167,8 @@ Partial Public Class ReportSetting
                 Dim drFilter As DataRow
 
                 ' dsReport must already hold both tblSMReport and tblSMReportFilter. Matching
-                ' escapes quotes the same way as the designer lookup, and only the first matching
-                ' row in each table is marked.
+                ' escapes quotes the same way as the designer lookup; the first matching report
+                ' row and all of its filter rows are marked.
                 For Each drCurrent In dsReport.Tables("tblSMReport").Select("strReportName = '" & Replace(txtReportName.Text, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     drCurrent.Delete()
                     Exit For
@@ -176,7 +176,6 @@ Partial Public Class ReportSetting
 
                 For Each drFilter In dsReport.Tables("tblSMReportFilter").Select("strReportName = '" & Replace(txtReportName.Text, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     drFilter.Delete()
-                    Exit For
                 Next
 
                 ' Delete() only marks the rows, and nothing leaves the database until this save.

@@ -206,7 +206,7 @@ Module Reports
 
             For Each drReport In brdsDashboarddb.Tables("tblSMReport").Select("strReportName = '" & Replace(strReportName, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                 'Report record and binary object
-                bytReport = drReport("oleReport")
+                bytReport = TryCast(drReport("oleReport"), Byte())
                 Exit For
             Next
 
@@ -311,7 +311,7 @@ Module Reports
 
             For Each drReport In brdsWorkSpace.Tables(0).Rows
                 'Report record and binary object
-                bytReport = drReport("oleReport")
+                bytReport = TryCast(drReport("oleReport"), Byte())
                 Exit For
             Next
 
