@@ -330,7 +330,7 @@ Module Reports
                 drNew("dtmDateModified") = Date.Now
                 drNew("strSize") = Misc.GetColumnValue(drReport, "strSize", "")
 
-                intSort = CInt(AccessData.GetDefaultValue("SELECT Max(intSort) AS intMax FROM tblSMReport WHERE strGroup = """ & Replace(Misc.GetColumnValue(drReport, "strGroup", ""), """", """""") & """"))
+                intSort = CInt(AccessData.GetDefaultValue("SELECT Max(intSort) AS intMax FROM tblSMReport WHERE strGroup = """ & Replace(strGroup, """", """""") & """"))
                 drNew("intSort") = intSort + 1
                 'Public fields
                 drNew("strUserName") = DashboardData._gstrUserName
