@@ -1013,13 +1013,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Shared Function ButtonText(b As EditorButton) As String
             If b.Caption <> "" Then Return b.Caption
-            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Select Case b.Kind
                 Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down : Return "v"
                 Case ButtonPredefines.Delete, ButtonPredefines.Close : Return "X"
                 Case ButtonPredefines.OK : Return "OK"
                 Case ButtonPredefines.Right : Return ">"
             End Select
+            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Return "..."
         End Function
 
