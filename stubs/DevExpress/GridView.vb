@@ -1002,6 +1002,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 b.Index = i
                 If Not b.Visible Then Continue For
                 Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
+                ' Buttons share a narrow cell rather than push one another out of it.
+                w = Math.Min(w, Math.Max(12, (cell.Width - 2) \ Math.Max(1, ri.Buttons.Where(Function(x) x.Visible).Count())))
                 If b.IsLeft Then
                     res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
                 Else
@@ -1079,7 +1081,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim pt As New Point(r.X + e.X, r.Y + e.Y)
             If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso CellButtons(col, r).Any(Function(t) t.Item2.Contains(pt)) Then
                 ' After the grid's own click handling: the button's action may remove the clicked row.
-                g.BeginInvoke(New MethodInvoker(Sub() ClickCellButton(e.RowIndex, col, r, pt)))
+                ' A cell edit the click began is dropped first, or it would be written to whatever row comes next.
+                g.BeginInvoke(New MethodInvoker(Sub()
+                                                    g.CancelEdit() : g.EndEdit()
+                                                    ClickCellButton(e.RowIndex, col, r, pt)
+                                                End Sub))
                 Return
             End If
             Dim me2 As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X, r.Y + e.Y, e.Delta)
