@@ -875,7 +875,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 GridControl.FooterStrip.Invalidate()
                 OnFocusedRowMoved()
             Catch ex As Exception
-                Diagnostics.Trace.WriteLine("GridView.SyncDisplay: " & ex.Message) : Console.WriteLine("SYNC " & ex.ToString())
+                Diagnostics.Trace.WriteLine("GridView.SyncDisplay: " & ex.Message)
             Finally
                 _syncing = False
             End Try
