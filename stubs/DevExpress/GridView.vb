@@ -96,7 +96,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _baseFilter As String = ""
         Private _baseSort As String = ""
         Private _filter As String = ""
-        Private _newRow As DataRowView
+        Protected _newRow As DataRowView
+        Private _initNew As Boolean
         Private _count As Integer
         Protected _focused As Integer = XtraGrid.GridControl.InvalidRowHandle
 
@@ -124,7 +125,9 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub Bind(src As Object)
             _src = src
-            _newRow = Nothing
+            ' A new row still being entered is kept, and the focused row stays focused, when the grid is rebound.
+            CommitNewRow()
+            Dim keep As DataRow = If(_dv IsNot Nothing AndAlso _focused >= 0 AndAlso _focused < _dv.Count, _dv(_focused).Row, Nothing)
             If _dv IsNot Nothing Then RemoveHandler _dv.ListChanged, AddressOf OnListChanged
             _dv = Nothing : _baseFilter = "" : _baseSort = ""
             Dim inner = src
@@ -143,7 +146,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             AddHandler _dv.ListChanged, AddressOf OnListChanged
             ApplyFilterSort()
+            Dim old = _focused
             _focused = If(_dv.Count > 0, 0, XtraGrid.GridControl.InvalidRowHandle)
+            For i = 0 To _dv.Count - 1
+                If _dv(i).Row Is keep Then _focused = i
+            Next
+            ' Binding focuses the first row: handlers that fill editors for the focused row run.
+            If _focused <> old Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, _focused))
         End Sub
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
@@ -205,8 +214,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property DataRowCount As Integer
             Get
-                ' A row being added (the last one until it is kept) is not yet a data row.
-                Return If(Data() Is Nothing, 0, _dv.Count - If(_newRow IsNot Nothing, 1, 0))
+                Return If(Data() Is Nothing, 0, _dv.Count - If(_initNew, 1, 0))
             End Get
         End Property
 
@@ -217,7 +225,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
-            Return rowHandle >= 0 AndAlso rowHandle < If(Data() Is Nothing, 0, _dv.Count)
+            Return rowHandle >= 0 AndAlso Data() IsNot Nothing AndAlso rowHandle < _dv.Count
         End Function
 
         Public Function GetRow(rowHandle As Integer) As Object
@@ -319,15 +327,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             OnNewRow(_dv.Count - 1)
         End Sub
 
-        ''' <summary>The new item row: a row is added, set up by InitNewRow and kept at once.</summary>
-        Friend Sub AddNewItemRow()
-            AddNewRow()
-            CommitNewRow()
-        End Sub
-
         Protected Sub OnNewRow(rowHandle As Integer)
             _focused = rowHandle
-            RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
+            ' As in the new-item row, the row being initialised is not yet among the DataRowCount rows.
+            _initNew = True
+            Try
+                RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
+            Finally
+                _initNew = False
+            End Try
         End Sub
 
         Private Sub CommitNewRow()
@@ -794,9 +802,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _exprCache.Clear()
             Dim g = Dgv()
             If g IsNot Nothing Then
+                If g.IsHandleCreated AndAlso g.Rows.Count <> Data().Count Then g.BeginInvoke(New MethodInvoker(AddressOf ResyncRows))
                 g.Invalidate()
                 GridControl.FooterStrip.Invalidate()
             End If
+        End Sub
+
+        ''' <summary>Mono's DataGridView keeps stray rows after a new row is committed to a sorted DataView: rebinds its rows.</summary>
+        Private Sub ResyncRows()
+            Dim g = Dgv()
+            If g Is Nothing OrElse g.IsCurrentCellInEditMode OrElse g.Rows.Count = Data().Count Then Return
+            CType(g.BindingContext(g.DataSource), CurrencyManager).Refresh()
+            OnFocusedRowMoved()
         End Sub
 
         ''' <summary>Schedules one rebuild of the DataGridView's columns and settings.</summary>
@@ -805,7 +822,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             If g Is Nothing OrElse Not GridControl.IsHandleCreated Then Return
             _syncPending = True
-            GridControl.BeginInvoke(New MethodInvoker(AddressOf SyncDisplay))
+            GridControl.BeginInvoke(New MethodInvoker(Sub() If _syncPending Then SyncDisplay()))
         End Sub
 
         ''' <summary>Shows the data and the visible columns with the view's options in the DataGridView.</summary>
@@ -847,14 +864,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.AllowUserToOrderColumns = OptionsCustomization.AllowColumnMoving
                 g.AllowUserToResizeColumns = OptionsCustomization.AllowColumnResizing
                 g.AllowUserToResizeRows = OptionsCustomization.AllowRowSizing
-                ' Mono's DataGridView loses a bound DataView's pending new row; the grid control's own strip adds rows instead.
-                g.AllowUserToAddRows = False
+                ' The new-item row is a strip above or below the rows (Mono's own add-row loops on a bound DataView).
                 GridControl.NewRowStrip.Visible = OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.Editable
+                GridControl.NewRowStrip.Dock = If(OptionsView.NewItemRowPosition = NewItemRowPosition.Top, DockStyle.Top, DockStyle.Bottom)
                 g.ReadOnly = Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly
                 g.MultiSelect = OptionsSelection.MultiSelect
                 If RowHeight > 0 Then g.RowTemplate.Height = Math.Max(RowHeight, g.Font.Height + 4)
                 If ColumnPanelRowHeight > 0 Then g.ColumnHeadersHeight = Math.Max(ColumnPanelRowHeight, g.Font.Height + 6)
-                g.ScrollBars = If(HorzScrollVisibility = Base.ScrollVisibility.Never, If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.None, ScrollBars.Vertical),
+                g.ScrollBars = If(HorzScrollVisibility = Base.ScrollVisibility.Never OrElse OptionsView.ColumnAutoWidth, If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.None, ScrollBars.Vertical),
                                   If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.Horizontal, ScrollBars.Both))
                 g.CellBorderStyle = If(OptionsView.ShowHorzLines OrElse OptionsView.ShowVertLines, DataGridViewCellBorderStyle.Single, DataGridViewCellBorderStyle.None)
                 If Appearance.HorzLine.BackColor <> Color.Empty Then g.GridColor = Appearance.HorzLine.BackColor
@@ -929,6 +946,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 e.Value = col.DisplayFormat.GetDisplayText(e.Value)
             End If
             e.FormattingApplied = True
+            Dim bs = CellButtons(col, New Rectangle(0, 0, g.Columns(e.ColumnIndex).Width, g.RowTemplate.Height))
+            If bs.Count > 0 Then e.CellStyle.Padding = New Padding(bs.Where(Function(t) t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), 0, bs.Where(Function(t) Not t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), 0)
             Dim app As New AppearanceObject With {.BackColor = e.CellStyle.BackColor, .ForeColor = e.CellStyle.ForeColor, .Font = If(e.CellStyle.Font, g.Font)}
             For Each fc In FormatConditions
                 If fc.Enabled AndAlso (fc.ApplyToRow OrElse fc.Column Is Nothing OrElse fc.Column Is col) AndAlso ConditionMet(fc, row) Then
@@ -996,11 +1015,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim res As New List(Of Tuple(Of EditorButton, Rectangle))
             Dim ri = TryCast(col.ColumnEdit, RepositoryItemButtonEdit)
             If ri Is Nothing OrElse TypeOf ri Is RepositoryItemHyperLinkEdit OrElse col.ShowButtonMode = Base.ShowButtonModeEnum.ShowOnlyInEditor Then Return res
-            Dim l = cell.Left + 1, r = cell.Right - 1
+            Dim l = cell.Left + 1, r = cell.Right - 1, drop = False
             For i = 0 To ri.Buttons.Count - 1
                 Dim b = ri.Buttons(i)
                 b.Index = i
-                If Not b.Visible Then Continue For
+                If Not b.Visible OrElse (drop AndAlso b.IsDropDown) Then Continue For
+                drop = drop OrElse (TypeOf ri Is RepositoryItemComboBox AndAlso b.IsDropDown)
                 Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
                 ' Buttons share a narrow cell rather than push one another out of it.
                 w = Math.Min(w, Math.Max(12, (cell.Width - 2) \ Math.Max(1, ri.Buttons.Where(Function(x) x.Visible).Count())))
@@ -1031,7 +1051,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If col Is Nothing Then Return
             Dim bs = CellButtons(col, e.CellBounds)
             If bs.Count = 0 Then Return
-            e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            ' The cell's text between the left and the right buttons.
+            Dim l = bs.Where(Function(t) t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), r = bs.Where(Function(t) Not t.Item1.IsLeft).Sum(Function(t) t.Item2.Width)
+            Dim sel = (e.State And DataGridViewElementStates.Selected) <> 0
+            TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), If(e.CellStyle.Font, Control.DefaultFont), New Rectangle(e.CellBounds.X + l + 2, e.CellBounds.Y, e.CellBounds.Width - l - r - 4, e.CellBounds.Height),
+                                  If(sel, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
             For Each t In bs
                 ControlPaint.DrawButton(e.Graphics, t.Item2, ButtonState.Normal)
                 TextRenderer.DrawText(e.Graphics, ButtonText(t.Item1), Control.DefaultFont, t.Item2, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
@@ -1044,11 +1069,23 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Function ClickCellButton(rowHandle As Integer, col As GridColumn, cell As Rectangle, pt As Point) As Boolean
             Dim hit = CellButtons(col, cell).FirstOrDefault(Function(t) t.Item2.Contains(pt))
             If hit Is Nothing Then Return False
+            If _newRow IsNot Nothing Then UpdateCurrentRow() ' a new row is added before its buttons act on it
             FocusedRowHandle = rowHandle
             Dim ed = GridControl.Editor
             ed.EditValue = GetRowCellValue(rowHandle, col) : ed.OldEditValue = ed.EditValue
             Dim ri = CType(col.ColumnEdit, RepositoryItemButtonEdit)
             ri.OwnerEdit = ed
+            If TypeOf ri Is RepositoryItemColorEdit AndAlso hit.Item1.IsDropDown Then
+                ' A colour editor's drop-down picks the colour in a ColorDialog; the cell keeps it as an ARGB integer.
+                Using dlg As New ColorDialog With {.FullOpen = True}
+                    Try
+                        dlg.Color = Color.FromArgb(CInt(ed.EditValue))
+                    Catch ex As Exception
+                    End Try
+                    If dlg.ShowDialog() = DialogResult.OK Then SetRowCellValue(rowHandle, col, dlg.Color.ToArgb())
+                End Using
+                Return True
+            End If
             Dim combo = TryCast(ri, RepositoryItemComboBox)
             If combo Is Nothing OrElse Not hit.Item1.IsDropDown Then
                 ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))
@@ -1142,6 +1179,23 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _syncing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim col = CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn)
             OnCellValueChanged(New Base.CellValueChangedEventArgs(e.RowIndex, col, Dgv()(e.ColumnIndex, e.RowIndex).Value))
+        End Sub
+
+        ''' <summary>A click on the new-item strip: a new row (InitNewRow raised), its first editable cell in edit mode.</summary>
+        Friend Sub AddNewRowAndEdit()
+            ' The grid is entered first: a handler of Enter may rebind it, or refuse and move the focus away.
+            Dim g = Dgv()
+            If g Is Nothing Then Return
+            g.Focus()
+            If Not g.Focused Then Return
+            UpdateCurrentRow()
+            AddNewRow()
+            If g Is Nothing OrElse FocusedRowHandle < 0 OrElse FocusedRowHandle >= g.Rows.Count Then Return
+            Dim dc = g.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not c.ReadOnly).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault()
+            g.Focus()
+            If dc Is Nothing Then Return
+            g.CurrentCell = g(dc.Index, FocusedRowHandle)
+            g.BeginEdit(True)
         End Sub
 
         Friend Sub OnUserAddedRow(e As DataGridViewRowEventArgs)

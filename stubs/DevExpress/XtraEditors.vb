@@ -319,12 +319,15 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
             Dim q As New CancelEventArgs
+            Dim wasEmpty = Items.Count = 0
             RaiseEvent QueryPopUp(Me, q)
             _properties.RaiseQueryPopUp(Me, q)
             If q.Cancel Then
                 BeginInvoke(New MethodInvoker(Sub() DroppedDown = False))
                 Return
             End If
+            ' Mono opens no list for an empty combo: one filled by QueryPopUp is opened again.
+            If wasEmpty AndAlso Items.Count > 0 Then BeginInvoke(New MethodInvoker(Sub() DroppedDown = True))
             MyBase.OnDropDown(e)
             _properties.RaisePopup(Me)
         End Sub
@@ -334,6 +337,15 @@ Namespace DevExpress.XtraEditors
             RaiseEvent CloseUp(Me, c)
             _properties.RaiseCloseUp(Me, c)
             RaiseEvent Closed(Me, New ClosedEventArgs(PopupCloseMode.Normal))
+        End Sub
+        ''' <summary>Mono's combo shows its text box again as it takes it off a hidden combo, and the text box then loops
+        ''' forever placing its caret when its text area is under 3 pixels wide (a 20-pixel glyph combo): hide it first.</summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then
+                Dim t As Control = TryCast(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), Control)
+                If t IsNot Nothing Then t.Visible = False
+            End If
+            MyBase.Dispose(disposing)
         End Sub
         ''' <summary>One small button per editor button that is not the drop-down arrow.</summary>
         Private Sub ShowButtons()
@@ -386,6 +398,17 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             _properties.Bind(Me)
             Format = DateTimePickerFormat.Short
+            ' Mono's picker raises DropDown without OnDropDown and never CloseUp: its calendar's hiding stands for it.
+            Dim cal As MonthCalendar = TryCast(GetType(DateTimePicker).GetField("month_calendar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), MonthCalendar)
+            If cal IsNot Nothing Then
+                AddHandler DropDown, Sub()
+                                         OldEditValue = EditValue
+                                         RaiseEvent QueryPopUp(Me, New CancelEventArgs)
+                                     End Sub
+                AddHandler cal.VisibleChanged, Sub()
+                                                   If Not cal.Visible Then OnCloseUp(EventArgs.Empty)
+                                               End Sub
+            End If
         End Sub
         Public ReadOnly Property Properties As RepositoryItemDateEdit
             Get
