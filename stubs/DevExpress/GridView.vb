@@ -834,12 +834,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 If Columns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
                 Dim dv = Data()
-                ' Leave the current cell (and its edit) while its row and column still exist; Mono's grid fails on it afterwards.
-                Try
-                    g.CancelEdit()
-                    g.CurrentCell = Nothing
-                Catch ex As Exception
-                End Try
                 If g.DataSource IsNot dv Then g.DataSource = dv
                 g.Columns.Clear()
                 g.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
