@@ -1016,6 +1016,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If Not b.Visible OrElse (drop AndAlso b.IsDropDown) Then Continue For
                 drop = drop OrElse (TypeOf ri Is RepositoryItemComboBox AndAlso b.IsDropDown)
                 Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
+                ' Buttons share a narrow cell rather than push one another out of it.
+                w = Math.Min(w, Math.Max(12, (cell.Width - 2) \ Math.Max(1, ri.Buttons.Where(Function(x) x.Visible).Count())))
                 If b.IsLeft Then
                     res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
                 Else
@@ -1027,13 +1029,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Shared Function ButtonText(b As EditorButton) As String
             If b.Caption <> "" Then Return b.Caption
-            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Select Case b.Kind
                 Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down : Return "v"
                 Case ButtonPredefines.Delete, ButtonPredefines.Close : Return "X"
                 Case ButtonPredefines.OK : Return "OK"
                 Case ButtonPredefines.Right : Return ">"
             End Select
+            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Return "..."
         End Function
 
@@ -1107,7 +1109,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             Dim col = CType(g.Columns(e.ColumnIndex).Tag, GridColumn)
             Dim r = g.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
-            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso ClickCellButton(e.RowIndex, col, r, New Point(r.X + e.X, r.Y + e.Y)) Then Return
+            Dim pt As New Point(r.X + e.X, r.Y + e.Y)
+            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso CellButtons(col, r).Any(Function(t) t.Item2.Contains(pt)) Then
+                ' After the grid's own click handling: the button's action may remove the clicked row.
+                ' A cell edit the click began is dropped first, or it would be written to whatever row comes next.
+                g.BeginInvoke(New MethodInvoker(Sub()
+                                                    g.CancelEdit() : g.EndEdit()
+                                                    ClickCellButton(e.RowIndex, col, r, pt)
+                                                End Sub))
+                Return
+            End If
             Dim me2 As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X, r.Y + e.Y, e.Delta)
             RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(me2, e.RowIndex, col, GetRowCellValue(e.RowIndex, col)))
         End Sub
