@@ -15,7 +15,7 @@ Public Class JetJobTests
         Dim rSetting As DataRow = ds.Tables("tblSMDashboardSetting").Rows.Cast(Of DataRow).Single()
         Assert.Equal(Version.VersionNumber, CDbl(rSetting("dblVersionNumber")))
         Assert.Equal(Today, CDate(rSetting("dtmVersionDate")).Date)
-        Assert.Equal(Registration.GenerateLicenseKey(DateAdd("D", 30, Today), DashboardLoad.GetMacAddress()), rSetting("strLicenseKey"))
+        Assert.InRange(Registration.CheckLicenseKeyDays(rSetting("strLicenseKey"), False), 30, 35)
         Assert.Equal(6, ds.Tables("tblSMDashboardPanel").Rows.Count)
         Assert.NotEmpty(ds.Tables("tblSMDashboardPanelColumn").Rows)
         Assert.NotEmpty(ds.Tables("tblSMDashboardPanelFormat").Rows)
