@@ -1019,15 +1019,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim ri = TryCast(col.ColumnEdit, RepositoryItemButtonEdit)
             If ri Is Nothing OrElse TypeOf ri Is RepositoryItemHyperLinkEdit OrElse col.ShowButtonMode = Base.ShowButtonModeEnum.ShowOnlyInEditor Then Return res
             Dim l = cell.Left + 1, r = cell.Right - 1, drop = False
-            ' Buttons that together overflow a narrow cell share its width.
-            Dim shown = ri.Buttons.Where(Function(x) x.Visible)
-            Dim narrow = shown.Sum(Function(x) If(x.Width > 0, x.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(x), Control.DefaultFont).Width + 6))) > cell.Width - 2
             For i = 0 To ri.Buttons.Count - 1
                 Dim b = ri.Buttons(i)
                 b.Index = i
                 If Not b.Visible OrElse (drop AndAlso b.IsDropDown) Then Continue For
                 drop = drop OrElse (TypeOf ri Is RepositoryItemComboBox AndAlso b.IsDropDown)
-                Dim w = If(narrow, (cell.Width - 2) \ shown.Count, If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6)))
+                Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
+                ' Buttons share a narrow cell rather than push one another out of it.
+                w = Math.Min(w, Math.Max(12, (cell.Width - 2) \ Math.Max(1, ri.Buttons.Where(Function(x) x.Visible).Count())))
                 If b.IsLeft Then
                     res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
                 Else
@@ -1039,13 +1038,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Shared Function ButtonText(b As EditorButton) As String
             If b.Caption <> "" Then Return b.Caption
-            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Select Case b.Kind
                 Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down : Return "v"
                 Case ButtonPredefines.Delete, ButtonPredefines.Close : Return "X"
                 Case ButtonPredefines.OK : Return "OK"
                 Case ButtonPredefines.Right : Return ">"
             End Select
+            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Return "..."
         End Function
 
@@ -1093,8 +1092,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return True
             End If
             Dim combo = TryCast(ri, RepositoryItemComboBox)
-            ' Every button raises ButtonClick, after the grid's own mouse handling: the handler may delete the row under the mouse.
-            GridControl.BeginInvoke(New MethodInvoker(Sub() ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))))
+            ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1)) ' every button raises ButtonClick
             If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex Then ' the action button also opens the list
                 Return True
             End If
@@ -1122,7 +1120,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             Dim col = CType(g.Columns(e.ColumnIndex).Tag, GridColumn)
             Dim r = g.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
-            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso ClickCellButton(e.RowIndex, col, r, New Point(r.X + e.X, r.Y + e.Y)) Then Return
+            Dim pt As New Point(r.X + e.X, r.Y + e.Y)
+            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso CellButtons(col, r).Any(Function(t) t.Item2.Contains(pt)) Then
+                ' After the grid's own click handling: the button's action may remove the clicked row.
+                ' A cell edit the click began is dropped first, or it would be written to whatever row comes next.
+                g.BeginInvoke(New MethodInvoker(Sub()
+                                                    g.CancelEdit() : g.EndEdit()
+                                                    ClickCellButton(e.RowIndex, col, r, pt)
+                                                End Sub))
+                Return
+            End If
             Dim me2 As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X, r.Y + e.Y, e.Delta)
             RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(me2, e.RowIndex, col, GetRowCellValue(e.RowIndex, col)))
         End Sub
@@ -1172,9 +1179,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseShowingEditor(ce)
             Dim be = TryCast(CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn)?.ColumnEdit, RepositoryItemButtonEdit)
             e.Cancel = ce.Cancel OrElse (be IsNot Nothing AndAlso be.TextEditStyle = TextEditStyles.HideTextEditor) ' no text editor: the value comes from the list
-            ' Mono edits the current cell when it is clicked: not when the click is on one of its buttons.
-            Dim p = Dgv().PointToClient(Control.MousePosition)
-            If be IsNot Nothing AndAlso Control.MouseButtons <> MouseButtons.None AndAlso CellButtons(CType(Dgv().Columns(e.ColumnIndex).Tag, GridColumn), Dgv().GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)).Any(Function(t) t.Item2.Contains(p)) Then e.Cancel = True
         End Sub
 
         Friend Sub OnGridCellValueChanged(e As DataGridViewCellEventArgs)

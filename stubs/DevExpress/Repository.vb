@@ -149,9 +149,10 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class EditorButtonCollection
         Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
         Public Event CollectionChanged As EventHandler
-        Friend Initial As EditorButton ' the editor's own default button, which a designer's AddRange lists again
+        ''' <summary>True while the collection holds only the editor's default button, which the designer's AddRange replaces.</summary>
+        Friend DefaultOnly As Boolean
         Public Sub AddRange(buttons As IEnumerable(Of EditorButton))
-            If Count = 1 AndAlso Item(0) Is Initial Then Clear()
+            If DefaultOnly Then DefaultOnly = False : Clear()
             For Each b In buttons
                 Add(b)
             Next
@@ -413,8 +414,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event ButtonClick As ButtonPressedEventHandler
         Public Event ButtonPressed As ButtonPressedEventHandler
         Public Sub New()
-            Buttons.Initial = New EditorButton
-            Buttons.Add(Buttons.Initial)
+            Buttons.Add(New EditorButton)
+            Buttons.DefaultOnly = True
         End Sub
         ''' <summary>Raises ButtonPressed and ButtonClick for one of the editor's buttons (sender: the editor).</summary>
         Public Sub RaiseButtonClick(e As ButtonPressedEventArgs)
