@@ -538,7 +538,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property EnableAppearanceEvenRow As Boolean
         Public Property EnableAppearanceOddRow As Boolean
         Public Property HeaderFilterButtonShowMode As XtraEditors.Controls.FilterButtonShowMode
-        Public Property NewItemRowPosition As NewItemRowPosition = NewItemRowPosition.None
+        Private _newItemRowPosition As NewItemRowPosition
+        Friend View As GridView
+        ''' <summary>Set after the grid is bound (Report Groups does): the view shows or hides its new-item strip.</summary>
+        Public Property NewItemRowPosition As NewItemRowPosition
+            Get
+                Return _newItemRowPosition
+            End Get
+            Set(value As NewItemRowPosition)
+                _newItemRowPosition = value
+                View?.LayoutChanged()
+            End Set
+        End Property
         Public Property ShowFilterPanelMode As Base.ShowFilterPanelMode
         Public Property ShowGroupedColumns As Boolean
     End Class
@@ -620,7 +631,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public ReadOnly Property Appearance As New GridViewAppearances
         Public ReadOnly Property AppearancePrint As New GridViewAppearances
-        Public ReadOnly Property OptionsView As New GridOptionsView
+        Public ReadOnly Property OptionsView As New GridOptionsView With {.View = Me}
         Public ReadOnly Property OptionsCustomization As New GridOptionsCustomization
         Public ReadOnly Property OptionsBehavior As New GridOptionsBehavior
         Public ReadOnly Property OptionsFilter As New GridOptionsFilter
