@@ -373,11 +373,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub DeleteRow(rowHandle As Integer)
             Dim r = CType(GetRow(rowHandle), DataRowView)
             If r Is Nothing Then Return
+            Dim blnFocused = rowHandle = FocusedRowHandle
             If r Is _newRow Then
                 _newRow = Nothing
                 r.CancelEdit()
             Else
                 r.Delete()
+            End If
+            ' The focus passes to the next row (Report Settings rebuilds its condition list for that row's type).
+            If blnFocused AndAlso IsValidRowHandle(FocusedRowHandle) Then
+                OnFocusedRowMoved()
+                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(rowHandle, FocusedRowHandle))
             End If
         End Sub
 

@@ -354,7 +354,10 @@ Namespace DevExpress.XtraEditors
             End If
             ' The list is as wide as its longest item, also under a glyph-only editor.
             DropDownWidth = Math.Max(Width, Items.Cast(Of Object).Select(Function(i) TextRenderer.MeasureText(GetItemText(i), Font).Width + 25).DefaultIfEmpty(0).Max())
+            Dim wasOpen = DroppedDown
             MyBase.OnMouseDown(e)
+            ' With no text editor, a click on the text opens the list (Report Settings' template combo).
+            If _properties.TextEditStyle <> TextEditStyles.Standard AndAlso Not wasOpen AndAlso Not DroppedDown Then DroppedDown = True
         End Sub
         Protected Overrides Sub OnDropDown(e As EventArgs)
             Dim q As New CancelEventArgs
