@@ -383,6 +383,7 @@ Namespace DevExpress.XtraReports.UI
         ''' the saved layout.</summary>
         Public Shared Function FromStream(stream As Stream, loadState As Boolean) As XtraReport
             Dim start As Long = stream.Position
+            If stream.Length = start Then Return Nothing ' no layout (the sample report's empty oleReport): the caller builds one
             Dim doc As New XmlDocument()
             doc.Load(stream)
             stream.Position = start
