@@ -1066,7 +1066,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim ri = CType(col.ColumnEdit, RepositoryItemButtonEdit)
             ri.OwnerEdit = ed
             Dim combo = TryCast(ri, RepositoryItemComboBox)
-            If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex Then ' the action button opens the list
+            If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex OrElse Not (hit.Item1.IsDropDown OrElse combo.ActionButtonIndex > 0) Then ' the action button (a set one, or the arrow) opens the list
                 ' After the grid's own mouse handling: the handler may delete the row under the mouse.
                 GridControl.BeginInvoke(New MethodInvoker(Sub() ri.RaiseButtonClick(New ButtonPressedEventArgs(hit.Item1))))
                 Return True

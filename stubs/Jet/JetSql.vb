@@ -42,6 +42,13 @@ Friend Module JetSql
             ' An added auto-number column numbers the rows already there, as Jet does.
             m1 = Regex.Match(code, "^ALTER\s+TABLE\s+(\S+)\s+ADD\s+(?:COLUMN\s+)?(\S+)\s+(COUNTER|\w+\s+IDENTITY)", IC)
             If m1.Success Then code &= "; UPDATE " & m1.Groups(1).Value & " SET " & m1.Groups(2).Value & " = rowid"
+            ' A COUNTER key, as in Jet, never reuses a number (AUTOINCREMENT): a row added after others were deleted
+            ' does not take the number of a row that is inserted again with its own number.
+            m1 = Regex.Match(code, "^CREATE\s+TABLE\b.*\b(\w+)\s+COUNTER\b.*(,\s*CONSTRAINT\s+\[?\w+\]?\s+PRIMARY\s+KEY\s*\(\s*(\w+)\s*\))", IC)
+            If m1.Success AndAlso String.Equals(m1.Groups(1).Value, m1.Groups(3).Value, StringComparison.OrdinalIgnoreCase) Then
+                code = code.Replace(m1.Groups(2).Value, "")
+                code = Regex.Replace(code, "\b" & m1.Groups(1).Value & "\s+COUNTER\b", m1.Groups(1).Value & " INTEGER PRIMARY KEY AUTOINCREMENT", IC)
+            End If
             ' COUNTER: an INTEGER primary key numbers new rows by itself
             code = Regex.Replace(code, "\b(COUNTER|\w+\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?)", "INTEGER", IC)
             ' Jet compares text without regard to case
