@@ -206,7 +206,7 @@ Module Reports
 
             For Each drReport In brdsDashboarddb.Tables("tblSMReport").Select("strReportName = '" & Replace(strReportName, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                 'Report record and binary object
-                bytReport = drReport("oleReport")
+                bytReport = TryCast(drReport("oleReport"), Byte())
                 Exit For
             Next
 
@@ -311,7 +311,7 @@ Module Reports
 
             For Each drReport In brdsWorkSpace.Tables(0).Rows
                 'Report record and binary object
-                bytReport = drReport("oleReport")
+                bytReport = TryCast(drReport("oleReport"), Byte())
                 Exit For
             Next
 
@@ -330,7 +330,7 @@ Module Reports
                 drNew("dtmDateModified") = Date.Now
                 drNew("strSize") = Misc.GetColumnValue(drReport, "strSize", "")
 
-                intSort = CInt(AccessData.GetDefaultValue("SELECT Max(intSort) AS intMax FROM tblSMReport WHERE strGroup = """ & Replace(Misc.GetColumnValue(drReport, "strGroup", ""), """", """""") & """"))
+                intSort = CInt(AccessData.GetDefaultValue("SELECT Max(intSort) AS intMax FROM tblSMReport WHERE strGroup = """ & Replace(strGroup, """", """""") & """"))
                 drNew("intSort") = intSort + 1
                 'Public fields
                 drNew("strUserName") = DashboardData._gstrUserName

@@ -125,7 +125,9 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub Bind(src As Object)
             _src = src
-            _newRow = Nothing
+            ' A new row still being entered is kept, and the focused row stays focused, when the grid is rebound.
+            CommitNewRow()
+            Dim keep As DataRow = If(_dv IsNot Nothing AndAlso _focused >= 0 AndAlso _focused < _dv.Count, _dv(_focused).Row, Nothing)
             If _dv IsNot Nothing Then RemoveHandler _dv.ListChanged, AddressOf OnListChanged
             _dv = Nothing : _baseFilter = "" : _baseSort = ""
             Dim inner = src
@@ -144,7 +146,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             AddHandler _dv.ListChanged, AddressOf OnListChanged
             ApplyFilterSort()
+            Dim old = _focused
             _focused = If(_dv.Count > 0, 0, XtraGrid.GridControl.InvalidRowHandle)
+            For i = 0 To _dv.Count - 1
+                If _dv(i).Row Is keep Then _focused = i
+            Next
+            ' Binding focuses the first row: handlers that fill editors for the focused row run.
+            If _focused <> old Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, _focused))
         End Sub
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
@@ -823,7 +831,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             If g Is Nothing OrElse Not GridControl.IsHandleCreated Then Return
             _syncPending = True
-            GridControl.BeginInvoke(New MethodInvoker(AddressOf SyncDisplay))
+            GridControl.BeginInvoke(New MethodInvoker(Sub() If _syncPending Then SyncDisplay()))
         End Sub
 
         ''' <summary>Shows the data and the visible columns with the view's options in the DataGridView.</summary>
@@ -866,7 +874,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.MultiSelect = OptionsSelection.MultiSelect
                 If RowHeight > 0 Then g.RowTemplate.Height = Math.Max(RowHeight, g.Font.Height + 4)
                 If ColumnPanelRowHeight > 0 Then g.ColumnHeadersHeight = Math.Max(ColumnPanelRowHeight, g.Font.Height + 6)
-                g.ScrollBars = If(HorzScrollVisibility = Base.ScrollVisibility.Never, If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.None, ScrollBars.Vertical),
+                g.ScrollBars = If(HorzScrollVisibility = Base.ScrollVisibility.Never OrElse OptionsView.ColumnAutoWidth, If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.None, ScrollBars.Vertical),
                                   If(VertScrollVisibility = Base.ScrollVisibility.Never, ScrollBars.Horizontal, ScrollBars.Both))
                 g.CellBorderStyle = If(OptionsView.ShowHorzLines OrElse OptionsView.ShowVertLines, DataGridViewCellBorderStyle.Single, DataGridViewCellBorderStyle.None)
                 If Appearance.HorzLine.BackColor <> Color.Empty Then g.GridColor = Appearance.HorzLine.BackColor
@@ -941,6 +949,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 e.Value = col.DisplayFormat.GetDisplayText(e.Value)
             End If
             e.FormattingApplied = True
+            Dim bs = CellButtons(col, New Rectangle(0, 0, g.Columns(e.ColumnIndex).Width, g.RowTemplate.Height))
+            If bs.Count > 0 Then e.CellStyle.Padding = New Padding(bs.Where(Function(t) t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), 0, bs.Where(Function(t) Not t.Item1.IsLeft).Sum(Function(t) t.Item2.Width), 0)
             Dim app As New AppearanceObject With {.BackColor = e.CellStyle.BackColor, .ForeColor = e.CellStyle.ForeColor, .Font = If(e.CellStyle.Font, g.Font)}
             For Each fc In FormatConditions
                 If fc.Enabled AndAlso (fc.ApplyToRow OrElse fc.Column Is Nothing OrElse fc.Column Is col) AndAlso ConditionMet(fc, row) Then
@@ -1008,12 +1018,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim res As New List(Of Tuple(Of EditorButton, Rectangle))
             Dim ri = TryCast(col.ColumnEdit, RepositoryItemButtonEdit)
             If ri Is Nothing OrElse TypeOf ri Is RepositoryItemHyperLinkEdit OrElse col.ShowButtonMode = Base.ShowButtonModeEnum.ShowOnlyInEditor Then Return res
-            Dim l = cell.Left + 1, r = cell.Right - 1
+            Dim l = cell.Left + 1, r = cell.Right - 1, drop = False
             For i = 0 To ri.Buttons.Count - 1
                 Dim b = ri.Buttons(i)
                 b.Index = i
-                If Not b.Visible Then Continue For
+                If Not b.Visible OrElse (drop AndAlso b.IsDropDown) Then Continue For
+                drop = drop OrElse (TypeOf ri Is RepositoryItemComboBox AndAlso b.IsDropDown)
                 Dim w = If(b.Width > 0, b.Width, Math.Max(18, TextRenderer.MeasureText(ButtonText(b), Control.DefaultFont).Width + 6))
+                ' Buttons share a narrow cell rather than push one another out of it.
+                w = Math.Min(w, Math.Max(12, (cell.Width - 2) \ Math.Max(1, ri.Buttons.Where(Function(x) x.Visible).Count())))
                 If b.IsLeft Then
                     res.Add(Tuple.Create(b, New Rectangle(l, cell.Top + 1, w, cell.Height - 3))) : l += w
                 Else
@@ -1025,13 +1038,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Shared Function ButtonText(b As EditorButton) As String
             If b.Caption <> "" Then Return b.Caption
-            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Select Case b.Kind
                 Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down : Return "v"
                 Case ButtonPredefines.Delete, ButtonPredefines.Close : Return "X"
                 Case ButtonPredefines.OK : Return "OK"
                 Case ButtonPredefines.Right : Return ">"
             End Select
+            If b.ToolTip <> "" Then Return b.ToolTip.Split(" "c)(0)
             Return "..."
         End Function
 
@@ -1065,6 +1078,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ed.EditValue = GetRowCellValue(rowHandle, col) : ed.OldEditValue = ed.EditValue
             Dim ri = CType(col.ColumnEdit, RepositoryItemButtonEdit)
             ri.OwnerEdit = ed
+            If TypeOf ri Is RepositoryItemColorEdit AndAlso hit.Item1.IsDropDown Then
+                ' A colour editor's drop-down picks the colour in a ColorDialog; the cell keeps it as an ARGB integer.
+                Using dlg As New ColorDialog With {.FullOpen = True}
+                    Try
+                        dlg.Color = Color.FromArgb(CInt(ed.EditValue))
+                    Catch ex As Exception
+                    End Try
+                    If dlg.ShowDialog() = DialogResult.OK Then SetRowCellValue(rowHandle, col, dlg.Color.ToArgb())
+                End Using
+                Return True
+            End If
             Dim combo = TryCast(ri, RepositoryItemComboBox)
             If combo Is Nothing OrElse hit.Item1.Index <> combo.ActionButtonIndex OrElse Not (hit.Item1.IsDropDown OrElse combo.ActionButtonIndex > 0) Then ' the action button (a set one, or the arrow) opens the list
                 ' After the grid's own mouse handling: the handler may delete the row under the mouse.
@@ -1095,7 +1119,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Dgv()
             Dim col = CType(g.Columns(e.ColumnIndex).Tag, GridColumn)
             Dim r = g.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
-            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso ClickCellButton(e.RowIndex, col, r, New Point(r.X + e.X, r.Y + e.Y)) Then Return
+            Dim pt As New Point(r.X + e.X, r.Y + e.Y)
+            If e.Button = MouseButtons.Left AndAlso col IsNot Nothing AndAlso CellButtons(col, r).Any(Function(t) t.Item2.Contains(pt)) Then
+                ' After the grid's own click handling: the button's action may remove the clicked row.
+                ' A cell edit the click began is dropped first, or it would be written to whatever row comes next.
+                g.BeginInvoke(New MethodInvoker(Sub()
+                                                    g.CancelEdit() : g.EndEdit()
+                                                    ClickCellButton(e.RowIndex, col, r, pt)
+                                                End Sub))
+                Return
+            End If
             Dim me2 As New MouseEventArgs(e.Button, e.Clicks, r.X + e.X, r.Y + e.Y, e.Delta)
             RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(me2, e.RowIndex, col, GetRowCellValue(e.RowIndex, col)))
         End Sub
@@ -1155,9 +1188,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>A click on the new-item strip: a new row (InitNewRow raised), its first editable cell in edit mode.</summary>
         Friend Sub AddNewRowAndEdit()
+            ' The grid is entered first: a handler of Enter may rebind it, or refuse and move the focus away.
+            Dim g = Dgv()
+            If g Is Nothing Then Return
+            g.Focus()
+            If Not g.Focused Then Return
             UpdateCurrentRow()
             AddNewRow()
-            Dim g = Dgv()
             If g Is Nothing OrElse FocusedRowHandle < 0 OrElse FocusedRowHandle >= g.Rows.Count Then Return
             Dim dc = g.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not c.ReadOnly).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault()
             g.Focus()

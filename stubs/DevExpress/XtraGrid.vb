@@ -192,7 +192,7 @@ Namespace DevExpress.XtraGrid
     ''' <summary>The grid control: hosts its views' display (a DataGridView) and holds the data source.</summary>
     Public Class GridControl
         Inherits UserControl
-        Implements ISupportInitialize
+        Implements ISupportInitialize, DevExpress.XtraPrinting.IPrintable
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
         Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
@@ -264,6 +264,8 @@ Namespace DevExpress.XtraGrid
             AddHandler FooterStrip.Paint, Sub(s, e) If View() IsNot Nothing Then View.PaintFooter(e.Graphics)
             AddHandler GroupStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ShowGroupChooser()
             AddHandler NewRowStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.AddNewRowAndEdit()
+            ' A click on the blank area below the rows, where the new-item row would be, does the same (the strip may be clipped).
+            AddHandler Grid.MouseClick, Sub(s, e) If View() IsNot Nothing AndAlso NewRowStrip.Visible AndAlso Grid.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.None AndAlso e.Y > Grid.ColumnHeadersHeight Then View.AddNewRowAndEdit()
             AddHandler Leave, Sub(s, e) If View() IsNot Nothing Then View.UpdateCurrentRow()
             AddHandler FilterStrip.Click, Sub(s, e) If View() IsNot Nothing Then View.ActiveFilterString = ""
         End Sub
@@ -281,6 +283,8 @@ Namespace DevExpress.XtraGrid
                 For Each v In ViewCollection
                     v.RefreshData()
                 Next
+                ' Rebound at once: a handler of Enter may set it while the grid is taking a click.
+                If View() IsNot Nothing AndAlso IsHandleCreated Then View.SyncDisplay()
             End Set
         End Property
 
@@ -339,6 +343,21 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
             If View() IsNot Nothing Then View.SyncDisplay()
+        End Sub
+
+        ' Mono raises Enter again when the cell editor is removed while the grid keeps the focus; it is
+        ' raised only when the focus comes from outside (PanelSetting rebinds its grids on Enter).
+        Private _entered As Boolean
+
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            If _entered Then Return
+            _entered = True
+            MyBase.OnEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            _entered = False
+            MyBase.OnLeave(e)
         End Sub
     End Class
 
