@@ -1389,12 +1389,7 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
     End Class
 
     Public Class GridBandCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridBand)
-        Public Sub AddRange(bands As GridBand())
-            For Each b In bands
-                Add(b)
-            Next
-        End Sub
+        Inherits ItemCollection(Of GridBand)
     End Class
 
     Public Class BandedGridColumn

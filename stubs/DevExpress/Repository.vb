@@ -354,12 +354,7 @@ Namespace DevExpress.XtraEditors.Repository
     End Class
 
     Public Class RepositoryItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of RepositoryItem)
-        Public Sub AddRange(items As IEnumerable(Of RepositoryItem))
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
+        Inherits ItemCollection(Of RepositoryItem)
     End Class
 
     Public Class PersistentRepository

@@ -38,12 +38,7 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageGroupCollection
-        Inherits System.Collections.ObjectModel.Collection(Of RibbonPageGroup)
-        Public Sub AddRange(groups As IEnumerable(Of RibbonPageGroup))
-            For Each g In groups
-                Add(g)
-            Next
-        End Sub
+        Inherits ItemCollection(Of RibbonPageGroup)
     End Class
 
     Public Class RibbonPage
@@ -62,12 +57,7 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageCollection
-        Inherits System.Collections.ObjectModel.Collection(Of RibbonPage)
-        Public Sub AddRange(pages As IEnumerable(Of RibbonPage))
-            For Each p In pages
-                Add(p)
-            Next
-        End Sub
+        Inherits ItemCollection(Of RibbonPage)
     End Class
 
     Public Class RibbonQuickAccessToolbar

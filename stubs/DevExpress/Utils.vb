@@ -308,3 +308,13 @@ Namespace DevExpress.Utils.Menu
     End Class
 
 End Namespace
+
+''' <summary>The collections the designers fill with AddRange.</summary>
+Public Class ItemCollection(Of T)
+    Inherits System.Collections.ObjectModel.Collection(Of T)
+    Public Sub AddRange(items As IEnumerable(Of T))
+        For Each i In items
+            Add(i)
+        Next
+    End Sub
+End Class

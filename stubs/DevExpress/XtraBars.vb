@@ -361,12 +361,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarItems
-        Inherits System.Collections.ObjectModel.Collection(Of BarItem)
-        Public Sub AddRange(items As IEnumerable(Of BarItem))
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
+        Inherits ItemCollection(Of BarItem)
     End Class
 
     ''' <summary>How the designer lists a bar's links.</summary>
@@ -397,12 +392,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class LinksInfo
-        Inherits System.Collections.ObjectModel.Collection(Of LinkPersistInfo)
-        Public Sub AddRange(items As IEnumerable(Of LinkPersistInfo))
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
+        Inherits ItemCollection(Of LinkPersistInfo)
     End Class
 
     Public Class OptionsBar
@@ -464,12 +454,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class Bars
-        Inherits System.Collections.ObjectModel.Collection(Of Bar)
-        Public Sub AddRange(items As IEnumerable(Of Bar))
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
+        Inherits ItemCollection(Of Bar)
         Default Public Overloads ReadOnly Property Item(name As String) As Bar
             Get
                 Return Me.FirstOrDefault(Function(b) b.BarName = name)
@@ -604,12 +589,7 @@ Namespace DevExpress.XtraBars.Docking
     End Class
 
     Public Class DockPanelCollection
-        Inherits System.Collections.ObjectModel.Collection(Of DockPanel)
-        Public Sub AddRange(panels As IEnumerable(Of DockPanel))
-            For Each p In panels
-                Add(p)
-            Next
-        End Sub
+        Inherits ItemCollection(Of DockPanel)
     End Class
 
     Public Class DockManager

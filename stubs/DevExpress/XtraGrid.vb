@@ -73,12 +73,7 @@ Namespace DevExpress.XtraGrid
     End Class
 
     Public Class GridSummaryItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridSummaryItem)
-        Public Sub AddRange(items As GridSummaryItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
+        Inherits ItemCollection(Of GridSummaryItem)
     End Class
 
     Public Class GridColumnSummaryItemCollection
@@ -132,13 +127,8 @@ Namespace DevExpress.XtraGrid
     End Class
 
     Public Class StyleFormatConditionCollection
-        Inherits System.Collections.ObjectModel.Collection(Of StyleFormatCondition)
+        Inherits ItemCollection(Of StyleFormatCondition)
         Friend Property View As ColumnView
-        Public Sub AddRange(items As StyleFormatCondition())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As StyleFormatCondition)
             MyBase.InsertItem(index, item)
             If View IsNot Nothing Then View.RefreshData()
