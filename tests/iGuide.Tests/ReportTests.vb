@@ -1,6 +1,7 @@
 Imports System.Windows.Forms
 
-' The reports side: a report exported to a .drp file and imported again (Reports.vb, ReportImport).
+' The reports side: report groups, a report's default filters, a new report's template, a report exported to a
+' .drp file and imported again (ReportGroup, ReportSetting, ReportManager, Reports.vb, ReportImport).
 Public Class ReportTests
     Private Shared ReadOnly strFile As String = strDir & "/SAMPLE Customer Invoices.drp"
 
@@ -25,6 +26,95 @@ Public Class ReportTests
         File.Delete(strFile)
         Answering(DialogResult.OK, Sub() Assert.Equal(strDir & "\SAMPLE Customer Invoices.drp", Reports.ExportReport("SAMPLE Customer Invoices", False)))
         Assert.True(File.Exists(strFile))
+    End Sub
+
+    Private Shared Function Rows(sql As String) As String()
+        Using conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDashboard)
+            conn.Open()
+            Dim cmd As OleDbCommand = conn.CreateCommand()
+            cmd.CommandText = sql
+            Dim l As New List(Of String)
+            Using r = cmd.ExecuteReader()
+                While r.Read()
+                    l.Add(String.Join("|", Enumerable.Range(0, r.FieldCount).Select(Function(i) Convert.ToString(r(i)))))
+                End While
+            End Using
+            Return l.ToArray()
+        End Using
+    End Function
+
+    ' The sample connection's data as the build makes it beside iGuide.exe.
+    Private Shared Sub NewDashboardWithSampleData()
+        NewDashboard(True)
+        File.Copy(Path.Combine(strDir, "..", "..", "..", "..", "src", "bin", New DirectoryInfo(strDir).Name, "SampleData.ddb"), Path.Combine(strDir, "SampleData.ddb"), True)
+    End Sub
+
+    <Fact>
+    Public Sub ReportGroups_AddRenameMoveAndDefault_SavedOnOK_ReportsFollowTheRename()
+        NewDashboard(True)
+        Dim mgr As New ReportManager
+        mgr.Show()
+        mgr.btnReportGroup.PerformClick()
+        Dim grp As ReportGroup = Application.OpenForms.OfType(Of ReportGroup)().Single()
+        grp.gvwGroup.AddNewRow()
+        grp.gvwGroup.SetFocusedRowCellValue("strGroup", "Sales")
+        grp.gvwGroup.UpdateCurrentRow()
+        grp.gvwGroup.SetRowCellValue(0, "strGroup", "Main")
+        grp.gvwGroup.FocusedRowHandle = 1
+        grp.btnUp.PerformClick()
+        grp.cboDefaultGroup.Text = "Sales"
+        grp.btnOk.PerformClick()
+        Assert.Equal({"Sales|demo", "Main|demo"}, Rows("SELECT strGroup, strUserName FROM tblSMReportGroup ORDER BY intSort"))
+        Assert.Equal({"Main"}, Rows("SELECT strGroup FROM tblSMReport"))
+        Assert.Equal({"Sales"}, Rows("SELECT strDefaultGroupName FROM tblSMDashboardSetting"))
+        mgr.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Filters_ColumnsFromTheQuery_ConditionsByType_MovedUp_Saved()
+        NewDashboardWithSampleData()
+        Reports._gstrReport = "SAMPLE Customer Invoices"
+        Using rs As New ReportSetting
+            rs.Show()
+            rs.grdFilter.Focus()
+            Assert.Contains("dblTotal", rs.repColumnComboBox.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+            rs.gvwFilter.AddNewRow()
+            rs.gvwFilter.SetFocusedRowCellValue("strColumn", "dblTotal")
+            rs.gvwFilter.SetFocusedRowCellValue("strDataType", "Number")
+            Dim conditions = rs.repConditionComboBox.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToArray()
+            Assert.Contains(">=", conditions)
+            Assert.DoesNotContain("Like", conditions)
+            rs.gvwFilter.SetFocusedRowCellValue("strCriteria", "1000")
+            rs.gvwFilter.UpdateCurrentRow()
+            rs.btnMoveUpColumn.PerformClick()
+            rs.btnSave.PerformClick()
+        End Using
+        Assert.Equal({"dblTotal|Number|=|1000|1", "dtmDate|Date|All Dates||2"}, Rows("SELECT strColumn, strDataType, strCondition, strCriteria, intSort FROM tblSMReportFilter ORDER BY intSort"))
+    End Sub
+
+    <Fact>
+    Public Sub NewReport_OK_OpensTheDesignerOnTheChosenTemplate_ManagerDesignerOpensTheSampleOnStandard()
+        NewDashboardWithSampleData()
+        Dim mgr As New ReportManager
+        mgr.Show()
+        For Each t In {"Empty Report", "Standard Report", "Table Report"}
+            mgr.btnNew.PerformClick()
+            Dim rs As ReportSetting = Application.OpenForms.OfType(Of ReportSetting)().Single()
+            rs.txtReportName.Text = t
+            rs.cboDataSource.Text = "SELECT * FROM tblInvoice"
+            rs.cboReportTemplate.EditValue = t
+            rs.btnOk.PerformClick()
+            Dim des As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
+            Assert.Equal("XtraReport_" & t.Split(" "c)(0), des.XrDesignMdiController.ActiveDesignPanel.Report.GetType().Name)
+            des.Close()
+        Next
+        Assert.Equal(4, Rows("SELECT strReportName FROM tblSMReport WHERE strGroup = 'General'").Length)
+        ' The sample report has no layout yet: the manager's Designer opens it on the Standard template.
+        mgr.gvwReport.FocusedRowHandle = 0
+        mgr.btnReportDesigner.PerformClick()
+        Dim d As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
+        Assert.IsType(Of XtraReport_Standard)(d.XrDesignMdiController.ActiveDesignPanel.Report)
+        d.Close()
     End Sub
 
     <Fact>
