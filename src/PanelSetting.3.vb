@@ -251,9 +251,7 @@ Partial Public Class PanelSetting
                 If txtPanelName.Text.Length > 0 Then
                     Dim iHasRecord As String
 
-                    ' Assigning the Boolean comparison to a String stores "True" when the style is
-                    ' Grid and "False" for anything else, so strType is matched against those two
-                    ' words.
+                    ' The rows of the panel's current style (strType holds the style's name).
                     iHasRecord = cboStyle.Text
                     ' The name is quote-doubled so an apostrophe cannot end the RowFilter string
                     ' early; "Region's Sales" becomes "Region''s Sales". CurrentRows leaves out
