@@ -122,8 +122,9 @@ Public Class Connection
     Private Sub BindingSource1_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingSource1.CurrentChanged
         ' Mono raises this before the bound boxes show the new row and without asking about the
         ' edits of the row left, so ask here and show the row first. The text bindings write each
-        ' change at once (OnPropertyChanged: Mono never pulls them on a move; not the Int32
-        ' timeout, whose empty text Mono cannot parse), so the row is put in edit mode for Undo.
+        ' change at once (OnPropertyChanged: Mono never pulls them on a move; the Int32 timeout
+        ' only when its text is a number, see cboTimeout_TextChanged, as Mono cannot parse its
+        ' empty text), so the row is put in edit mode for Undo.
         If Dirty.IsDirty Then BindingSource1_CurrentItemChanged(Nothing, Nothing)
         For Each c As Control In XtraTabPage1.Controls
             For Each b As Binding In c.DataBindings
@@ -422,6 +423,10 @@ Public Class Connection
         txtUserID.Text = ""
         txtPassword.Text = ""
         txtConnectionName.Focus()
+    End Sub
+
+    Private Sub cboTimeout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTimeout.TextChanged
+        If IsNumeric(cboTimeout.Text) AndAlso cboTimeout.DataBindings.Count > 0 Then cboTimeout.DataBindings(0).WriteValue()
     End Sub
 
     Private Sub btnUndo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUndo.ItemClick

@@ -58,6 +58,15 @@ Public Class ConnectionTests
         Assert.NotNull(Stored("MariaDSN"))
         Assert.Equal("Maria", frm.txtConnectionName.Text)
         Assert.Equal("iguide", frm.txtUserID.Text)
+        ' Maria was added in this window: back on it, it shows its timeout and saves; a new timeout
+        ' saved by the prompt is shown when it is visited again.
+        Assert.Equal("30", frm.cboTimeout.Text)
+        Assert.Empty(Answering(DialogResult.OK, AddressOf frm.btnSave.PerformClick))
+        frm.cboTimeout.Text = "60"
+        Answering(DialogResult.Yes, AddressOf frm.BindingNavigatorMoveNextItem.PerformClick)
+        frm.BindingNavigatorMovePreviousItem.PerformClick()
+        Assert.Equal("60", frm.cboTimeout.Text)
+        Assert.Equal(60, Stored("Maria")("intTimeout"))
 
         ' Maria's panel is on the Home tab, so Maria stays; MariaDSN goes.
         Execute("INSERT INTO tblSMDashboardPanel (strPanelName, strConnectionName, strUserName) VALUES ('Sales', 'Maria', 'demo')")
