@@ -104,13 +104,14 @@ Partial Public Class DashboardPanel
                             DateFrm.dtmEndDate.DateTime = Today.Date
                             DateFrm.txtOriginalDateCondition.Text = sender.OldEditValue
                             DateFrm.txtFormName.Text = _mFormName
+                            ' DateRange's OK stores the range; its Cancel keeps the stored condition.
+                            Continue For
                         End If
                     Catch ex As Exception
                         Log.UpdateLog(ex.Message, "")
                     End Try
                     ' This runs even when the reload failed, because the inner Catch swallows the
-                    ' error. DateRange is modeless, so the new combo text is stored before any
-                    ' dates are picked.
+                    ' error.
                     dr.Item("strDateCondition") = cbo.Text
                 Next
             Else

@@ -98,7 +98,7 @@ Module Misc
     Public Function FileBuff(ByVal FilePath As String) As Object
         'Creates a buff of byte() known as bytBuffer
         Using hOFD = New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
-            Dim bytBuffer(hOFD.Length) As Byte
+            Dim bytBuffer(hOFD.Length - 1) As Byte
             hOFD.Read(bytBuffer, 0, hOFD.Length)
             Return bytBuffer
         End Using

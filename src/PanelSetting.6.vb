@@ -436,6 +436,8 @@ Partial Public Class PanelSetting
             DashboardData.DashboardDatabaseSave(dsPanel, "ALL")
             Dirty.IsDirty = False
             Dirty.SetDataSaved(True)
+            ' A refused save above keeps the new-panel flag, so the next Save still adds the panel.
+            DashboardData._gblnNewPanel = False
             ' From here on, the panel is known by the saved name, so the next save finds its row.
             ' The name box is locked so the stored name and _pstrPanel stay in step.
             _pstrPanel = CStr(Me.txtPanelName.EditValue)
@@ -461,10 +463,6 @@ Partial Public Class PanelSetting
             End If
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
-        Finally
-            ' Finally runs on every exit, including the Exit Sub after a failed validation or
-            ' duplicate name. So the new-panel flag is always False once this handler returns.
-            DashboardData._gblnNewPanel = False
         End Try
 
     End Sub

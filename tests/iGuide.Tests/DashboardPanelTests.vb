@@ -51,10 +51,6 @@ Public Class DashboardPanelTests
         Return Tabs(frm).Controls("tab" & strTab).Controls("scr" & strTab).Controls(strName)
     End Function
 
-    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
-    End Function
-
     Private Shared Function Rows(grd As GridControl) As List(Of DataRow)
         Return CType(grd.DataSource, DataTable).Rows.Cast(Of DataRow).ToList()
     End Function
@@ -154,6 +150,7 @@ Public Class DashboardPanelTests
         cbo.SelectedItem = "Custom"
         Application.OpenForms.OfType(Of DateRange)().Single().btnCancel.PerformClick()
         Assert.Equal(strRange, cbo.Text)
+        Assert.Equal(strRange, StoredPanel("SAMPLE Sales Revenue")("strDateCondition"))
         frm.Close()
     End Sub
 

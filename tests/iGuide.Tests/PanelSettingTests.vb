@@ -37,12 +37,18 @@ Public Class PanelSettingTests
     End Sub
 
     <Fact>
-    Public Sub Save_WithoutAName_StoresNothing()
+    Public Sub Save_WithoutAName_StoresNothing_ThenWithANameStoresThePanel()
         NewDashboard(False)
         Dim intPanels As Integer = Count("SELECT Count(*) FROM tblSMDashboardPanel")
-        Answering(DialogResult.OK, Sub() NewPanel("").Close())
+        Dim frm As PanelSetting = Nothing
+        Assert.Contains("Panel Name Required", Answering(DialogResult.OK, Sub() frm = NewPanel("")))
         Assert.Equal(intPanels, Count("SELECT Count(*) FROM tblSMDashboardPanel"))
         Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = ''"))
+        frm.txtPanelName.Text = "Second Try"
+        frm.btnSave.PerformClick()
+        Answering(DialogResult.No, AddressOf frm.Close)
+        Assert.Equal(1, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'Second Try'"))
+        Assert.Equal(2, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'Second Try'"))
     End Sub
 
     <Fact>
@@ -89,30 +95,6 @@ Public Class PanelSettingTests
         Assert.Equal(2, ds.Tables("tblSMDashboardPanelColumn").Rows.Count)
         File.Delete(strFile)
     End Sub
-    ' Runs action and answers its modal windows: a file dialog gets strFile and Open, any other OK.
-    Private Function Opening(strFile As String, action As Action) As List(Of String)
-        Dim captions As New List(Of String)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                       captions.Add(f.Text)
-                                       Dim all = Descendants(f).ToList()
-                                       Dim open = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
-                                       If open Is Nothing Then f.DialogResult = DialogResult.OK : Continue For
-                                       all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
-                                       open.PerformClick()
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-        Return captions
-    End Function
-
-    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
-    End Function
-
     <Fact>
     Public Sub Import_ReadsAnExportedPanelBack_RefusesADuplicateNameAndAnUnreadableFile()
         NewDashboard(False)

@@ -21,6 +21,30 @@ Public Module TestSupport
         Return captions
     End Function
 
+    ' Runs action and answers its modal windows: a file dialog gets strFile and Open, any other OK.
+    Public Function Opening(strFile As String, action As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       captions.Add(f.Text)
+                                       Dim all = Descendants(f).ToList()
+                                       Dim open = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
+                                       If open Is Nothing Then f.DialogResult = DialogResult.OK : Continue For
+                                       all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                       open.PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return captions
+    End Function
+
+    Public Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
+    End Function
+
     ' A new Dashboard.ddb as Login makes it for the first user, demo.
     Public Sub NewDashboard(blnSamplePanels As Boolean)
         File.Delete(strDashboard)

@@ -43,6 +43,8 @@ Public Class WebServiceTests
         Dim ds As New DataSet
         ds.ReadXml(Path.Combine(_Folder, "SAMPLE Top Customers"))
         Assert.Equal("SAMPLE Top Customers", ds.Tables("tblSMDashboardPanel").Rows(0)("strPanelName"))
+        ' The bytes of the exported file, no more.
+        Assert.Equal(File.ReadAllBytes(Functions.ExportPanel("SAMPLE Top Customers", False)), File.ReadAllBytes(Path.Combine(_Folder, "SAMPLE Top Customers")))
     End Sub
 
     <Fact>
