@@ -15,6 +15,8 @@ Partial Public Class ReportDesigner
     Public _strReportName As String = ""
     Public _strDataSource As String = ""
     Public _strConnection As String = ""
+    ''' <summary>The layout the report had stored when this designer opened (DBNull for none).</summary>
+    Dim _objStoredLayout As Object = DBNull.Value
 
     Public Sub New()
         InitializeComponent()
@@ -33,17 +35,25 @@ Partial Public Class ReportDesigner
     End Sub
 
     ''' <summary>
-    ''' Takes the design panel that XrDesignMdiController opened for the report and registers the
-    ''' file's SaveCommandHandler on it.
+    ''' Takes the design panel that XrDesignMdiController opened for the report, registers the
+    ''' file's SaveCommandHandler on it and keeps the layout stored for the report (every caller
+    ''' names the report after it).
     ''' </summary>
     Private Sub ReportDesigner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         _DesignPanel = XrDesignMdiController.ActiveDesignPanel
         If _DesignPanel IsNot Nothing Then _DesignPanel.AddCommandHandler(New SaveCommandHandler(_DesignPanel))
+        If _DesignPanel Is Nothing OrElse _DesignPanel.Report Is Nothing Then Exit Sub
+        For Each row As DataRow In DashboardData.ReportDatabaseOpen("tblSMReport").Tables("tblSMReport").Select("strReportName = '" & Replace(_DesignPanel.Report.Name, "'", "''") & "'")
+            _objStoredLayout = row("oleReport")
+            Exit For
+        Next
     End Sub
 
     ''' <summary>
     ''' Stores the designed layout in tblSMReport.oleReport (with dtmDateModified and strSize) of the
-    ''' user's report being edited; the report's own Name when no caller set _strReportName.
+    ''' user's report being edited; the report's own Name when no caller set _strReportName. A layout
+    ''' equal to the one stored when this designer opened is not stored again, so closing an
+    ''' unchanged designer keeps what another designer (an import) stored meanwhile.
     ''' </summary>
     Private Sub ReportDesigner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -54,6 +64,7 @@ Partial Public Class ReportDesigner
             If rows.Length = 0 Then Exit Sub
             Dim ms As New System.IO.MemoryStream
             _DesignPanel.Report.SaveLayout(ms)
+            If TypeOf _objStoredLayout Is Byte() AndAlso ms.ToArray.SequenceEqual(CType(_objStoredLayout, Byte())) Then Exit Sub
             rows(0)("oleReport") = ms.ToArray
             rows(0)("dtmDateModified") = Now
             rows(0)("strSize") = CStr(Math.Ceiling(ms.Length / 1024)) & " KB"

@@ -433,12 +433,10 @@ Partial Public Class ReportSetting
             ' keyed by strReportName.
             txtReportName.Enabled = False
 
-            ' The reload happens only when new filter rows were added. The grid then holds the
-            ' saved database rows instead of rows carrying the temporary intID values.
-            If blnNew Then
-                dsReport = DashboardData.ReportDatabaseOpen("ALL")
-                grdFilter.DataSource = New DataView(dsReport.Tables("tblSMReportFilter"), "strReportName = '" & Replace(_pstrReport, "'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
-            End If
+            ' dsReport is reloaded so Undo shows what was saved, and the grid then holds the saved
+            ' database rows instead of rows carrying the temporary intID values.
+            dsReport = DashboardData.ReportDatabaseOpen("ALL")
+            grdFilter.DataSource = New DataView(dsReport.Tables("tblSMReportFilter"), "strReportName = '" & Replace(_pstrReport, "'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
 
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")

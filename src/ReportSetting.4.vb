@@ -354,7 +354,10 @@ Partial Public Class ReportSetting
             Me.Cursor = Cursors.Default
 
             DashboardData._gblnNewReport = True
+            Dirty.SetDataSaved(False)
             Call btnSave_ItemClick(Nothing, Nothing)
+            ' A refused save (e.g. a duplicate name) keeps this window open for another name.
+            If Not Dirty.IsDataSaved Then Exit Sub
 
             If blnEditQuery = True Then
                 Me.Cursor = Cursors.Default

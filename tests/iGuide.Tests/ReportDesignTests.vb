@@ -25,10 +25,10 @@ Public Class ReportDesignTests
         rs.Show()
         rs.btnReportDesigner.PerformClick()
         Dim des As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
-        Dim fields As ListBox = AllControls(des).OfType(Of ListBox)().First()
+        Dim fields As ListBox = Descendants(des).OfType(Of ListBox)().First()
         Assert.Contains("strCompanyName", fields.Items.Cast(Of String)())
         fields.SelectedItem = "strCompanyName"
-        CType(AllControls(des).First(Function(c) c.Name = "btnAddField"), Button).PerformClick()
+        CType(Descendants(des).First(Function(c) c.Name = "btnAddField"), Button).PerformClick()
         des.Close()
         Assert.Matches("^\d+ KB$", CStr(Run("SELECT strSize FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")))
         Dim layout As String = Text.Encoding.UTF8.GetString(CType(Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'"), Byte()))
@@ -56,9 +56,28 @@ Public Class ReportDesignTests
         mgr.Close()
     End Sub
 
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
+    <Fact>
+    Public Sub ImportedLayout_IsKeptWhenTheUnchangedDesignerItCameFromClosesAfterIt()
+        NewDashboard(True)
+        Reports._gstrReport = "SAMPLE Customer Invoices"
+        Dim rs As New ReportSetting
+        rs.Show()
+        ' The sample report's first layout: the Standard template, stored when its designer closes.
+        rs.btnReportDesigner.PerformClick()
+        Application.OpenForms.OfType(Of ReportDesigner)().Single().Close()
+        Dim standard = Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")
+        Dim strFile As String = strDir & "/Table.repx"
+        Call New XtraReport_Table().SaveLayout(strFile)
+        rs.btnReportDesigner.PerformClick()
+        Dim des As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
+        Opening(strFile, AddressOf des.btnImportReport.PerformClick)
+        Application.OpenForms.OfType(Of ReportDesigner)().Single(Function(d) d IsNot des).Close()
+        Dim imported = Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")
+        Assert.NotEqual(standard, imported)
+        des.Close()
+        Assert.Equal(imported, Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'"))
+        rs.Close()
+    End Sub
 
     <Fact>
     Public Sub Print_WithoutAGroupOrAReport_SaysWhatIsMissing()

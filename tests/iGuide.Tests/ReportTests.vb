@@ -28,6 +28,10 @@ Public Class ReportTests
         Assert.True(File.Exists(strFile))
     End Sub
 
+    Private Shared Function StoredReport(strName As String) As DataRow
+        Return DashboardData.ReportDatabaseOpen("tblSMReport").Tables("tblSMReport").Select("strReportName = '" & strName & "'").Single()
+    End Function
+
     Private Shared Function Rows(sql As String) As String()
         Using conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDashboard)
             conn.Open()
@@ -109,12 +113,37 @@ Public Class ReportTests
             des.Close()
         Next
         Assert.Equal(4, Rows("SELECT strReportName FROM tblSMReport WHERE strGroup = 'General'").Length)
+        ' A name in use in another case: the message, and the window stays for another name with no designer.
+        Dim layout As Byte() = StoredReport("Table Report")("oleReport")
+        mgr.btnNew.PerformClick()
+        Dim rsDuplicate As ReportSetting = Application.OpenForms.OfType(Of ReportSetting)().Single()
+        rsDuplicate.txtReportName.Text = "TABLE REPORT"
+        rsDuplicate.cboDataSource.Text = "SELECT * FROM tblInvoice"
+        rsDuplicate.cboReportTemplate.EditValue = "Empty Report"
+        Assert.Contains("Duplicate Report Name", Answering(DialogResult.OK, AddressOf rsDuplicate.btnOk.PerformClick))
+        Assert.Empty(Application.OpenForms.OfType(Of ReportDesigner)())
+        Assert.True(rsDuplicate.Visible)
+        Answering(DialogResult.No, AddressOf rsDuplicate.Close)
+        Assert.Equal(layout, StoredReport("Table Report")("oleReport"))
         ' The sample report has no layout yet: the manager's Designer opens it on the Standard template.
         mgr.gvwReport.FocusedRowHandle = 0
         mgr.btnReportDesigner.PerformClick()
         Dim d As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
         Assert.IsType(Of XtraReport_Standard)(d.XrDesignMdiController.ActiveDesignPanel.Report)
         d.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Settings_UndoAfterASave_ShowsTheSavedValues()
+        NewDashboard(True)
+        Reports._gstrReport = "SAMPLE Customer Invoices"
+        Using rs As New ReportSetting
+            rs.Show()
+            rs.txtDescription.Text = "Saved description"
+            rs.btnSave.PerformClick()
+            rs.btnUndo.PerformClick()
+            Assert.Equal("Saved description", rs.txtDescription.Text)
+        End Using
     End Sub
 
     <Fact>
