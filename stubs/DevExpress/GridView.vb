@@ -861,6 +861,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If Columns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
                 Dim dv = Data()
                 If g.DataSource IsNot dv Then g.DataSource = dv
+                ' Mono keeps its current cell through Columns.Clear: it ends an edit (refocusing the grid) and fails on that stale cell.
+                g.CurrentCell = Nothing
                 g.Columns.Clear()
                 g.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
                 For Each c In VisibleColumns
