@@ -356,6 +356,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Public Overridable Sub PostEditor()
+            CommitNewRow() ' a new row reaches the grid's DataSource, which the code reads after PostEditor, once committed
         End Sub
 
         Public Overridable Sub CloseEditor()
@@ -797,6 +798,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Overrides Sub PostEditor()
             Dim g = Dgv()
             If g IsNot Nothing AndAlso g.IsCurrentCellDirty Then g.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            MyBase.PostEditor()
         End Sub
 
         Public Overrides Sub CloseEditor()
