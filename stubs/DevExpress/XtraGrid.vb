@@ -240,7 +240,8 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.MouseUp, Sub(s, e) If View() IsNot Nothing Then View.OnGridMouseUp(e)
             AddHandler Grid.MouseMove, Sub(s, e) If View() IsNot Nothing Then View.OnGridMouseMove(e)
             AddHandler Grid.Click, Sub(s, e) If View() IsNot Nothing Then View.OnGridClick(e, False)
-            AddHandler Grid.DoubleClick, Sub(s, e) If View() IsNot Nothing Then View.OnGridClick(e, True)
+            ' After Mono's own double-click handling, which reads the grid afterwards: the program's handler may close its form.
+            AddHandler Grid.DoubleClick, Sub(s, e) Grid.BeginInvoke(New MethodInvoker(Sub() If View() IsNot Nothing Then View.OnGridClick(e, True)))
             AddHandler Grid.CellBeginEdit, Sub(s, e) If View() IsNot Nothing Then View.OnCellBeginEdit(e)
             AddHandler Grid.CellValueChanged, Sub(s, e) If View() IsNot Nothing Then View.OnGridCellValueChanged(e)
             AddHandler Grid.RowsAdded, Sub(s, e) If View() IsNot Nothing Then View.OnDataChanged()
