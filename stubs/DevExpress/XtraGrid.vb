@@ -204,6 +204,8 @@ Namespace DevExpress.XtraGrid
         Public Property LookAndFeel As Object
 
         Public Sub New()
+            ' No focus container (nor is DevExpress's grid): else Mono focuses the grid after Enter, over a handler's refusal that moved the focus.
+            SetStyle(ControlStyles.ContainerControl, False)
             Grid.Dock = DockStyle.Fill
             Grid.AutoGenerateColumns = False
             Grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect
