@@ -477,7 +477,8 @@ Namespace DevExpress.XtraPivotGrid
         End Sub
 
         Private Sub AddHeader(text As String, f As PivotGridField, area As PivotArea)
-            Dim l As New Label With {.Text = text, .AutoSize = True, .Tag = area, .AllowDrop = True, .Margin = New Padding(2),
+            ' Compatible text rendering: else (the program's default) Mono sizes a bordered label too short to draw its text.
+            Dim l As New Label With {.Text = text, .AutoSize = True, .Tag = area, .AllowDrop = True, .Margin = New Padding(2), .UseCompatibleTextRendering = True,
                 .BorderStyle = If(f Is Nothing, BorderStyle.None, BorderStyle.FixedSingle), .ForeColor = If(f Is Nothing, Color.Gray, ForeColor)}
             AddHandler l.MouseDown, Sub(s, e)
                                         If f IsNot Nothing AndAlso e.Button = MouseButtons.Left AndAlso OptionsCustomization.AllowDrag Then
