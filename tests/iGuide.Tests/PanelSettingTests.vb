@@ -159,4 +159,57 @@ Public Class PanelSettingTests
         Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'SAMPLE Customer List'"))
         Assert.Equal(0, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'SAMPLE Customer List'"))
     End Sub
+
+    ' A Tab pressed (focus cues shown), a new row in the column grid, then in the format grid, as the new-row strip
+    ' adds it: each grid is rebound on Enter; no error in the message loop, and Save stores the format row.
+    <Fact>
+    Public Sub AfterATab_NewRowsInTheColumnThenTheFormatGrid_SaveStoresTheFormat()
+        NewDashboard(False)
+        Dim frm As New PanelSetting
+        frm.Show()
+        frm.btnNew.PerformClick()
+        frm.txtPanelName.Text = "Tabbed"
+        frm.txtPanelName.Focus()
+        Assert.Empty(Caught(Sub()
+                                GetType(Form).GetMethod("ProcessTabKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {True})
+                                frm.gvwColumn.AddNewRowAndEdit()
+                                Application.DoEvents()
+                                frm.tabPanelOptions.SelectedTabPage = frm.pgeFormat
+                                frm.gvwFormatCondition.AddNewRowAndEdit()
+                                Application.DoEvents()
+                            End Sub))
+        frm.gvwFormatCondition.SetFocusedRowCellValue("strValue1", "5")
+        frm.btnSave.PerformClick()
+        Assert.Equal(1, Count("SELECT Count(*) FROM tblSMDashboardPanelFormat WHERE strPanelName = 'Tabbed' AND strValue1 = '5'"))
+        frm.Close()
+    End Sub
+
+    ' The column grid entered before a name is typed: the message, then the focus is in the name box, not the grid.
+    <Fact>
+    Public Sub ColumnGridBeforeAName_AfterTheMessage_TheNameBoxHasTheFocus()
+        NewDashboard(False)
+        Dim frm As New PanelSetting
+        frm.Show()
+        frm.btnNew.PerformClick()
+        Assert.Contains("Panel Name Required", Answering(DialogResult.OK, AddressOf frm.grdColumn.Controls.OfType(Of DataGridView)().Single().Focus))
+        Assert.True(frm.txtPanelName.Focused)
+        frm.Close()
+    End Sub
+
+    ' Panel List: a double-click on a row opens that panel's settings and closes the list.
+    <Fact>
+    Public Sub PanelList_DoubleClick_OpensThePanelsSettingsAndClosesTheList()
+        NewDashboard(True)
+        Dim frm As New PanelList
+        frm.Show()
+        Application.DoEvents()
+        Dim g = frm.grdPanelList.Controls.OfType(Of DataGridView).Single()
+        frm.gvwPanelList.FocusedRowHandle = Enumerable.Range(0, frm.gvwPanelList.DataRowCount).First(Function(i) CStr(frm.gvwPanelList.GetDataRow(i)("strPanelName")) = "SAMPLE Top Customers")
+        g.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+        Application.DoEvents()
+        Assert.True(frm.IsDisposed)
+        Dim ps = Application.OpenForms.OfType(Of PanelSetting)().Single()
+        Assert.Equal("SAMPLE Top Customers", ps.txtPanelName.Text)
+        ps.Close()
+    End Sub
 End Class

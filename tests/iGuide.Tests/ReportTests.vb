@@ -96,6 +96,30 @@ Public Class ReportTests
         Assert.Equal({"dblTotal|Number|=|1000|1", "dtmDate|Date|All Dates||2"}, Rows("SELECT strColumn, strDataType, strCondition, strCriteria, intSort FROM tblSMReportFilter ORDER BY intSort"))
     End Sub
 
+    ' A criterion typed and left with Tab (focus cues shown), then the new-row strip: no error in the message loop; Save
+    ' stores both rows.
+    <Fact>
+    Public Sub Filters_ACriterionLeftWithTab_ThenTheNewRowStrip_SaveStoresTheNewRow()
+        NewDashboardWithSampleData()
+        Reports._gstrReport = "SAMPLE Customer Invoices"
+        Using rs As New ReportSetting
+            rs.Show()
+            Dim g = rs.grdFilter.Controls.OfType(Of DataGridView)().Single()
+            Assert.Empty(Caught(Sub()
+                                    g.Focus()
+                                    g.CurrentCell = g.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.OwningColumn.DataPropertyName = "strCriteria")
+                                    g.BeginEdit(True)
+                                    g.EditingControl.Text = "1/1/2020"
+                                    g.GetType().GetMethod("ProcessTabKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(Keys)}, Nothing).Invoke(g, {Keys.Tab})
+                                    rs.gvwFilter.AddNewRowAndEdit()
+                                    Application.DoEvents()
+                                End Sub))
+            rs.gvwFilter.SetFocusedRowCellValue("strCriteria", "abc")
+            rs.btnSave.PerformClick()
+        End Using
+        Assert.Equal({"1/1/2020|1", "abc|2"}, Rows("SELECT strCriteria, intSort FROM tblSMReportFilter ORDER BY intSort"))
+    End Sub
+
     <Fact>
     Public Sub NewReport_OK_OpensTheDesignerOnTheChosenTemplate_ManagerDesignerOpensTheSampleOnStandard()
         NewDashboardWithSampleData()

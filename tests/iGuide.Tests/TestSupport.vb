@@ -41,6 +41,19 @@ Public Module TestSupport
         Return captions
     End Function
 
+    ' Runs action and gives the exceptions that the message loop caught meanwhile (each ends the program).
+    Public Function Caught(action As Action) As List(Of Exception)
+        Dim errors As New List(Of Exception)
+        Dim h As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, h
+        Try
+            action()
+        Finally
+            RemoveHandler Application.ThreadException, h
+        End Try
+        Return errors
+    End Function
+
     Public Function Descendants(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
