@@ -167,6 +167,25 @@ Public Class DashboardPanelTests
         frm.Close()
     End Sub
 
+    ' A pivot panel's field headers with compatible text rendering off, as the program's start sets it: each header
+    ' box is tall enough to draw its caption.
+    <Fact>
+    Public Sub PivotPanel_FieldHeadersAreTallEnoughForTheirCaptions()
+        NewDashboard(True)
+        Application.SetCompatibleTextRenderingDefault(False)
+        Try
+            Dim frm = Open()
+            CType(Ctl(frm, "Home", "pnlSAMPLE Sales Revenue").Controls("picSAMPLE Sales Revenue"), ComboBoxEdit).SelectedItem = "Pivot Grid"
+            Application.DoEvents()
+            Dim heads = Descendants(Ctl(frm, "Home", "grdSAMPLE Sales Revenue")).OfType(Of Label)().Where(Function(l) l.BorderStyle = BorderStyle.FixedSingle).ToList()
+            Assert.Contains(heads, Function(l) l.Text = "Amount")
+            Assert.All(heads, Sub(l) Assert.True(l.ClientSize.Height >= TextRenderer.MeasureText(l.Text, l.Font).Height, l.Text))
+            frm.Close()
+        Finally
+            Application.SetCompatibleTextRenderingDefault(True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DrillDown_ACustomerRowOpensItsInvoicesAndCloseEndsTheWindow()
         NewDashboard(True)
