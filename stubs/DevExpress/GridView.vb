@@ -797,7 +797,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Overrides Sub PostEditor()
             Dim g = Dgv()
-            If g IsNot Nothing AndAlso g.IsCurrentCellDirty Then g.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            If g IsNot Nothing AndAlso g.IsCurrentCellInEditMode Then g.CommitEdit(DataGridViewDataErrorContexts.Commit)
             MyBase.PostEditor()
         End Sub
 

@@ -97,7 +97,7 @@ Public Class ReportTests
     End Sub
 
     ' A criterion typed and left with Tab (focus cues shown), then the new-row strip: no error in the message loop; Save
-    ' stores both rows.
+    ' stores both rows, the second typed and not left.
     <Fact>
     Public Sub Filters_ACriterionLeftWithTab_ThenTheNewRowStrip_SaveStoresTheNewRow()
         NewDashboardWithSampleData()
@@ -114,7 +114,10 @@ Public Class ReportTests
                                     rs.gvwFilter.AddNewRowAndEdit()
                                     Application.DoEvents()
                                 End Sub))
-            rs.gvwFilter.SetFocusedRowCellValue("strCriteria", "abc")
+            ' Typed into the cell's editor, and saved without leaving the cell.
+            g.CurrentCell = g.CurrentRow.Cells.Cast(Of DataGridViewCell).First(Function(c) c.OwningColumn.DataPropertyName = "strCriteria")
+            g.BeginEdit(True)
+            g.EditingControl.Text = "abc"
             rs.btnSave.PerformClick()
         End Using
         Assert.Equal({"1/1/2020|1", "abc|2"}, Rows("SELECT strCriteria, intSort FROM tblSMReportFilter ORDER BY intSort"))
