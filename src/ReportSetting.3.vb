@@ -373,9 +373,6 @@ Partial Public Class ReportSetting
                 ' Rows.Find below needs a primary key on the table. Without this line it throws,
                 ' and the filter loop is abandoned.
                 dt.PrimaryKey = New DataColumn() {dt.Columns("intID")}
-                ' From here on blnNew means at least one new filter row was added. Its earlier
-                ' meaning for the report row is no longer used.
-                blnNew = False 'Means data connection is remained, using data adapter's updating command
 
                 ' ToTable copies the rows the view currently shows, so changes to dt during the
                 ' loop do not affect what is iterated. Deleted grid rows are not included.
@@ -413,8 +410,6 @@ Partial Public Class ReportSetting
                         drNewReport("intID") = intCount
                         drNewReport("strUserName") = DashboardData._gstrUserName
                         dt.Rows.Add(drNewReport)
-
-                        blnNew = True
                     End If
                 Next
 
