@@ -219,18 +219,10 @@ Public Class DashboardPanelTests
         Dim strFile = strDir & "/SAMPLE Sales Revenue.dbp"
         File.Delete(strFile)
         ' The file dialog is answered with its Save button, the message with OK.
-        Dim captions As New List(Of String)
-        Using t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                       captions.Add(f.Text)
-                                       Dim save = Descendants(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
-                                       If save IsNot Nothing Then save.PerformClick() Else f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            RowMenu(Ctl(frm, "Home", "grdSAMPLE Sales Revenue"), "Export Panel")
-        End Using
+        Dim captions = Answering(Sub(f)
+                                     Dim save = Descendants(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
+                                     If save IsNot Nothing Then save.PerformClick() Else f.DialogResult = DialogResult.OK
+                                 End Sub, Sub() RowMenu(Ctl(frm, "Home", "grdSAMPLE Sales Revenue"), "Export Panel"))
         Assert.Equal({"Export Dashboard Panel", "Export Successful"}, captions)
         Dim ds As New DataSet
         ds.ReadXml(strFile)

@@ -5,14 +5,14 @@ Public Module TestSupport
     Public ReadOnly strDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     Public ReadOnly strDashboard As String = strDir & "/Dashboard.ddb"
 
-    ' Runs action and answers each modal window it shows with result; gives the windows' captions.
-    Public Function Answering(result As DialogResult, action As Action) As List(Of String)
+    ' Runs action and answers each modal window it shows with answer; gives the windows' captions.
+    Public Function Answering(answer As Action(Of Form), action As Action) As List(Of String)
         Dim captions As New List(Of String)
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
                                        captions.Add(f.Text)
-                                       f.DialogResult = result
+                                       answer(f)
                                    Next
                                End Sub
             t.Start()
@@ -21,24 +21,20 @@ Public Module TestSupport
         Return captions
     End Function
 
+    ' Runs action and answers each modal window it shows with result.
+    Public Function Answering(result As DialogResult, action As Action) As List(Of String)
+        Return Answering(Sub(f) f.DialogResult = result, action)
+    End Function
+
     ' Runs action and answers its modal windows: a file dialog gets strFile and Open, any other OK.
     Public Function Opening(strFile As String, action As Action) As List(Of String)
-        Dim captions As New List(Of String)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                       captions.Add(f.Text)
-                                       Dim all = Descendants(f).ToList()
-                                       Dim open = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
-                                       If open Is Nothing Then f.DialogResult = DialogResult.OK : Continue For
-                                       all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
-                                       open.PerformClick()
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-        Return captions
+        Return Answering(Sub(f)
+                             Dim all = Descendants(f).ToList()
+                             Dim open = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
+                             If open Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                             all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                             open.PerformClick()
+                         End Sub, action)
     End Function
 
     ' Runs action and gives the exceptions that the message loop caught meanwhile (each ends the program).
