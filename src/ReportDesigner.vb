@@ -17,6 +17,9 @@ Partial Public Class ReportDesigner
     Public _strConnection As String = ""
     ''' <summary>The layout the report had stored when this designer opened (DBNull for none).</summary>
     Dim _objStoredLayout As Object = DBNull.Value
+    ''' <summary>The template a new report's designer opened with (_gblnNewReport is raised while it is
+    ''' shown, and no layout is stored yet).</summary>
+    Dim _bytTemplate() As Byte
 
     Public Sub New()
         InitializeComponent()
@@ -47,13 +50,19 @@ Partial Public Class ReportDesigner
             _objStoredLayout = row("oleReport")
             Exit For
         Next
+        If DashboardData._gblnNewReport AndAlso If(TryCast(_objStoredLayout, Byte()), New Byte() {}).Length <= 1 Then
+            Dim ms As New System.IO.MemoryStream
+            _DesignPanel.Report.SaveLayout(ms)
+            _bytTemplate = ms.ToArray
+        End If
     End Sub
 
     ''' <summary>
     ''' Stores the designed layout in tblSMReport.oleReport (with dtmDateModified and strSize) of the
     ''' user's report being edited; the report's own Name when no caller set _strReportName. A layout
-    ''' equal to the one stored when this designer opened is not stored again, so closing an
-    ''' unchanged designer keeps what another designer (an import) stored meanwhile.
+    ''' equal to the one stored when this designer opened is not stored again, nor a new report's
+    ''' unchanged template over a layout stored meanwhile, so closing an unchanged designer keeps
+    ''' what another designer (an import) stored.
     ''' </summary>
     Private Sub ReportDesigner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -65,6 +74,7 @@ Partial Public Class ReportDesigner
             Dim ms As New System.IO.MemoryStream
             _DesignPanel.Report.SaveLayout(ms)
             If TypeOf _objStoredLayout Is Byte() AndAlso ms.ToArray.SequenceEqual(CType(_objStoredLayout, Byte())) Then Exit Sub
+            If _bytTemplate IsNot Nothing AndAlso ms.ToArray.SequenceEqual(_bytTemplate) AndAlso TryCast(rows(0)("oleReport"), Byte())?.Length > 1 Then Exit Sub
             rows(0)("oleReport") = ms.ToArray
             rows(0)("dtmDateModified") = Now
             rows(0)("strSize") = CStr(Math.Ceiling(ms.Length / 1024)) & " KB"

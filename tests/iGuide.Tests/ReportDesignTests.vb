@@ -62,20 +62,25 @@ Public Class ReportDesignTests
         Reports._gstrReport = "SAMPLE Customer Invoices"
         Dim rs As New ReportSetting
         rs.Show()
-        ' The sample report's first layout: the Standard template, stored when its designer closes.
+        Dim strFile As String = strDir & "/Import.repx"
+        ' First with no layout stored yet (the designer opens on the Standard template), then with the first import stored.
+        For Each template As DevExpress.XtraReports.UI.XtraReport In {New XtraReport_Table, New XtraReport_Empty}
+            template.SaveLayout(strFile)
+            Dim before = Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")
+            rs.btnReportDesigner.PerformClick()
+            Dim des As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
+            Opening(strFile, AddressOf des.btnImportReport.PerformClick)
+            Application.OpenForms.OfType(Of ReportDesigner)().Single(Function(d) d IsNot des).Close()
+            Dim imported = Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")
+            Assert.NotEqual(before, imported)
+            des.Close()
+            Assert.Equal(imported, Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'"))
+        Next
+        ' With no import, an unchanged designer of a report without a layout stores its template.
+        Run("UPDATE tblSMReport SET oleReport = ''")
         rs.btnReportDesigner.PerformClick()
         Application.OpenForms.OfType(Of ReportDesigner)().Single().Close()
-        Dim standard = Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")
-        Dim strFile As String = strDir & "/Table.repx"
-        Call New XtraReport_Table().SaveLayout(strFile)
-        rs.btnReportDesigner.PerformClick()
-        Dim des As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
-        Opening(strFile, AddressOf des.btnImportReport.PerformClick)
-        Application.OpenForms.OfType(Of ReportDesigner)().Single(Function(d) d IsNot des).Close()
-        Dim imported = Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'")
-        Assert.NotEqual(standard, imported)
-        des.Close()
-        Assert.Equal(imported, Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'"))
+        Assert.True(CType(Run("SELECT oleReport FROM tblSMReport WHERE strReportName = 'SAMPLE Customer Invoices'"), Byte()).Length > 1)
         rs.Close()
     End Sub
 
