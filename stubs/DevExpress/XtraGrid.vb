@@ -242,6 +242,8 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.MouseUp, Sub(s, e) If View() IsNot Nothing Then View.OnGridMouseUp(e)
             AddHandler Grid.MouseMove, Sub(s, e) If View() IsNot Nothing Then View.OnGridMouseMove(e)
             AddHandler Grid.Click, Sub(s, e) If View() IsNot Nothing Then View.OnGridClick(e, False)
+            ' A click whose Enter handler moved the focus away (a refusal) leaves the grid no mouse capture, else every later click comes back to it.
+            AddHandler Grid.MouseDown, Sub(s, e) If Not Grid.ContainsFocus Then Grid.Capture = False
             ' After Mono's own double-click handling, which reads the grid afterwards: the program's handler may close its form.
             AddHandler Grid.DoubleClick, Sub(s, e) Grid.BeginInvoke(New MethodInvoker(Sub() If View() IsNot Nothing Then View.OnGridClick(e, True)))
             AddHandler Grid.CellBeginEdit, Sub(s, e) If View() IsNot Nothing Then View.OnCellBeginEdit(e)

@@ -184,15 +184,22 @@ Public Class PanelSettingTests
         frm.Close()
     End Sub
 
-    ' The column grid entered before a name is typed: the message, then the focus is in the name box, not the grid.
+    ' The column grid clicked before a name is typed: the message once per click into it, and the focus is in the name box,
+    ' which a click reaches (a click goes to the control that holds the mouse capture, if any).
     <Fact>
-    Public Sub ColumnGridBeforeAName_AfterTheMessage_TheNameBoxHasTheFocus()
+    Public Sub ColumnGridBeforeAName_AfterTheMessage_TheNameBoxHasTheFocusAndTakesAClick()
         NewDashboard(False)
         Dim frm As New PanelSetting
         frm.Show()
         frm.btnNew.PerformClick()
-        Assert.Contains("Panel Name Required", Answering(DialogResult.OK, AddressOf frm.grdColumn.Controls.OfType(Of DataGridView)().Single().Focus))
-        Assert.True(frm.txtPanelName.Focused)
+        Dim g = frm.grdColumn.Controls.OfType(Of DataGridView)().Single()
+        Dim send = Sub(c As Control, intMsg As Integer) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+            If(Descendants(frm).FirstOrDefault(Function(x) x.Capture), c), {Message.Create(c.Handle, intMsg, New IntPtr(1), New IntPtr(5 << 16 Or 5))})
+        For Each c As Control In {g, frm.txtPanelName, frm.txtCaption, g}
+            Assert.Equal(If(c Is g, 1, 0), Answering(DialogResult.OK, Sub() send(c, &H201)).Count)
+            ' The button-up of the click into the grid went to the message.
+            If c Is g Then Assert.True(frm.txtPanelName.Focused) Else send(c, &H202)
+        Next
         frm.Close()
     End Sub
 
