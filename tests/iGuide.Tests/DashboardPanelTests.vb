@@ -37,7 +37,7 @@ Public Class DashboardPanelTests
         DashboardData._gstrUserName = "demo"
         Misc.SaveUserName()
         DashboardLoad._gblnShowLogin = False
-        Dim frm = Global.iGuide.My.MyProject.Forms.Dashboard
+        Dim frm = MainWindow()
         frm.Show()
         Return frm
     End Function

@@ -9,7 +9,7 @@ Public Class LayoutTests
         File.Copy(Path.Combine(strDir, "..", "..", "..", "..", "src", "bin", New DirectoryInfo(strDir).Name, "SampleData.ddb"), Path.Combine(strDir, "SampleData.ddb"), True)
         Misc.SaveUserName()
         DashboardLoad._gblnShowLogin = False
-        Dim frm = iGuide.My.MyProject.Forms.Dashboard
+        Dim frm = MainWindow()
         frm.Show() : Pump()
         Return CType(frm.Controls("tabDashboard"), DevExpress.XtraTab.XtraTabControl)
     End Function

@@ -17,9 +17,7 @@ Public Class PrintTests
         ' As Login leaves it for demo: the last user, whom the main window opens for.
         Misc.SaveUserName()
         DashboardLoad._gblnShowLogin = False
-        ' The main window as the program runs it: its code reaches itself as the default instance (a new one).
-        Global.iGuide.My.MyProject.Forms.Dashboard = Nothing
-        Dim frm As Dashboard = Global.iGuide.My.MyProject.Forms.Dashboard
+        Dim frm = MainWindow()
         frm.Show()
         Return frm
     End Function

@@ -20,7 +20,7 @@ Public Class StartTests
         If Directory.Exists(strDir & "/Backup") Then Directory.Delete(strDir & "/Backup", True)
         DashboardLoad._gblnShowLogin = True
         DashboardLoad._gblnLogin = False
-        Dim frm As New Dashboard
+        Dim frm = MainWindow()
         Dim captions = Answering(DialogResult.Cancel, AddressOf frm.Show)
         Assert.Contains("iGuide by braneTra™", captions)
         Assert.True(File.Exists(strDir & "/Backup/" & Version.VersionNumber() & "/Dashboard.ddb"))
@@ -61,7 +61,7 @@ Public Class StartTests
     Public Sub MainWindow_ShowsTheVersionOpensAboutAndCloseSavesAndEnds()
         NewDashboard(True)
         DashboardLoad._gblnShowLogin = False
-        Dim frm As New Dashboard
+        Dim frm = MainWindow()
         frm.Show()
         Assert.Equal("iGuide by braneTra™ - " & Version.VersionNumber(), frm.Text)
         Assert.Contains("About iGuide", Answering(DialogResult.OK, Sub() frm.btnAbout.PerformClick()))

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-' What the tests share: answering the program's message boxes and dialogs, and a new Dashboard.ddb.
+' What the tests share: answering the program's message boxes and dialogs, a new Dashboard.ddb and main window.
 Public Module TestSupport
     Public ReadOnly strDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     Public ReadOnly strDashboard As String = strDir & "/Dashboard.ddb"
@@ -62,6 +62,13 @@ Public Module TestSupport
         Assert.False(AccessData.DashboardDatabaseCreate(strDir & "\Dashboard.ddb"))
         Answering(If(blnSamplePanels, DialogResult.Yes, DialogResult.No), AddressOf AccessData.DashboardDatabaseCreateTables)
     End Sub
+
+    ' The main window as the program starts it: its default instance, which the program's own code reaches; a new one
+    ' (setting it to Nothing disposes one that an earlier test left open).
+    Public Function MainWindow() As Dashboard
+        Global.iGuide.My.MyProject.Forms.Dashboard = Nothing
+        Return Global.iGuide.My.MyProject.Forms.Dashboard
+    End Function
 
     ' Runs one statement with ? parameters on Dashboard.ddb.
     Public Sub Execute(strSQL As String, ParamArray values() As Object)
