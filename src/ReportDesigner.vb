@@ -73,9 +73,10 @@ Partial Public Class ReportDesigner
             If rows.Length = 0 Then Exit Sub
             Dim ms As New System.IO.MemoryStream
             _DesignPanel.Report.SaveLayout(ms)
-            If TypeOf _objStoredLayout Is Byte() AndAlso ms.ToArray.SequenceEqual(CType(_objStoredLayout, Byte())) Then Exit Sub
-            If _bytTemplate IsNot Nothing AndAlso ms.ToArray.SequenceEqual(_bytTemplate) AndAlso TryCast(rows(0)("oleReport"), Byte())?.Length > 1 Then Exit Sub
-            rows(0)("oleReport") = ms.ToArray
+            Dim bytLayout() As Byte = ms.ToArray
+            If TypeOf _objStoredLayout Is Byte() AndAlso bytLayout.SequenceEqual(CType(_objStoredLayout, Byte())) Then Exit Sub
+            If _bytTemplate IsNot Nothing AndAlso bytLayout.SequenceEqual(_bytTemplate) AndAlso TryCast(rows(0)("oleReport"), Byte())?.Length > 1 Then Exit Sub
+            rows(0)("oleReport") = bytLayout
             rows(0)("dtmDateModified") = Now
             rows(0)("strSize") = CStr(Math.Ceiling(ms.Length / 1024)) & " KB"
             DashboardData.ReportDatabaseSave(ds, "tblSMReport")
