@@ -465,7 +465,7 @@ Module AccessData
                 strSQL.Append("'" & intID & "', ")
                 strSQL.Append("'" & EscapeSqlText(_gstrUserName) & "')")
                 cmdDashboard.CommandText = strSQL.ToString
-                cmdDashboard.ExecuteNonQuery()
+                If blnAddSampleData = False Then cmdDashboard.ExecuteNonQuery()
             Catch ex As Exception
 
             End Try
@@ -493,7 +493,7 @@ Module AccessData
                 cmdDashboard.CommandText = strSQL.ToString
                 cmdDashboard.ExecuteNonQuery()
             Catch ex As Exception
-                WriteLine(ex.Message)
+                Console.WriteLine(ex.Message)
             End Try
 
             'Update the tblSMDashboardSetting for license key
@@ -542,7 +542,7 @@ Module AccessData
                 cmdDashboard.CommandText = strSQL.ToString
                 cmdDashboard.ExecuteNonQuery()
             Catch ex As Exception
-                WriteLine(ex.Message)
+                Console.WriteLine(ex.Message)
             End Try
 
             ' Sample data is added only on request. Without it, this user has no Sample
@@ -582,7 +582,7 @@ Module AccessData
             intColumnID = GetDefaultValue("SELECT Max(intID) AS intMax FROM tblSMDashboardPanelColumn")
             intFormatID = GetDefaultValue("SELECT Max(intID) AS intMax FROM tblSMDashboardPanelFormat")
         Catch ex As Exception
-            WriteLine(ex.Message)
+            Console.WriteLine(ex.Message)
         End Try
 
         ' Both connection rows share intConnID. With a highest existing ID of 3, the Sample
