@@ -218,6 +218,9 @@ Public Class Dashboard
 
     Private Sub btnPrint_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrint.ItemClick
         Try
+            PrintPanelList.Clear()
+            PrintPanelListComboBox.Clear()
+            intPrintCount = 0
             Dim compositeLink As New CompositeLink(New PrintingSystem())
             Dim myLink As New Link()
 
@@ -309,7 +312,7 @@ Public Class Dashboard
             End If
             e.Graph.DrawBrick(tb)
 
-            intPrintCount = intPrintCount + 1
+            intPrintCount = (intPrintCount + 1) Mod PrintPanelList.Count
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
         End Try
