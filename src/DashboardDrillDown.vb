@@ -42,6 +42,10 @@ Public Class DashboardDrillDown
 
         Try
 
+            PrintPanelList.Clear()
+            PrintPanelListComboBox.Clear()
+            intPrintCount = 0
+
             Dim cboPrintPanel As DevExpress.XtraEditors.ComboBoxEdit
 
             Dim compositeLink As DevExpress.XtraPrintingLinks.CompositeLink
@@ -123,6 +127,10 @@ Public Class DashboardDrillDown
 
             TextBrick1.HorzAlignment = DevExpress.Utils.HorzAlignment.Near
             TextBrick1.VertAlignment = DevExpress.Utils.VertAlignment.Center
+
+            If intPrintCount >= PrintPanelList.Count Then
+                intPrintCount = 0
+            End If
 
             ' The caption is the panel name alone for "None"; otherwise the range is appended,
             ' e.g. "Sales  (Last Month)".
