@@ -121,7 +121,7 @@ Partial Module DashboardLoad
 
                             ' The date condition is substituted only when one is chosen and the
                             ' query contains the placeholder.
-                            If strDateCondition <> "None" And _strDataSource.Contains(strDateVariable) Then
+                            If strDateCondition <> "None" And strDateVariable.Length > 0 And _strDataSource.Contains(strDateVariable) Then
 
                                 If strDatabaseType = "SQL Server" Or strDatabaseType = "SQL Server 6.5" Or strDatabaseType = "MySQL" Or _
                                     strDatabaseType = "Oracle" Or strDatabaseType = "DB2" Then
@@ -245,9 +245,9 @@ Partial Module DashboardLoad
                             fDashboardDrillDown.txtConnectionType.Text = strDatabaseType
                             fDashboardDrillDown.txtDateFieldName.Text = strDateField
 
-                            ' Unlike the grid path, there is no branch here that strips the
-                            ' placeholder when no condition applies.
-                            If strDateCondition <> "None" And _strDataSource.Contains(strDateVariable) Then
+                            ' As in the grid path, the placeholder is stripped when no condition
+                            ' applies.
+                            If strDateCondition <> "None" And strDateVariable.Length > 0 And _strDataSource.Contains(strDateVariable) Then
 
                                 If strDatabaseType = "SQL Server" Or strDatabaseType = "SQL Server 6.5" Or strDatabaseType = "MySQL" Or _
                                     strDatabaseType = "Oracle" Or strDatabaseType = "DB2" Then
@@ -265,6 +265,21 @@ Partial Module DashboardLoad
                                 ' The second query gets the same date substitution, but the extra
                                 ' WhereClause is added only to the first query.
                                 _strDataSource2 = _strDataSource2.Replace(strDateVariable, strDateCondition1)
+                            Else
+                                If _strDataSource.Contains("WHERE " & strDateVariable) Then
+                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("WHERE " & strDateVariable, "")
+                                ElseIf _strDataSource.Contains("Where " & strDateVariable) Then
+                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("Where " & strDateVariable, "")
+                                ElseIf _strDataSource.Contains("where " & strDateVariable) Then
+                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("where " & strDateVariable, "")
+                                End If
+                                If _strDataSource2.Contains("WHERE " & strDateVariable) Then
+                                    If strDateVariable.Length > 0 Then _strDataSource2 = _strDataSource2.Replace("WHERE " & strDateVariable, "")
+                                ElseIf _strDataSource2.Contains("Where " & strDateVariable) Then
+                                    If strDateVariable.Length > 0 Then _strDataSource2 = _strDataSource2.Replace("Where " & strDateVariable, "")
+                                ElseIf _strDataSource2.Contains("where " & strDateVariable) Then
+                                    If strDateVariable.Length > 0 Then _strDataSource2 = _strDataSource2.Replace("where " & strDateVariable, "")
+                                End If
                             End If
 
 
