@@ -66,9 +66,9 @@ Partial Module DashboardLoad
 
             strToday = Format(Date.Today, strDateSQL)
 
-            ' Only the month is compared with the fiscal start month; the fiscal day plays no part
-            ' here. intYear feeds only the This Year cases.
-            If Today.Month < intFiscalYearMonth Then
+            ' The month and day are compared with the fiscal start month and day. intYear feeds
+            ' the This Year cases and Last Year to Date.
+            If Today.Month < intFiscalYearMonth Or (Today.Month = intFiscalYearMonth And Today.Day < intFiscalYearDay) Then
                 intYear = Today.Year - 1 ' Fiscal Year has not begun yet, so start with last years date.
             End If
 
@@ -179,11 +179,11 @@ Partial Module DashboardLoad
                         '------------------------------------
 
                     Case "Yesterday"
-                        ' Only an upper bound is set, so every earlier date also matches.
-                        strCondition = strDateField & "<=" & strDateIsolator & Format(Today.AddDays(-1), strDateSQL) & strDateIsolator
+                        ' Matches yesterday alone.
+                        strCondition = strDateField & "=" & strDateIsolator & Format(Today.AddDays(-1), strDateSQL) & strDateIsolator
 
                     Case "2 Days Ago"
-                        strCondition = strDateField & "<=" & strDateIsolator & Format(Today.AddDays(-2), strDateSQL) & strDateIsolator
+                        strCondition = strDateField & "=" & strDateIsolator & Format(Today.AddDays(-2), strDateSQL) & strDateIsolator
 
                         'Previous Specific Conditions
                     Case "Last Week"
@@ -279,26 +279,24 @@ Partial Module DashboardLoad
                     Case "Last Year"
                         Dim dtmLast As Date
 
-                        If Today.Month < intFiscalYearMonth Then
-                            ' CDate reads this month-day-year string using the current culture. It
-                            ' yields the fiscal start only where that culture puts the month
-                            ' first. An invalid day for the month throws and is caught below.
-                            dtmDate = CDate(intFiscalYearMonth & "-" & intFiscalYearDay & "-" & Date.Today.Year - 2)
+                        If Today.Month < intFiscalYearMonth Or (Today.Month = intFiscalYearMonth And Today.Day < intFiscalYearDay) Then
+                            ' The fiscal start is built from its parts, so it does not depend on
+                            ' the culture. An invalid day for the month throws and is caught below.
+                            dtmDate = New Date(Date.Today.Year - 2, intFiscalYearMonth, intFiscalYearDay)
                         Else
-                            dtmDate = CDate(intFiscalYearMonth & "-" & intFiscalYearDay & "-" & Date.Today.Year - 1)
+                            dtmDate = New Date(Date.Today.Year - 1, intFiscalYearMonth, intFiscalYearDay)
                         End If
 
-                        ' Adding 364 days to the start gives a 365-day span, counting both ends.
-                        dtmLast = DateAdd(DateInterval.Day, 364, dtmDate)
+                        ' The last day is the day before the same date a year later.
+                        dtmLast = dtmDate.AddYears(1).AddDays(-1)
 
                         strCondition = strDateField & ">=" & strDateIsolator & Format(dtmDate, strDateSQL) & strDateIsolator & " AND " & strDateField & "<=" & strDateIsolator & Format(dtmLast, strDateSQL) & strDateIsolator
 
                     Case "Last Year to Date"
                         Dim strFirstLastYear As String
 
-                        ' Unlike Last Year, this always starts from the previous calendar year's
-                        ' fiscal date, whatever the current month.
-                        dtmDate = CDate(intFiscalYearMonth & "-" & intFiscalYearDay & "-" & Date.Today.Year - 1)
+                        ' As in Last Year, this starts at the previous fiscal year's start.
+                        dtmDate = New Date(intYear - 1, intFiscalYearMonth, intFiscalYearDay)
                         strFirstLastYear = Format(dtmDate, strDateSQL)
 
                         strCondition = strDateField & ">=" & strDateIsolator & strFirstLastYear & strDateIsolator & " AND " & strDateField & "<=" & strDateIsolator & strToday & strDateIsolator
