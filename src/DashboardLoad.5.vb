@@ -46,9 +46,9 @@ Partial Module DashboardLoad
 
             ' The fiscal year began last calendar year if this month is before the fiscal start
             ' month. For example, with a fiscal start of July 1 and today in March 2024, intYear
-            ' is 2023 and "This Year" runs 07-01-2023 to 06-30-2024. Only the month is compared,
-            ' not the day.
-            If Today.Month < intMonth Then intYear = Today.Year - 1
+            ' is 2023 and "This Year" runs 07-01-2023 to 06-30-2024. The month and day are
+            ' compared.
+            If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then intYear = Today.Year - 1
             ' "All Dates" spans 1900 to 2100 so that it still gives a usable range condition.
             dtStartDate = CDate("01-01-1900")
             strNewID = Format(dtStartDate, sqlDateFormat)
@@ -270,26 +270,25 @@ Partial Module DashboardLoad
                         Return strNewWhere
 
                     Case "Last Year"
-                        If Today.Month < intMonth Then
+                        If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then
                             ' This takes the fiscal year before the current one. It uses the same
-                            ' month test as intYear, so it starts one year before "This Year".
-                            dtStartDate = CDate(CStr(intMonth) & "-" & intDay & "-" & Date.Today.Year - 2)
+                            ' test as intYear, so it starts one year before "This Year".
+                            dtStartDate = New Date(Date.Today.Year - 2, intMonth, intDay)
                         Else
-                            dtStartDate = CDate(CStr(intMonth) & "-" & intDay & "-" & Date.Today.Year - 1)
+                            dtStartDate = New Date(Date.Today.Year - 1, intMonth, intDay)
                         End If
 
-                        ' 364 days after the start gives a 365-day inclusive span. For example,
-                        ' 07-01-2022 runs to 06-30-2023. The span is not widened in a leap year.
-                        dtEndDate = DateAdd(DateInterval.Day, 364, dtStartDate)
+                        ' One year after the start, less one day, gives the inclusive end. For example,
+                        ' 07-01-2022 runs to 06-30-2023. A leap year keeps its extra day.
+                        dtEndDate = dtStartDate.AddYears(1).AddDays(-1)
                         strNewWhere = strDateField & ">='" & Format(dtStartDate, sqlDateFormat) & "' AND " & strDateField & "<='" & Format(dtEndDate, sqlDateFormat) & "'"
                         Return strNewWhere
 
 
                     Case "Last Year to Date"
 
-                        ' Unlike "Last Year", this always starts in the previous calendar year,
-                        ' whatever the current month.
-                        dtStartDate = CDate(CStr(intMonth) & "-" & intDay & "-" & Date.Today.Year - 1)
+                        ' As in "Last Year", this starts at the previous fiscal year's start.
+                        dtStartDate = New Date(intYear - 1, intMonth, intDay)
                         strNewID = Format(dtStartDate, sqlDateFormat)
                         strNewWhere = strDateField & ">='" & strNewID & "' AND " & strDateField & "<='" & strNow & "'"
                         Return strNewWhere
