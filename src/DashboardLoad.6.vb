@@ -50,7 +50,7 @@ Partial Module DashboardLoad
             If intFY_Month < 10 Then strFY_Month = "0" & intFY_Month
             If intFY_Day < 10 Then strFY_Day = "0" & intFY_Day
             'if current date is less than fiscal year start then use last year
-            If System.DateTime.Today.Month < intFY_Month Then
+            If System.DateTime.Today.Month < intFY_Month OrElse (System.DateTime.Today.Month = intFY_Month AndAlso System.DateTime.Today.Day < intFY_Day) Then
                 strFY_Year = System.DateTime.Today.Year - 1
             End If
 
@@ -111,7 +111,7 @@ Partial Module DashboardLoad
                         strCurrentDateFilter = strDateField & ">=" & DateAdd("D", -6, dateA).Year & Format(DateAdd("D", -6, dateA).Month, "00") & Format(DateAdd("D", -6, dateA).Day, "00") & " AND " & strDateField & "<=" & strCurrentDateFilter
                     Case "Last Week Sat to Fri"
                         dateA = DateAdd("w", -1 * DatePart("w", Today), Today)
-                        strCurrentDateFilter = dateA.Year & Format(dateA.Month, "00") & Format(dateA.Day, "00")
+                        strCurrentDateFilter = dateA.AddDays(-1).Year & Format(dateA.AddDays(-1).Month, "00") & Format(dateA.AddDays(-1).Day, "00")
                         ' The start here is the Saturday seven days before dateA.
                         strCurrentDateFilter = strDateField & ">=" & DateAdd("D", -7, dateA).Year & Format(DateAdd("D", -7, dateA).Month, "00") & Format(DateAdd("D", -7, dateA).Day, "00") & " AND " & strDateField & "<=" & strCurrentDateFilter
                     Case "Last 7 Days"
@@ -168,23 +168,23 @@ Partial Module DashboardLoad
                         dateA = New Date(System.DateTime.Today.Year, 1, 1).AddMonths((3 * intDayA) - 3)
                         strCurrentDateFilter = strDateField & ">=" & dateA.Year & Format(dateA.Month, "00") & Format(dateA.Day, "00") & " AND " & strDateField & "<=" & strSqlToday
                     Case "Last Year"
-                        ' Before the fiscal start month, the current fiscal year began last
+                        ' Before the fiscal start, the current fiscal year began last
                         ' calendar year, so the previous one began two years back.
-                        If Today.Month < intFY_Month Then
-                            dateA = intFY_Month & "-" & intFY_Day & "-" & System.DateTime.Today.Year - 2
+                        If Today.Month < intFY_Month OrElse (Today.Month = intFY_Month AndAlso Today.Day < intFY_Day) Then
+                            dateA = New Date(System.DateTime.Today.Year - 2, intFY_Month, intFY_Day)
                         Else
-                            dateA = intFY_Month & "-" & intFY_Day & "-" & System.DateTime.Today.Year - 1
+                            dateA = New Date(System.DateTime.Today.Year - 1, intFY_Month, intFY_Day)
                         End If
-                        ' Adding 364 days is the day before the next fiscal start unless a 29
-                        ' February falls in between; a start of 0701 ends at 0630 the next year.
-                        dateB = DateAdd(DateInterval.Day, 364, dateA)
+                        ' Adding one year and subtracting one day gives the day before the next
+                        ' fiscal start; a start of 0701 ends at 0630 the next year.
+                        dateB = dateA.AddYears(1).AddDays(-1)
                         strSqlToday = dateB.Year & Format(dateB.Month, "00") & Format(dateB.Day, "00")
                         strCurrentDateFilter = strDateField & ">=" & dateA.Year & strFY_Month & strFY_Day & " AND " & strDateField & "<=" & strSqlToday
                     Case "Last Year to Date"
-                        If Today.Month < intFY_Month Then
-                            dateA = intFY_Month & "-" & intFY_Day & "-" & System.DateTime.Today.Year - 2
+                        If Today.Month < intFY_Month OrElse (Today.Month = intFY_Month AndAlso Today.Day < intFY_Day) Then
+                            dateA = New Date(System.DateTime.Today.Year - 2, intFY_Month, intFY_Day)
                         Else
-                            dateA = intFY_Month & "-" & intFY_Day & "-" & System.DateTime.Today.Year - 1
+                            dateA = New Date(System.DateTime.Today.Year - 1, intFY_Month, intFY_Day)
                         End If
                         strCurrentDateFilter = strDateField & ">=" & dateA.Year & strFY_Month & strFY_Day & " AND " & strDateField & "<=" & strSqlToday
                 End Select
