@@ -35,11 +35,11 @@ Partial Module DashboardLoad
             Dim intFiscalYear As Integer = DateAndTime.Today.Year
             strDateFormat = "MM-dd-yyyy"
             strNewDate = Format(Date.Today, strDateFormat)
-            ' Only the month is compared. A month before the fiscal start month belongs to the
+            ' The month and day are compared. A date before the fiscal start belongs to the
             ' fiscal year that began last calendar year. For example, month 4 with a fiscal start
-            ' month of 7 gives this year minus one. Days earlier in the start month itself still
-            ' count as the current year.
-            If DateAndTime.Today.Month < intFiscalYearMonth Then
+            ' month of 7 gives this year minus one. Days earlier in the start month itself also
+            ' count as the previous year.
+            If DateAndTime.Today.Month < intFiscalYearMonth OrElse (DateAndTime.Today.Month = intFiscalYearMonth AndAlso DateAndTime.Today.Day < intFiscalYearDay) Then
                 intFiscalYear = DateAndTime.Today.Year - 1
             End If
 
@@ -265,21 +265,21 @@ Partial Module DashboardLoad
 
 
                     Case "Last Year"
-                        If DateAndTime.Today.Month < intFiscalYearMonth Then
-                            ' The string is converted to a Date using the current culture's
-                            ' parsing.
-                            dtmNewDate = intFiscalYearMonth & "-" & intFiscalYearDay & "-" & Date.Today.Year - 2
+                        If DateAndTime.Today.Month < intFiscalYearMonth OrElse (DateAndTime.Today.Month = intFiscalYearMonth AndAlso DateAndTime.Today.Day < intFiscalYearDay) Then
+                            ' The date is built from its parts, so no culture parsing is
+                            ' involved.
+                            dtmNewDate = New Date(Date.Today.Year - 2, intFiscalYearMonth, intFiscalYearDay)
                         Else
-                            dtmNewDate = intFiscalYearMonth & "-" & intFiscalYearDay & "-" & Date.Today.Year - 1
+                            dtmNewDate = New Date(Date.Today.Year - 1, intFiscalYearMonth, intFiscalYearDay)
                         End If
-                        ' Adding 364 days makes the range 365 days inclusive of both ends.
-                        Dim dtmEndDate As Date = DateAdd(DateInterval.Day, 364, dtmNewDate)
-                        strNewDateCondition = strDateField & ">=#" & dtmNewDate & "# AND " _
-                          & strDateField & "<=#" & dtmEndDate & "#"
+                        ' The year ends the day before the next fiscal start, so leap years are handled.
+                        Dim dtmEndDate As Date = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Year, 1, dtmNewDate))
+                        strNewDateCondition = strDateField & ">=#" & Format(dtmNewDate, strDateFormat) & "# AND " _
+                          & strDateField & "<=#" & Format(dtmEndDate, strDateFormat) & "#"
 
 
                     Case "Last Year to Date"
-                        dtmNewDate = intFiscalYearMonth & "-" & intFiscalYearDay & "-" & Date.Today.Year - 1
+                        dtmNewDate = New Date(intFiscalYear - 1, intFiscalYearMonth, intFiscalYearDay)
                         Dim strBeginDate As String = Format(dtmNewDate, strDateFormat)
                         strNewDateCondition = strDateField & ">=#" & strBeginDate & "# AND " _
                           & strDateField & "<=#" & strNewDate & "#"
