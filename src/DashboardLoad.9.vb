@@ -82,19 +82,20 @@ Partial Module DashboardLoad
 
             If strDataSource.Contains("WHERE ") = True Then
 
-                ' Replace rewrites every occurrence of "WHERE ", so a query containing a subquery
-                ' gets the condition added in each WHERE. An existing WHERE is always used before
+                ' Every occurrence of "WHERE " is rewritten, so a query containing a subquery
+                ' gets the condition added in each WHERE, with existing conditions that contain OR
+                ' kept in brackets. An existing WHERE is always used before
                 ' any GROUP BY or ORDER BY, and only these three spellings, each with a trailing
                 ' space, are recognised.
-                strNewDataSource = strDataSource.Replace("WHERE ", "WHERE " & WhereClause & " AND ")
+                strNewDataSource = AddToEachWhere(strDataSource, "WHERE ", WhereClause)
 
             ElseIf strDataSource.Contains("where ") = True Then
 
-                strNewDataSource = strDataSource.Replace("where ", "where " & WhereClause & " AND ")
+                strNewDataSource = AddToEachWhere(strDataSource, "where ", WhereClause)
 
             ElseIf strDataSource.Contains("Where ") = True Then
 
-                strNewDataSource = strDataSource.Replace("Where ", "Where " & WhereClause & " AND ")
+                strNewDataSource = AddToEachWhere(strDataSource, "Where ", WhereClause)
 
             ElseIf strDataSource.Contains("GROUP BY ") = True Then
 
@@ -154,6 +155,52 @@ Partial Module DashboardLoad
             Return Nothing
 
         End Try
+
+    End Function
+
+    Private Function AddToEachWhere(ByVal strDataSource As String, ByVal strKeyword As String, ByVal WhereClause As String) As String
+
+        Dim strResult As String = strDataSource
+        Dim intStart As Integer = strResult.IndexOf(strKeyword)
+
+        While intStart >= 0
+
+            Dim intCond As Integer = intStart + strKeyword.Length
+            Dim intEnd As Integer = intCond
+            Dim intDepth As Integer = 0
+            Dim strUpper As String = strResult.ToUpper()
+
+            While intEnd < strResult.Length
+                Dim ch As Char = strResult(intEnd)
+                If ch = "("c Then
+                    intDepth += 1
+                ElseIf ch = ")"c Then
+                    If intDepth = 0 Then Exit While
+                    intDepth -= 1
+                ElseIf intDepth = 0 AndAlso (String.CompareOrdinal(strUpper, intEnd, "GROUP BY ", 0, 9) = 0 OrElse
+                                             String.CompareOrdinal(strUpper, intEnd, "ORDER BY ", 0, 9) = 0 OrElse
+                                             String.CompareOrdinal(strUpper, intEnd, "UNION ", 0, 6) = 0 OrElse
+                                             String.CompareOrdinal(strUpper, intEnd, "LIMIT ", 0, 6) = 0) Then
+                    Exit While
+                End If
+                intEnd += 1
+            End While
+
+            ' Only conditions joined by OR need brackets; others are joined as they stand.
+            Dim strPrefix As String = WhereClause & " AND "
+            If System.Text.RegularExpressions.Regex.IsMatch(strUpper.Substring(intCond, intEnd - intCond), "\bOR\b") Then
+                While intEnd > intCond AndAlso Char.IsWhiteSpace(strResult(intEnd - 1))
+                    intEnd -= 1
+                End While
+                strResult = strResult.Insert(intEnd, ")")
+                strPrefix &= "("
+            End If
+            strResult = strResult.Insert(intCond, strPrefix)
+            intStart = strResult.IndexOf(strKeyword, intCond + strPrefix.Length)
+
+        End While
+
+        Return strResult
 
     End Function
 
