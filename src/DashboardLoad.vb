@@ -276,7 +276,7 @@ Partial Module DashboardLoad
 
                                 ' The placeholder is replaced only when a date condition is chosen
                                 ' and the SQL actually contains the placeholder text.
-                                If strDateCondition <> "None" And strPanelFilter.Contains(strDateVariable) Then
+                                If strDateCondition <> "None" And strDateVariable.Length > 0 And strPanelFilter.Contains(strDateVariable) Then
 
                                     Dim strDateSql As String = ""
                                     ' A connection type not listed in any branch leaves strDateSql
@@ -383,7 +383,7 @@ GoToNextGrid:
                                 strDateVariable = dtrDashboardPanel.Item("strDateVariable").ToString
                                 strDateVariable2 = dtrDashboardPanel.Item("strDateVariable2").ToString
 
-                                If strDateCondition <> "None" And strPanelFilter.Contains(strDateVariable) Then
+                                If strDateCondition <> "None" And strDateVariable.Length > 0 And strPanelFilter.Contains(strDateVariable) Then
 
                                     Dim strDateSql As String = ""
                                     If strConnectionType = "SQL Server" Or strConnectionType = "SQL Server 6.5" Or strConnectionType = "MySQL" Or strConnectionType = "Oracle" Or strConnectionType = "DB2" Then
@@ -396,12 +396,12 @@ GoToNextGrid:
 
                                     strPanelFilter = strPanelFilter.Replace(strDateVariable, strDateSql)
 
-                                    ' The second data source gets its own date filter only when it
-                                    ' and the second date field are both set. It uses the same
+                                    ' The second data source gets its own date filter only when it,
+                                    ' the second date field and its placeholder are set. It uses the same
                                     ' date condition but its own placeholder, strDateVariable2.
                                     ' Because it sits inside the first check, it runs only when
                                     ' the first source contains the first variable.
-                                    If Not strDataSource2.Length = 0 And strDateFieldName2.Length > 0 Then
+                                    If Not strDataSource2.Length = 0 And strDateFieldName2.Length > 0 And strDateVariable2.Length > 0 Then
                                         If strConnectionType = "SQL Server" Or strConnectionType = "SQL Server 6.5" Or strConnectionType = "MySQL" Or strConnectionType = "Oracle" Or strConnectionType = "DB2" Then
                                             strDateSql = GetDateConditionSQL(strDateCondition, strDateFieldName2, strConnectionType)
                                         ElseIf strConnectionType = "MS Access" Or strConnectionType = "Sample" Then
