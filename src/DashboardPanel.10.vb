@@ -75,7 +75,7 @@ Partial Public Class DashboardPanel
 
                 ' Each row for this panel and the current user reloads both series. If there is no
                 ' such row, nothing reloads, but the save at the end still runs.
-                For Each mDataRow As DataRow In mDataTable.Select("strPanelName = '" & strName & "' AND strUserName = '" & DashboardData._gstrUserName & "'")
+                For Each mDataRow As DataRow In mDataTable.Select("strPanelName = '" & strName.Replace("'", "''") & "' AND strUserName = '" & DashboardData._gstrUserName.Replace("'", "''") & "'")
                     strDataSource = mDataRow.Item("strDataSource").ToString
                     strDataSource2 = mDataRow.Item("strDataSource2").ToString
                     ' The combo's current text, not the stored condition, drives the rewrite.
@@ -90,7 +90,7 @@ Partial Public Class DashboardPanel
                         ' Named conditions other than None and Custom are rewritten in place, and
                         ' only when the query contains its placeholder. VB's And evaluates every
                         ' operand, which is fine here because each field came through ToString.
-                        If Not strDateCondition = "None" And Not strDateCondition = "Custom" And strDataSource.Contains(strDateVariable) Then
+                        If Not strDateCondition = "None" And Not strDateCondition = "Custom" And strDateVariable.Length > 0 And strDataSource.Contains(strDateVariable) Then
                             Dim strNewDateCondition As String = ""
 
                             ' The connection type picks the SQL dialect. A type not listed here
@@ -107,10 +107,9 @@ Partial Public Class DashboardPanel
 
                             'then update datasource with new date condition
                             strDataSource = strDataSource.Replace(strDateVariable, strNewDateCondition)
-                            ' The second query is rewritten only when both its text and its date
-                            ' field name are present. It uses its own placeholder,
-                            ' strDateVariable2.
-                            If strDataSource2.Length > 0 And strDateFieldName2.Length > 0 Then
+                            ' The second query is rewritten only when its text, its date field
+                            ' name and its own placeholder, strDateVariable2, are present.
+                            If strDataSource2.Length > 0 And strDateFieldName2.Length > 0 And strDateVariable2.Length > 0 Then
                                 If strDBtype = "SQL Server" Or strDBtype = "SQL Server 6.5" Or strDBtype = "MySQL" Or strDBtype = "Oracle" Or strDBtype = "DB2" Then
                                     strNewDateCondition = DashboardLoad.GetDateConditionSQL(strDateCondition, strDateFieldName2, strDBtype)
                                 ElseIf strDBtype = "MS Access" Or strDBtype = "Sample" Then
@@ -181,7 +180,7 @@ Partial Public Class DashboardPanel
                 ' Unlike the dashboard branch, every condition except None goes to the dialect
                 ' functions here, including "Custom" and conditions that start with a digit. No
                 ' date range form is opened.
-                If Not strDateCondition = "None" And strDataSource.Contains(strDateVariable) Then
+                If Not strDateCondition = "None" And strDateVariable.Length > 0 And strDataSource.Contains(strDateVariable) Then
                     Dim strNewDateCondition As String = ""
                     If strDBtype = "SQL Server" Or strDBtype = "SQL Server 6.5" Or strDBtype = "MySQL" Or strDBtype = "Oracle" Or strDBtype = "DB2" Then
                         strNewDateCondition = DashboardLoad.GetDateConditionSQL(strDateCondition, strDateFieldName, strDBtype)
@@ -297,6 +296,10 @@ Partial Public Class DashboardPanel
             ' The four menu items belong to the Dashboard form and are shared by every panel. Each
             ' menu handler removes all four handlers in its Finally block, so choosing one item
             ' detaches the whole set added here.
+            RemoveHandler My.Forms.Dashboard.EditPanelMenuItem.Click, AddressOf EditPanelMenuItem_Click
+            RemoveHandler My.Forms.Dashboard.RefreshPanelMenuItem.Click, AddressOf RefreshPanelMenuItem_Click
+            RemoveHandler My.Forms.Dashboard.ExportPanelMenuItem.Click, AddressOf ExportPanelMenuItem_Click
+            RemoveHandler My.Forms.Dashboard.PrintPanelMenuItem.Click, AddressOf PrintPanelMenuItem_Click
             AddHandler My.Forms.Dashboard.EditPanelMenuItem.Click, AddressOf EditPanelMenuItem_Click
             AddHandler My.Forms.Dashboard.RefreshPanelMenuItem.Click, AddressOf RefreshPanelMenuItem_Click
             AddHandler My.Forms.Dashboard.ExportPanelMenuItem.Click, AddressOf ExportPanelMenuItem_Click
