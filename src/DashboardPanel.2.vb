@@ -12,6 +12,7 @@ Partial Public Class DashboardPanel
     Public Sub GridSizeLocation(ByVal grid As Object, ByVal strFormName As String, ByVal strType As String)
         Dim gridObj As Object = Nothing
         Dim rowCount As Integer = 1
+        Dim savedRowsVisible As Integer = mRowsVisible
         If strType = "Grid" Then
             gridObj = CType(grid, DevExpress.XtraGrid.GridControl)
             Try
@@ -22,8 +23,7 @@ Partial Public Class DashboardPanel
             End Try
         Else
             gridObj = CType(grid, DevExpress.XtraPivotGrid.PivotGridControl)
-            ' This raises the field itself, so the higher limit stays in effect for every later
-            ' call.
+            ' This raises the field for this call only; it is set back before the sub returns.
             mRowsVisible = mRowsVisible + 6
             Try
                 rowCount = mDataSource.Rows.Count
@@ -191,5 +191,6 @@ Partial Public Class DashboardPanel
             ' Errors are only logged, so the element may be left half sized or unmoved.
             Log.UpdateLog(ex.Message, "")
         End Try
+        mRowsVisible = savedRowsVisible
     End Sub
 End Class
