@@ -175,7 +175,7 @@ Partial Public Class DashboardPanel
         Try
             PanelColumnTable.DefaultView.Sort = "intSort"
 
-            For Each drPanel In PanelFormatTable.Select("strPanelName = '" & mPanelName & "' AND strType = 'Grid'", "intSort")
+            For Each drPanel In PanelFormatTable.Select("strPanelName = '" & Replace(mPanelName, "'", "''") & "' AND strType = 'Grid'", "intSort")
                 frm = New DevExpress.XtraGrid.StyleFormatCondition
 
                 strColumn = drPanel.Item("strColumn").ToString
@@ -257,7 +257,7 @@ Partial Public Class DashboardPanel
         Try
             PanelColumnTable.DefaultView.Sort = "intSort"
 
-            For Each drPanel In PanelFormatTable.Select("strPanelName = '" & mPanelName & "' AND strType = 'Pivot Grid'", "intSort")
+            For Each drPanel In PanelFormatTable.Select("strPanelName = '" & Replace(mPanelName, "'", "''") & "' AND strType = 'Pivot Grid'", "intSort")
                 frm = New DevExpress.XtraPivotGrid.PivotGridStyleFormatCondition
 
                 strColumn = drPanel.Item("strColumn").ToString
@@ -407,6 +407,7 @@ Partial Public Class DashboardPanel
             cb.Text = ""
 
         Catch ex As Exception
+            If CN IsNot Nothing Then CN.Dispose()
             UpdateLog(ex.Message, "")
         End Try
     End Sub
@@ -414,7 +415,7 @@ Partial Public Class DashboardPanel
     Private Sub gridOpenPanelSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim nRefresh As Double
         Dim strGrid As String
-        Dim grd As DevExpress.XtraGrid.GridControl
+        Dim grd As Control
         Try
 
             SendKeys.Send("{TAB}")
