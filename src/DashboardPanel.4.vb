@@ -59,7 +59,7 @@ Partial Public Class DashboardPanel
 
                 ' Panel settings are stored per panel number and per user; with no matching row
                 ' nothing reloads, but the dataset is still saved.
-                For Each dr In dt.Select("strPanelName = '" & strPanelNumber & "' AND strUserName = '" & DashboardData._gstrUserName & "'")
+                For Each dr In dt.Select("strPanelName = '" & Replace(strPanelNumber, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     strDataSource = CStr(dr.Item("strDataSource").ToString)
                     ' If the control is neither grid type, grd stays Nothing and the DataSource
                     ' assignment throws inside the inner Try.
@@ -71,7 +71,7 @@ Partial Public Class DashboardPanel
                         ' "None" and "Custom" skip substitution, and a data source without the
                         ' date variable is never reloaded. VB And does not short-circuit, so every
                         ' part is evaluated.
-                        If strNewDateCondition <> "None" And strNewDateCondition <> "Custom" And strDataSource.Contains(strDateVariable) Then
+                        If strNewDateCondition <> "None" And strNewDateCondition <> "Custom" And strDateVariable.Length > 0 And strDataSource.Contains(strDateVariable) Then
                             strDateCondition = ""
                             ' An unlisted connection type leaves strDateCondition empty, and the
                             ' variable is then replaced by nothing.
@@ -132,7 +132,7 @@ Partial Public Class DashboardPanel
                 strConnectionType = CStr(DashboardLoad._frm.Controls("scrDrillDownScrollable").Controls("txtConnectionType").Text)
                 strDateFieldName = CStr(DashboardLoad._frm.Controls("scrDrillDownScrollable").Controls("txtDateFieldName").Text)
                 strNewDateCondition = cbo.Text
-                If strNewDateCondition <> "None" And strNewDateCondition <> "Custom" And strDataSource.Contains(strDateVariable) Then
+                If strNewDateCondition <> "None" And strNewDateCondition <> "Custom" And strDateVariable.Length > 0 And strDataSource.Contains(strDateVariable) Then
                     strDateCondition = ""
                     If strConnectionType = "SQL Server" Or strConnectionType = "SQL Server 6.5" _
                     Or strConnectionType = "MySQL" Or strConnectionType = "Oracle" _
@@ -268,7 +268,7 @@ Partial Public Class DashboardPanel
                 dbData = DashboardData.DashboardDatabaseOpen("ALL", "")
                 dt = dbData.Tables("tblSMDashboardPanelColumn")
 
-                For Each dr In dt.Select("strPanelName = '" & strPanelNumber & "' AND strUserName = '" & DashboardData._gstrUserName & "'")
+                For Each dr In dt.Select("strPanelName = '" & Replace(strPanelNumber, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     If dr.Item("strDrillDownColumn").ToString.Length > 0 Then
                         strDrillDownFieldValue = Trim(CStr(dr.Item("strColumn"))).ToString
                         ' The value comes from the clicked row's data under the column named in
@@ -300,7 +300,7 @@ Partial Public Class DashboardPanel
                 End If
 
                 'Get the Date Condition for the current grid
-                strDateCondition = AccessData.GetDefaultValue("SELECT strDateCondition FROM tblSMDashboardPanel WHERE strPanelName = """ & Replace(strPanelNumber, """", """""") & """")
+                strDateCondition = AccessData.GetDefaultValue("SELECT strDateCondition FROM tblSMDashboardPanel WHERE strPanelName = """ & Replace(strPanelNumber, """", """""") & """ AND strUserName = """ & Replace(DashboardData._gstrUserName, """", """""") & """")
                 mDateCondition = strDateCondition
 
                 DashboardLoad.LoadDashboardDrillDown(DashboardData._gstrUserName, strPanelName, strDateCondition, strClause)
@@ -311,6 +311,9 @@ Partial Public Class DashboardPanel
         End Try
     End Sub
 
+    ' Underlined fonts are kept per base font and reused for every hovered cell.
+    Private _hoverUnderlineFonts As New System.Collections.Generic.Dictionary(Of Font, Font)
+
     Private Sub GridView_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs)
 
 
@@ -319,8 +322,13 @@ Partial Public Class DashboardPanel
 
 
             If e.RowHandle = _gridHoverRowHandle Then
-                ' A new underlined Font is built for every cell painted on the hovered row.
-                e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Underline)
+                ' An underlined Font is built once per base font and reused for the hovered row.
+                Dim underlineFont As Font = Nothing
+                If Not _hoverUnderlineFonts.TryGetValue(e.Appearance.Font, underlineFont) Then
+                    underlineFont = New Font(e.Appearance.Font, FontStyle.Underline)
+                    _hoverUnderlineFonts.Add(e.Appearance.Font, underlineFont)
+                End If
+                e.Appearance.Font = underlineFont
             End If
 
 
