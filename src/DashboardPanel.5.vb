@@ -115,6 +115,7 @@ Partial Public Class DashboardPanel
 
             ' "None" means no filter is selected, so only the title prints; otherwise the filter
             ' follows in parentheses, for example "Sales  (North)".
+            If intPrintCount >= PrintPanelList.Count Then intPrintCount = 0
             If PrintPanelListComboBox(intPrintCount) = "None" Then
                 panelTitle.Text = PrintPanelList(intPrintCount)
             Else
