@@ -64,9 +64,13 @@ Partial Public Class DashboardPanel
                     ' swallowed, leaving _BorderColor at its prior value, which is Color.Empty on
                     ' first use.
                     If strFormName = "Dashboard" Then 'when a panel is edited, the grid border is set to the color from the skin, need to get the right form bordercolor for the background area next to the grid
-                        _BorderColor = New System.Drawing.Bitmap(DevExpress.Skins.FormSkins.GetSkin(Dashboard.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image).GetPixel(2, 2)
+                        Using bmpFrame As New System.Drawing.Bitmap(DevExpress.Skins.FormSkins.GetSkin(Dashboard.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image)
+                            _BorderColor = bmpFrame.GetPixel(2, 2)
+                        End Using
                     Else
-                        _BorderColor = New System.Drawing.Bitmap(DevExpress.Skins.FormSkins.GetSkin(frm.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image).GetPixel(2, 2)
+                        Using bmpFrame As New System.Drawing.Bitmap(DevExpress.Skins.FormSkins.GetSkin(frm.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image)
+                            _BorderColor = bmpFrame.GetPixel(2, 2)
+                        End Using
                     End If
                 Catch ex As Exception
                 End Try
