@@ -80,6 +80,7 @@ Partial Public Class DashboardPanel
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .HorzAlignment = DevExpress.Utils.HorzAlignment.Near
                 .VertAlignment = DevExpress.Utils.VertAlignment.Center
+                If intPrintCount >= PrintPanelList.Count Then intPrintCount = 0
                 ' With option "None" only the panel name prints; otherwise "Sales  (Region)".
                 If PrintPanelListComboBox(intPrintCount) = "None" Then
                     .Text = PrintPanelList(intPrintCount)
