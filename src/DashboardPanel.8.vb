@@ -38,7 +38,9 @@ Partial Public Class DashboardPanel
         'First set the drilldown form variable
         DashboardLoad._frm = frm
         'Get the border color from the current skin
-        _BorderColor = New Bitmap(FormSkins.GetSkin(Dashboard.LookAndFeel).Item(FormSkins.SkinFormFrameLeft).Image.Image).GetPixel(2, 2)
+        Using bmpSkin As New Bitmap(FormSkins.GetSkin(Dashboard.LookAndFeel).Item(FormSkins.SkinFormFrameLeft).Image.Image)
+            _BorderColor = bmpSkin.GetPixel(2, 2)
+        End Using
 
         'Get the caption color from the current skin
         _CaptionColor = GridSkins.GetSkin(Dashboard.LookAndFeel).Item(GridSkins.SkinViewCaption).Color.ForeColor
@@ -263,11 +265,12 @@ Partial Public Class DashboardPanel
                     s1.ValueDataMembers.Item(1) = mFieldNameSeries2AxisY
                 End If
                 ' The data source is set after the members so binding uses the configured columns.
-                ' The empty Catch leaves the series unbound with no log entry.
+                ' On failure the Catch logs the message and leaves the series unbound.
                 s1.DataSource = mDataSource
                 'Populate Chart
                 ChartSeries(_Chart, s1, 1)
             Catch ex As Exception
+                UpdateLog(ex.Message, "")
             End Try
 
         End If
@@ -281,6 +284,7 @@ Partial Public Class DashboardPanel
                 'Populate Chart
                 ChartSeries(_Chart, s2, 2)
             Catch ex As Exception
+                UpdateLog(ex.Message, "")
             End Try
         End If
         'Add the chart to the panel
