@@ -86,8 +86,8 @@ Partial Public Class DashboardPanel
                         .Location = New Point(mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mGapLeft * mDashboardColumn, DashboardLoad._gintTop5 + mGapTop)
                         DashboardLoad._gintTop5 = DashboardLoad._gintTop5 + .Size.Height + mGapTop
                     End If
-                    If DashboardLoad._gintTotalWidth < mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mGapLeft * 6 Then
-                        DashboardLoad._gintTotalWidth = mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mGapLeft * 6
+                    If DashboardLoad._gintTotalWidth < mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mGapLeft * 7 Then
+                        DashboardLoad._gintTotalWidth = mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mGapLeft * 7
                     End If
                     DashboardLoad._gintTotalHeight5 = DashboardLoad._gintTop5
                 ElseIf mDashboardColumn = 6 Then
@@ -99,8 +99,8 @@ Partial Public Class DashboardPanel
                         .Location = New Point(mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mGapLeft * mDashboardColumn, DashboardLoad._gintTop6 + mGapTop)
                         DashboardLoad._gintTop6 = DashboardLoad._gintTop6 + .Size.Height + mGapTop
                     End If
-                    If DashboardLoad._gintTotalWidth < mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mColumnWidth6 + mGapLeft * 6 Then
-                        DashboardLoad._gintTotalWidth = mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mColumnWidth6 + mGapLeft * 6
+                    If DashboardLoad._gintTotalWidth < mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mColumnWidth6 + mGapLeft * 8 Then
+                        DashboardLoad._gintTotalWidth = mColumnWidth1 + mColumnWidth2 + mColumnWidth3 + mColumnWidth4 + mColumnWidth5 + mColumnWidth6 + mGapLeft * 8
                     End If
                     DashboardLoad._gintTotalHeight6 = DashboardLoad._gintTop6
                 End If
@@ -251,9 +251,9 @@ Partial Public Class DashboardPanel
                     fSettings.TopMost = True
                     fSettings.txtPanelName.Enabled = False
                     If _mFormName = "Dashboard" Then
-                        PanelSetting.Tag = "Dashboard"
+                        fSettings.Tag = "Dashboard"
                     Else
-                        PanelSetting.Tag = "DashboardDrillDown"
+                        fSettings.Tag = "DashboardDrillDown"
                     End If
                     ' AccessibleDescription is read as milliseconds, so "1500" shows as 1.5
                     ' seconds. The form is already shown at this point, so a non-numeric value
