@@ -259,10 +259,14 @@ Partial Public Class DashboardPanel
                         ' The border colour is sampled from pixel (2,2) of the skin's left frame
                         ' image. If the skin element is missing or the image is smaller than 3x3,
                         ' the error is swallowed and _BorderColor keeps its previous value.
-                        _BorderColor = New Bitmap(DevExpress.Skins.FormSkins.GetSkin(Dashboard.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image).GetPixel(2, 2)
+                        Using bmp As New Bitmap(DevExpress.Skins.FormSkins.GetSkin(Dashboard.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image)
+                            _BorderColor = bmp.GetPixel(2, 2)
+                        End Using
 
                     Else
-                        _BorderColor = New Bitmap(DevExpress.Skins.FormSkins.GetSkin(frm.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image).GetPixel(2, 2)
+                        Using bmp As New Bitmap(DevExpress.Skins.FormSkins.GetSkin(frm.LookAndFeel)(DevExpress.Skins.FormSkins.SkinFormFrameLeft).Image.Image)
+                            _BorderColor = bmp.GetPixel(2, 2)
+                        End Using
 
                     End If
 
