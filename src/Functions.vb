@@ -242,12 +242,12 @@ Module Functions
                             ElseIf TypeOf (ctlControl) Is DevExpress.XtraPivotGrid.PivotGridControl Then
                                 PanelPivotGrid = ctlControl
                                 strControlType = "Pivot Grid"
-                            Else
+                            ElseIf TypeOf (ctlControl) Is DevExpress.XtraCharts.ChartControl Then
                                 panelChart = ctlControl
                                 strControlType = "Chart"
                             End If
-                            ' If no control matches the name, strControlType stays "Grid" and the
-                            ' new, empty GridControl is printed.
+                            ' If no control matches the name, or the match is a PanelControl,
+                            ' strControlType stays "Grid" and the new, empty GridControl is printed.
                             Exit For
                         End If
                     End If
@@ -266,7 +266,7 @@ Module Functions
                             ElseIf TypeOf (ctlControl) Is DevExpress.XtraPivotGrid.PivotGridControl Then
                                 PanelPivotGrid = ctlControl
                                 strControlType = "Pivot Grid"
-                            Else
+                            ElseIf TypeOf (ctlControl) Is DevExpress.XtraCharts.ChartControl Then
                                 panelChart = ctlControl
                                 strControlType = "Chart"
                             End If
