@@ -99,17 +99,21 @@ Public Class GridRowContextMenu
             strValue1 = row("strValue1").ToString
             strValue2 = row("strValue2").ToString
 
-            ' Only a value that parses as a date gets the delimiter. Any other value is added
-            ' bare.
+            ' Only a value that is not a number and parses as a date gets the delimiter. Any
+            ' other value is added bare.
             Try
-                dtmValue = DateTime.Parse(strValue1)
-                strValue1 = strDateDelimiter & strValue1 & strDateDelimiter
+                If Not IsNumeric(strValue1) Then
+                    dtmValue = DateTime.Parse(strValue1)
+                    strValue1 = strDateDelimiter & strValue1 & strDateDelimiter
+                End If
             Catch ex As Exception
 
             End Try
             Try
-                dtmValue = DateTime.Parse(strValue2)
-                strValue2 = strDateDelimiter & strValue2 & strDateDelimiter
+                If Not IsNumeric(strValue2) Then
+                    dtmValue = DateTime.Parse(strValue2)
+                    strValue2 = strDateDelimiter & strValue2 & strDateDelimiter
+                End If
             Catch ex As Exception
 
             End Try
