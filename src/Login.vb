@@ -120,6 +120,7 @@ Public Class Login
                             InstanceService = New WebService.DashBoardWS(DashboardData._gstrUserName, strPassword, strMACAddress, True)
                         Catch ex As Exception
                             MsgBox(ex.Message, , "Connection to iGuide failed")
+                            Exit Sub
                         Finally
                             xtrFormProgress.Close()
                         End Try
