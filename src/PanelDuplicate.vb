@@ -101,11 +101,11 @@ Public Class PanelDuplicate
                         ' Single quotes are doubled so names such as O'Brien still form a valid
                         ' filter expression. Only rows of the original panel that belong to the
                         ' current user are copied.
+                        dblBonusNetworkID = Math.Max(MaxID(dtColumn), MaxID(dsSecuritySave.Tables("tblSMDashboardPanelFormat")))
                         For Each drOld In dsSecurity.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                             ' One counter supplies intID for both tables, in steps of 1,000,000.
-                            ' With 3 columns and 2 formats, the columns get 1000000 to 3000000 and
-                            ' the formats get 4000000 and 5000000. The 2148th copied row would
-                            ' pass Integer.MaxValue and throw.
+                            ' It counts on from the highest intID already in either table, columns
+                            ' first and then formats. Passing Integer.MaxValue would throw.
                             dblBonusNetworkID = dblBonusNetworkID + 1000000
                             drNew = Nothing
                             drNew = dtColumn.NewRow
@@ -159,9 +159,10 @@ Public Class PanelDuplicate
                             dtFormatCondition.Rows.Add(drNew)
                         Next
                     Catch ex As Exception
-                        ' Failures while copying columns or formats are only logged. The panel row
-                        ' and any rows added before the failure are still saved below.
+                        ' Failures while copying columns or formats are logged and passed on, so
+                        ' nothing is saved and the error is shown.
                         Call UpdateLog(ex.Message, "")
+                        Throw
                     End Try
 
                     DashboardDatabaseSave(dsSecuritySave, "ALL")
@@ -193,5 +194,11 @@ Public Class PanelDuplicate
 
 
     End Sub
+
+    Private Function MaxID(ByVal dt As DataTable) As Integer
+        Dim objMax As Object = dt.Compute("MAX(intID)", "")
+        If objMax Is Nothing OrElse objMax Is DBNull.Value Then Return 0
+        Return CInt(objMax)
+    End Function
 
 End Class
