@@ -47,9 +47,9 @@ Partial Public Class PanelLayout
             ' A day that does not exist in the start month makes the Date constructor throw. This
             ' handler logs it and leaves the fiscal year box empty, but loading carries on.
             Try
-                ' Only the month is compared. If today's month is before the start month, the
+                ' Month and day are compared. If today is before the start month and day, the
                 ' fiscal year began last calendar year.
-                If Today.Month < intMonth Then
+                If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then
                     intYear = Today.Year - 1
                 End If
 
