@@ -127,7 +127,8 @@ Partial Public Class PanelLayout
                         iGuide.Log.UpdateLog(ex.Message, "")
                     End Try
                 Next
-                View.SetFocusedRowCellValue("intSort", (intSort + 1))
+                ' Only a row with no sort yet takes the next one; a placed row keeps its place.
+                If IsDBNull(View.GetFocusedRowCellValue("intSort")) Then View.SetFocusedRowCellValue("intSort", (intSort + 1))
                 ' The user and tab stamped here are the keys SavePanels deletes by, so each placed
                 ' row belongs to the current user and tab.
                 View.SetFocusedRowCellValue("strUserName", _gstrUserName)
@@ -181,7 +182,7 @@ Partial Public Class PanelLayout
             'This section sets up an array list of existing items
             For i As Integer = 0 To gvwColumn1.RowCount - 1
                 Dim RowHandle As Integer = gvwColumn1.GetVisibleRowHandle(i)
-                strName = gvwColumn1.GetRowCellValue(RowHandle, "strPanelName")
+                strName = Convert.ToString(gvwColumn1.GetRowCellValue(RowHandle, "strPanelName"))
                 ' Blank names are not recorded as taken.
                 If strName <> Nothing Then
                     arrStr.Add(strName)
@@ -189,35 +190,35 @@ Partial Public Class PanelLayout
             Next
             For i As Integer = 0 To Me.gvwColumn2.RowCount - 1
                 Dim RowHandle As Integer = gvwColumn2.GetVisibleRowHandle(i)
-                strName = gvwColumn2.GetRowCellValue(RowHandle, "strPanelName")
+                strName = Convert.ToString(gvwColumn2.GetRowCellValue(RowHandle, "strPanelName"))
                 If strName <> Nothing Then
                     arrStr.Add(strName)
                 End If
             Next
             For i As Integer = 0 To Me.gvwColumn3.RowCount - 1
                 Dim RowHandle As Integer = gvwColumn3.GetVisibleRowHandle(i)
-                strName = gvwColumn3.GetRowCellValue(RowHandle, "strPanelName")
+                strName = Convert.ToString(gvwColumn3.GetRowCellValue(RowHandle, "strPanelName"))
                 If strName <> Nothing Then
                     arrStr.Add(strName)
                 End If
             Next
             For i As Integer = 0 To Me.gvwColumn4.RowCount - 1
                 Dim RowHandle As Integer = gvwColumn4.GetVisibleRowHandle(i)
-                strName = gvwColumn4.GetRowCellValue(RowHandle, "strPanelName")
+                strName = Convert.ToString(gvwColumn4.GetRowCellValue(RowHandle, "strPanelName"))
                 If strName <> Nothing Then
                     arrStr.Add(strName)
                 End If
             Next
             For i As Integer = 0 To Me.gvwColumn5.RowCount - 1
                 Dim RowHandle As Integer = gvwColumn5.GetVisibleRowHandle(i)
-                strName = gvwColumn5.GetRowCellValue(RowHandle, "strPanelName")
+                strName = Convert.ToString(gvwColumn5.GetRowCellValue(RowHandle, "strPanelName"))
                 If strName <> Nothing Then
                     arrStr.Add(strName)
                 End If
             Next
             For i As Integer = 0 To Me.gvwColumn6.RowCount - 1
                 Dim RowHandle As Integer = gvwColumn6.GetVisibleRowHandle(i)
-                strName = gvwColumn6.GetRowCellValue(RowHandle, "strPanelName")
+                strName = Convert.ToString(gvwColumn6.GetRowCellValue(RowHandle, "strPanelName"))
                 If strName <> Nothing Then
                     arrStr.Add(strName)
                 End If
@@ -256,7 +257,8 @@ Partial Public Class PanelLayout
         dtTempTable = dsTempDataset.Tables("tblSMDashboardPanelUser")
         Try
             ' Each grid's DataSource must be a DataView. If it is not, the cast throws, the error
-            ' is logged and nothing is saved. ToTable takes the rows as the view presents them.
+            ' is logged and passed on, and nothing is saved. ToTable takes the rows as the view
+            ' presents them.
             For Each row2 As DataRow In DirectCast(GridControl1.DataSource, DataView).ToTable.Rows
                 dtTempTable.ImportRow(row2)
             Next
@@ -293,6 +295,7 @@ Partial Public Class PanelLayout
             DashboardDatabaseSave(dsTempDataset, "ALL")
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
+            Throw
         End Try
     End Sub
     Private Sub cboDisplayColumns1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboDisplayColumns1.SelectedIndexChanged
