@@ -1160,7 +1160,7 @@ Partial Class PanelLayout
         '
         'txtFiscalYear
         '
-        Me.txtFiscalYear.EditValue = "10-01-2010 to 09-31-2011"
+        Me.txtFiscalYear.EditValue = "10-01-2010 to 09-30-2011"
         Me.txtFiscalYear.Location = New System.Drawing.Point(291, 11)
         Me.txtFiscalYear.Name = "txtFiscalYear"
         Me.txtFiscalYear.Properties.AllowFocused = False
