@@ -48,9 +48,9 @@ Public Class PanelLayoutAdvanced
 
             intCurrentYear = Today.Year
 
-            ' The fiscal year started in the previous calendar year when today's month is earlier
-            ' than the start month. Only the month is compared.
-            If Today.Month < intFYStartMonth Then
+            ' The fiscal year started in the previous calendar year when today falls earlier in the
+            ' year than the start month and day.
+            If Today.Month < intFYStartMonth OrElse (Today.Month = intFYStartMonth AndAlso Today.Day < intFYStartDay) Then
                 intCurrentYear = Today.Year - 1
             End If
 
@@ -80,10 +80,10 @@ Public Class PanelLayoutAdvanced
 
             ' All four views share one table and differ only by intColumn and tab. Quotes in the
             ' tab name are doubled for the filter expression. CurrentRows hides deleted rows.
-            GridControl1.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 1 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intRow Asc", DataViewRowState.CurrentRows)
-            GridControl2.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 2 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intRow Asc", DataViewRowState.CurrentRows)
-            GridControl3.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 3 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intRow Asc", DataViewRowState.CurrentRows)
-            GridControl4.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 4 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intRow Asc", DataViewRowState.CurrentRows)
+            GridControl1.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 1 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
+            GridControl2.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 2 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
+            GridControl3.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 3 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
+            GridControl4.DataSource = New DataView(ds.Tables("tblSMDashboardPanelTabLayout"), "intColumn = 4 AND strTabName = '" & strTab.Replace("'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
 
             setGridViewOptions(gvwColumn1, repCombo1, "Column 1")
             setGridViewOptions(gvwColumn2, repCombo2, "Column 2")
@@ -456,7 +456,7 @@ Public Class PanelLayoutAdvanced
                     ' AccessibleDescription holds milliseconds. Example: "2500" shows 2.5 seconds.
                     ' The string is converted with the current culture. An empty or non-numeric
                     ' value throws after the panel form is already shown.
-                    Dim intLoadTime As Double = CType(sender.GridControl.AccessibleDescription, Double) / 1000
+                    Dim intLoadTime As Double = CType(gc.AccessibleDescription, Double) / 1000
                     popPanel.lblLoadTime.Text = "Load Time: " & intLoadTime & " Seconds"
                 End If
             ElseIf e.Button.Index = 1 Then
@@ -489,23 +489,25 @@ Public Class PanelLayoutAdvanced
                     gv.SetFocusedRowCellValue("intColumn", 4)
                 End If
 
-                Dim intSort As Integer = 0
-                Dim strPanelName As String
+                If IsDBNull(gv.GetFocusedRowCellValue("intSort")) Then
+                    Dim intSort As Integer = 0
+                    Dim strPanelName As String
 
-                For intCount As Integer = 0 To gv.DataRowCount - 1
-                    strPanelName = gv.GetDataRow(intCount)("strPanelName")
-                    Try
-                        If intSort < CInt(gv.GetDataRow(intCount)("intSort")) Then
-                            intSort = gv.GetDataRow(intCount)("intSort")
-                        End If
-                    Catch ex As Exception
-                        Log.UpdateLog(ex.Message, "")
-                    End Try
-                Next
+                    For intCount As Integer = 0 To gv.DataRowCount - 1
+                        strPanelName = gv.GetDataRow(intCount)("strPanelName")
+                        Try
+                            If intSort < CInt(gv.GetDataRow(intCount)("intSort")) Then
+                                intSort = gv.GetDataRow(intCount)("intSort")
+                            End If
+                        Catch ex As Exception
+                            Log.UpdateLog(ex.Message, "")
+                        End Try
+                    Next
 
-                gv.SetFocusedRowCellValue("intSort", intSort + 1)
-                gv.SetFocusedRowCellValue("strUserID", DashboardData._gstrUserName)
-                gv.SetFocusedRowCellValue("strTabName", strTab)
+                    gv.SetFocusedRowCellValue("intSort", intSort + 1)
+                    gv.SetFocusedRowCellValue("strUserID", DashboardData._gstrUserName)
+                    gv.SetFocusedRowCellValue("strTabName", strTab)
+                End If
 
             ElseIf e.Button.Index = 2 Then
                 'Remove Button Pressed
@@ -568,7 +570,7 @@ Public Class PanelLayoutAdvanced
             For intRow As Integer = 0 To gvwColumn1.RowCount - 1
                 Dim RowHandle As Integer
                 RowHandle = gvwColumn1.GetVisibleRowHandle(intRow)
-                strPanelCheck = gvwColumn1.GetRowCellValue(RowHandle, "strPanelName")
+                strPanelCheck = Convert.ToString(gvwColumn1.GetRowCellValue(RowHandle, "strPanelName"))
                 ' Also false for an empty string, so blank cells add nothing.
                 If strPanelCheck <> Nothing Then
                     arrPanels.Add(strPanelCheck)
@@ -578,7 +580,7 @@ Public Class PanelLayoutAdvanced
             For intRow As Integer = 0 To gvwColumn2.RowCount - 1
                 Dim RowHandle As Integer
                 RowHandle = gvwColumn2.GetVisibleRowHandle(intRow)
-                strPanelCheck = gvwColumn2.GetRowCellValue(RowHandle, "strPanelName")
+                strPanelCheck = Convert.ToString(gvwColumn2.GetRowCellValue(RowHandle, "strPanelName"))
                 If strPanelCheck <> Nothing Then
                     arrPanels.Add(strPanelCheck)
                 End If
@@ -587,7 +589,7 @@ Public Class PanelLayoutAdvanced
             For intRow As Integer = 0 To gvwColumn3.RowCount - 1
                 Dim RowHandle As Integer
                 RowHandle = gvwColumn3.GetVisibleRowHandle(intRow)
-                strPanelCheck = gvwColumn3.GetRowCellValue(RowHandle, "strPanelName")
+                strPanelCheck = Convert.ToString(gvwColumn3.GetRowCellValue(RowHandle, "strPanelName"))
                 If strPanelCheck <> Nothing Then
                     arrPanels.Add(strPanelCheck)
                 End If
@@ -596,7 +598,7 @@ Public Class PanelLayoutAdvanced
             For intRow As Integer = 0 To gvwColumn4.RowCount - 1
                 Dim RowHandle As Integer
                 RowHandle = gvwColumn4.GetVisibleRowHandle(intRow)
-                strPanelCheck = gvwColumn4.GetRowCellValue(RowHandle, "strPanelName")
+                strPanelCheck = Convert.ToString(gvwColumn4.GetRowCellValue(RowHandle, "strPanelName"))
                 If strPanelCheck <> Nothing Then
                     arrPanels.Add(strPanelCheck)
                 End If
@@ -669,6 +671,7 @@ Public Class PanelLayoutAdvanced
             DashboardData.DashboardDatabaseSave(dsValue, "ALL")
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
+            Throw
         End Try
     End Sub
 
