@@ -333,6 +333,7 @@ Public Class PanelList
             Me.Close()
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -390,8 +391,8 @@ Public Class PanelList
                     Dim dbservice As New iGuide.WebService.DashBoardWS(Configuration.User, Configuration.Password, strmacAddress, True)
                     wait.Close()
                     If dbservice.DashboardEntities.HasException Then
-                        Dim diaRes As DialogResult = MessageBox.Show(dbservice.DashboardEntities.GetException, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        If diaRes = Windows.Forms.DialogResult.No Then Exit Sub
+                        MessageBox.Show(dbservice.DashboardEntities.GetException, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End If
                     ' An inactive account stops here before anything is imported.
                     If dbservice.DashboardEntities.UserInactive Then
