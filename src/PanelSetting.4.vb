@@ -21,7 +21,7 @@ Partial Public Class PanelSetting
             End If
 
 
-            Dim openFile As OpenFileDialog = New OpenFileDialog()
+            Using openFile As OpenFileDialog = New OpenFileDialog()
             openFile.Title = "Import Dashboard Panel"
             openFile.Filter = "iGuide Panel (*.dbp)|*.dbp|All files (*.*)|*.*"
             openFile.FilterIndex = 1
@@ -315,29 +315,29 @@ Partial Public Class PanelSetting
                                 If strAlignment = "Series1AxisX" Then
                                     cboFieldNameSeries1AxisX.Text = drwColumn("strColumn").ToString
                                     txtCaptionSeries1AxisX.Text = drwColumn("strCaption").ToString
-                                    ' Checked receives text, which Visual Basic converts to
-                                    ' Boolean. The text must be True, False or numeric; anything
-                                    ' else, including an empty string, raises an error that the
+                                    ' Checked receives the flag through VisibleFlag. An empty flag
+                                    ' counts as visible, as in the grid branch; other text must be
+                                    ' True, False or numeric, or an error is raised that the
                                     ' outer Catch reports.
-                                    chkDisplayTitleSeries1AxisX.Checked = drwColumn("ysnVisible").ToString
+                                    chkDisplayTitleSeries1AxisX.Checked = VisibleFlag(drwColumn("ysnVisible"))
                                     cboFormatSeries1AxisX.Text = drwColumn("strFormat").ToString
 
                                 ElseIf strAlignment = "Series1AxisY" Then
                                     cboFieldNameSeries1AxisY.Text = drwColumn("strColumn").ToString
                                     txtCaptionSeries1AxisY.Text = drwColumn("strCaption").ToString
-                                    chkDisplayTitleSeries1AxisY.Checked = drwColumn("ysnVisible").ToString
+                                    chkDisplayTitleSeries1AxisY.Checked = VisibleFlag(drwColumn("ysnVisible"))
                                     cboFormatSeries1AxisY.Text = drwColumn("strFormat").ToString
 
                                 ElseIf strAlignment = "Series2AxisX" Then
                                     cboFieldNameSeries2AxisX.Text = drwColumn("strColumn").ToString
                                     txtCaptionSeries2AxisX.Text = drwColumn("strCaption").ToString
-                                    chkDisplayTitleSeries2AxisX.Checked = drwColumn("ysnVisible").ToString
+                                    chkDisplayTitleSeries2AxisX.Checked = VisibleFlag(drwColumn("ysnVisible"))
                                     cboFormatSeries2AxisX.Text = drwColumn("strFormat").ToString
 
                                 ElseIf strAlignment = "Series2AxisY" Then
                                     cboFieldNameSeries2AxisY.Text = drwColumn("strColumn").ToString
                                     txtCaptionSeries2AxisY.Text = drwColumn("strCaption").ToString
-                                    chkDisplayTitleSeries2AxisY.Checked = drwColumn("ysnVisible").ToString
+                                    chkDisplayTitleSeries2AxisY.Checked = VisibleFlag(drwColumn("ysnVisible"))
                                     cboFormatSeries2AxisY.Text = drwColumn("strFormat").ToString
 
                                 End If
@@ -354,28 +354,28 @@ Partial Public Class PanelSetting
                                 If drwColumn("strColumn2FieldName").ToString.Length > 0 Then
                                     cboFieldNameSeries1AxisX.Text = drwColumn("strColumn2FieldName").ToString
                                     txtCaptionSeries1AxisX.Text = drwColumn("strColumn2Caption").ToString
-                                    chkDisplayTitleSeries1AxisX.Checked = drwColumn("ysnColumn2Visible").ToString
+                                    chkDisplayTitleSeries1AxisX.Checked = VisibleFlag(drwColumn("ysnColumn2Visible"))
                                     cboFormatSeries1AxisX.Text = drwColumn("strColumn2Format").ToString
                                 End If
 
                                 If drwColumn("strColumn1FieldName").ToString.Length > 0 Then
                                     cboFieldNameSeries1AxisY.Text = drwColumn("strColumn1FieldName").ToString
                                     txtCaptionSeries1AxisY.Text = drwColumn("strColumn1Caption").ToString
-                                    chkDisplayTitleSeries1AxisY.Checked = drwColumn("ysnColumn1Visible").ToString
+                                    chkDisplayTitleSeries1AxisY.Checked = VisibleFlag(drwColumn("ysnColumn1Visible"))
                                     cboFormatSeries1AxisY.Text = drwColumn("strColumn1Format").ToString
                                 End If
 
                                 If drwColumn("strColumn4FieldName").ToString.Length > 0 Then
                                     cboFieldNameSeries2AxisX.Text = drwColumn("strColumn4FieldName").ToString
                                     txtCaptionSeries2AxisX.Text = drwColumn("strColumn4Caption").ToString
-                                    chkDisplayTitleSeries2AxisX.Checked = drwColumn("ysnColumn4Visible").ToString
+                                    chkDisplayTitleSeries2AxisX.Checked = VisibleFlag(drwColumn("ysnColumn4Visible"))
                                     cboFormatSeries2AxisX.Text = drwColumn("strColumn4Format").ToString
                                 End If
 
                                 If drwColumn("strColumn3FieldName").ToString.Length > 0 Then
                                     cboFieldNameSeries2AxisY.Text = drwColumn("strColumn3FieldName").ToString
                                     txtCaptionSeries2AxisY.Text = drwColumn("strColumn3Caption").ToString
-                                    chkDisplayTitleSeries2AxisY.Checked = drwColumn("ysnColumn3Visible").ToString
+                                    chkDisplayTitleSeries2AxisY.Checked = VisibleFlag(drwColumn("ysnColumn3Visible"))
                                     cboFormatSeries2AxisY.Text = drwColumn("strColumn3Format").ToString
                                 End If
 
@@ -387,6 +387,7 @@ Partial Public Class PanelSetting
                 End Select
 
             End If
+            End Using
 
             EnableFormControls(True)
             ' The date condition handler is called by hand, since setting the text earlier may not
@@ -402,6 +403,11 @@ Partial Public Class PanelSetting
         End Try
 
     End Sub
+
+    Private Function VisibleFlag(ByVal objValue As Object) As Boolean
+        If objValue Is Nothing OrElse objValue.ToString.Length = 0 Then Return True
+        Return CBool(objValue.ToString)
+    End Function
 
 #End Region
 
