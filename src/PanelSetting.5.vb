@@ -40,6 +40,10 @@ Partial Public Class PanelSetting
                 End If
                 'now update
                 status = PanelUpload.UpdatePanel(PanelName.Substring(0, PanelName.Length - 4), PanelName)
+                If status(0) = "Error" Then
+                    MessageBox.Show(status(1), "Upload Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
                 MessageBox.Show("Panel successfully uploaded to iGuide ", "Successfully Uploaded Panel", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
