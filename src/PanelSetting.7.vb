@@ -74,10 +74,10 @@ Partial Public Class PanelSetting
 
             ' The name was just cleared and the style set to "Grid". So the view matches only rows
             ' with an empty panel name and type "Grid".
-            grdColumn.DataSource = New DataView(ds.Tables("tblSMDashboardPanelColumn"), "strPanelName = '" & txtPanelName.Text & "' AND strType = '" & cboStyle.Text & "'", "intSort Asc", DataViewRowState.CurrentRows)
+            grdColumn.DataSource = New DataView(ds.Tables("tblSMDashboardPanelColumn"), "strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strType = '" & cboStyle.Text & "'", "intSort Asc", DataViewRowState.CurrentRows)
             setColumnGridOptions()
 
-            grdFormatCondition.DataSource = New DataView(ds.Tables("tblSMDashboardPanelFormat"), "strPanelName = '" & txtPanelName.Text & "' AND strType = '" & cboStyle.Text & "'", "intSort Asc", DataViewRowState.CurrentRows)
+            grdFormatCondition.DataSource = New DataView(ds.Tables("tblSMDashboardPanelFormat"), "strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strType = '" & cboStyle.Text & "'", "intSort Asc", DataViewRowState.CurrentRows)
             setGridFormatOptions()
 
             ' Runs the handler directly so dependent controls follow the reset "None" value. The
@@ -101,7 +101,7 @@ Partial Public Class PanelSetting
 
             Try
                 'set row in panel table as deleted
-                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanel").Select("strPanelName = '" & txtPanelName.Text & "' AND strUserName = '" & _gstrUserName & "'")
+                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanel").Select("strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                     rowTable.Delete()
                     ' Exit For stops after the first match, so this loop marks at most one row for
                     ' the panel and user.
@@ -109,7 +109,7 @@ Partial Public Class PanelSetting
                 Next
 
                 'set row in panel user table as deleted
-                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanelUser").Select("strPanelName = '" & txtPanelName.Text & "' AND strUserName = '" & _gstrUserName & "'")
+                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanelUser").Select("strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                     ' Read the tab name before Delete. Once a DataRow is deleted, its current
                     ' values can no longer be read. _gstrTabPage holds "tab" plus the tab name, so
                     ' a tab named "Sales" matches "tabSales".
@@ -121,12 +121,12 @@ Partial Public Class PanelSetting
                 Next
 
                 'set rows in column table as deleted
-                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & txtPanelName.Text & "' AND strUserName = '" & _gstrUserName & "'")
+                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                     rowTable.Delete()
                 Next
 
                 'set rows in format table as deleted
-                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanelFormat").Select("strPanelName = '" & txtPanelName.Text & "' AND strUserName = '" & _gstrUserName & "'")
+                For Each rowTable As DataRow In ds.Tables("tblSMDashboardPanelFormat").Select("strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                     rowTable.Delete()
 
                 Next
@@ -185,7 +185,7 @@ Partial Public Class PanelSetting
             If gblnDataSetupFound = False Then
                 ' Defaults to column 1 when the user has no row for this panel.
                 Dim intColumn As Integer = 1
-                For Each rowTable As System.Data.DataRow In ds.Tables("tblSMDashboardPanelUser").Select("strPanelName = '" & txtPanelName.EditValue & "' AND strUserName = '" & _gstrUserName & "'")
+                For Each rowTable As System.Data.DataRow In ds.Tables("tblSMDashboardPanelUser").Select("strPanelName = '" & Replace(txtPanelName.EditValue, "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                     intColumn = rowTable.Item("intColumn")
                     Exit For
                 Next
