@@ -49,9 +49,12 @@ Partial Public Class PanelSetting
                         intRowID = dr("intID")
                         'Remove the row from the underlying table
                         cn.Open()
-                        cmd.CommandText = "DELETE * FROM tblSMDashboardPanelColumn WHERE intID = " & intRowID
-                        cmd.ExecuteNonQuery()
-                        cn.Close()
+                        Try
+                            cmd.CommandText = "DELETE * FROM tblSMDashboardPanelColumn WHERE intID = " & intRowID
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            cn.Close()
+                        End Try
                         'Remove from the grid
                         gvw.DeleteRow(gvw.FocusedRowHandle)
                         gvw.RefreshData()
@@ -363,9 +366,12 @@ Partial Public Class PanelSetting
                         intRowID = dr("intID").ToString
 
                         cn.Open()
-                        cmd.CommandText = "DELETE * FROM tblSMDashboardPanelFormat WHERE intID = " & intRowID
-                        cmd.ExecuteNonQuery()
-                        cn.Close()
+                        Try
+                            cmd.CommandText = "DELETE * FROM tblSMDashboardPanelFormat WHERE intID = " & intRowID
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            cn.Close()
+                        End Try
                         'Remove from the grid
                         gvw.DeleteRow(gvw.FocusedRowHandle)
                         gvw.RefreshData()
