@@ -156,6 +156,7 @@ Public Class ReportFilter
             End With
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             UpdateLog(ex.Message, "")
         End Try
     End Sub
@@ -279,10 +280,13 @@ Public Class ReportFilter
                         ' stays visible and still matches the table.
                         Dim intID As Integer = CInt(row("intID").ToString)
                         Connection.Open()
-                        ' intID is an Integer, so only a number is placed into the SQL text.
-                        command.CommandText = "DELETE * FROM tblSMReportFilter WHERE intID = " & intID
-                        command.ExecuteNonQuery()
-                        Connection.Close()
+                        Try
+                            ' intID is an Integer, so only a number is placed into the SQL text.
+                            command.CommandText = "DELETE * FROM tblSMReportFilter WHERE intID = " & intID
+                            command.ExecuteNonQuery()
+                        Finally
+                            Connection.Close()
+                        End Try
 
                         grdParameter.DeleteRow(grdParameter.FocusedRowHandle)
                         grdParameter.RefreshData()
