@@ -111,7 +111,7 @@ Public Class ReportGroup : Inherits _base
       intSort = 0
       Dim strGroup As String
       For i = 0 To tempGridview.DataRowCount - 1
-        strGroup = tempGridview.GetDataRow(i)("strGroup")
+        strGroup = tempGridview.GetDataRow(i)("strGroup").ToString()
         Try
           ' A row whose intSort is empty or not numeric is logged and skipped, so one bad row does
           ' not stop the count.
@@ -284,7 +284,8 @@ Public Class ReportGroup : Inherits _base
 
       'Save All Table for OtherForm to retrieve
       frmManager.grdGroup.DataSource = New DataView(dsSub.Tables("tblSMReportGroup"), "", "intSort Asc", DataViewRowState.CurrentRows)
-      Dim strGroup As String = CStr(frmManager.gvwGroup.GetDataRow(gvwGroup.FocusedRowHandle)(0))
+      Dim rowGroup As DataRow = frmManager.gvwGroup.GetDataRow(frmManager.gvwGroup.FocusedRowHandle)
+      Dim strGroup As String = If(rowGroup Is Nothing, "", CStr(rowGroup(0)))
       frmManager.grdReport.DataSource = New DataView(dsSub.Tables("tblSMReport"), "strGroup = '" & strGroup.Replace("'", "''") & "'", "intSort Asc", DataViewRowState.CurrentRows)
       frmManager.RefreshReports()
     Catch ex As Exception
