@@ -63,10 +63,10 @@ Partial Public Class ReportPreview
                 strDateFormat = "MM-dd-yyyy"
                 strToDate = Format(Date.Today, strDateFormat)
 
-                ' Before the fiscal start month, the current fiscal year began last calendar year.
+                ' Before the fiscal start month and day, the current fiscal year began last calendar year.
                 ' Example: fiscal month 7, day 1, today in March of year Y gives 07-01-(Y-1) to
                 ' 06-30-Y.
-                If Today.Month < intFiscalYearMonth Then
+                If Today.Month < intFiscalYearMonth OrElse (Today.Month = intFiscalYearMonth AndAlso Today.Day < intFiscalYearDay) Then
                     intFiscalYearYear = Today.Year - 1
                 End If
 
@@ -244,15 +244,15 @@ Partial Public Class ReportPreview
                         Dim dtmStartOfLastYear As Date
                         Dim dtmEndOfLastYear As Date
 
-                        ' The fiscal year before the current one. Before the fiscal month it
+                        ' The fiscal year before the current one. Before the fiscal start it
                         ' starts in Today.Year - 2, otherwise in Today.Year - 1. The end is the
-                        ' start plus 364 days, so the range covers 365 days inclusive.
-                        If Today.Month < intFiscalYearMonth Then
-                            dtmStartOfLastYear = CDate(intFiscalYearMonth & "-" & intFiscalYearDay & "-" & (Date.Today.Year - 2))
+                        ' day before the start's next anniversary, so a 366-day year is covered.
+                        If Today.Month < intFiscalYearMonth OrElse (Today.Month = intFiscalYearMonth AndAlso Today.Day < intFiscalYearDay) Then
+                            dtmStartOfLastYear = New Date(Date.Today.Year - 2, intFiscalYearMonth, intFiscalYearDay)
                         Else
-                            dtmStartOfLastYear = CDate(intFiscalYearMonth & "-" & intFiscalYearDay & "-" & (Date.Today.Year - 1))
+                            dtmStartOfLastYear = New Date(Date.Today.Year - 1, intFiscalYearMonth, intFiscalYearDay)
                         End If
-                        dtmEndOfLastYear = DateAdd(DateInterval.Day, 364, dtmStartOfLastYear)
+                        dtmEndOfLastYear = dtmStartOfLastYear.AddYears(1).AddDays(-1)
 
                         txtDateFrom.EditValue = Format(dtmStartOfLastYear, strDateFormat)
                         txtDateTo.EditValue = Format(dtmEndOfLastYear, strDateFormat)
@@ -260,9 +260,9 @@ Partial Public Class ReportPreview
                         Dim dtmStartOfLastYear As Date
                         Dim strStartOfLastYear As String
 
-                        ' The start year is always Today.Year - 1, with no fiscal-month check
-                        ' unlike "Last Year".
-                        dtmStartOfLastYear = CDate(intFiscalYearMonth & "-" & intFiscalYearDay & "-" & (Date.Today.Year - 1))
+                        ' The start is the fiscal year before the current one, as in
+                        ' "Last Year".
+                        dtmStartOfLastYear = New Date(intFiscalYearYear - 1, intFiscalYearMonth, intFiscalYearDay)
                         strStartOfLastYear = Format(dtmStartOfLastYear, strDateFormat)
 
                         txtDateFrom.EditValue = strStartOfLastYear
