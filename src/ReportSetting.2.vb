@@ -207,6 +207,7 @@ Partial Public Class ReportSetting
                 blnQueryUpdate = False
                 Dim columnList As List(Of DashboardLoad.ColumnList) = DashboardLoad.GetColumnNameList(Me.cboDataSource.EditValue, Me.cboConnectionName.EditValue)
                 With repColumnComboBox
+                    .Items.Clear()
                     For Each objColumn In columnList
                         .Items.Add(objColumn.ColumnName)
                     Next
