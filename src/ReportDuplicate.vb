@@ -41,7 +41,6 @@ Public Class ReportDuplicate
                     ' Report Setting
                     frmReportSetting = CType(fc, ReportSetting)
 
-                    DashboardData._gblnNewReport = True
                     strNewReportName = Me.txtNewReportName.Text
 
                     ds = DashboardData.ReportDatabaseOpen("ALL")
@@ -64,6 +63,7 @@ Public Class ReportDuplicate
                     Finally
 
                     End Try
+                    DashboardData._gblnNewReport = True
                     ' Single quotes are doubled for the DataTable filter syntax. Only the first
                     ' row for this name and the current user is copied. With no match, bytReport
                     ' stays Nothing.

@@ -35,7 +35,6 @@ Public Class ReportRename
                 If frmMain.Name = "ReportSetting" Then
                     Dim frm As ReportSetting
                     frm = frmMain
-                    _gblnNewReport = True
                     strNewReportName = txtNewReportName.Text
 
                     'Check to see if Report Name has Already exist
@@ -54,6 +53,7 @@ Public Class ReportRename
                             Exit Sub
                         End If
                     Next
+                    _gblnNewReport = True
 
                     ' Single quotes are doubled so names containing an apostrophe still form a
                     ' valid Select expression. Exit For renames only the first matching report

@@ -37,9 +37,8 @@ Partial Public Class ReportSetting
                     objGrid = sender.Parent
                     objView = TryCast(objGrid.FocusedView, DevExpress.XtraGrid.Views.Grid.GridView)
 
+                    Dim oconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\Dashboard.ddb")
                     Try
-
-                        Dim oconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\Dashboard.ddb")
                         Dim intID As Integer
 
                         ' With no focused data row this is Nothing, and the resulting error is
@@ -69,6 +68,8 @@ Partial Public Class ReportSetting
 
                     Catch ex As Exception
                         Log.UpdateLog(ex.Message, "")
+                    Finally
+                        oconn.Close()
                     End Try
 
                 End If
@@ -419,6 +420,9 @@ Partial Public Class ReportSetting
 
             DashboardData.ReportDatabaseSave(ds, "ALL")
 
+            ' The new-report flag is cleared only once the report has been saved.
+            DashboardData._gblnNewReport = False
+
             Dirty.IsDirty = False
             Dirty.SetDataSaved(True)
 
@@ -435,10 +439,6 @@ Partial Public Class ReportSetting
 
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
-        Finally
-            ' Finally runs on every exit, including the validation Exit Sub returns above. The
-            ' new-report flag is therefore always False after this handler.
-            DashboardData._gblnNewReport = False
         End Try
     End Sub
 
