@@ -145,6 +145,17 @@ Public Class Setting
         End Try
     End Sub
 
+    ' Maps the two theme captions that differ from their skin names back to the skin name.
+    Private Function SelectedSkinName() As String
+        Dim strCaption As String = CStr(lstTheme.SelectedItem)
+        If strCaption = "Asphalt World" Then
+            Return "The Asphalt World"
+        ElseIf strCaption = "Imaginary" Then
+            Return "iMaginary"
+        End If
+        Return strCaption
+    End Function
+
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         blnCancel = True
         Me.Close()
@@ -159,7 +170,7 @@ Public Class Setting
             ' Skin errors are logged separately, after the settings are saved and the form is
             ' closed.
             Try
-                _gstrSkin = CStr(lstTheme.SelectedItem)
+                _gstrSkin = SelectedSkinName()
                 Skin.UpdateSkin(lstTheme.Text, Dashboard)
                 LookAndFeel.SkinName = _gstrSkin
             Catch ex As Exception
@@ -183,7 +194,7 @@ Public Class Setting
             ' Every row for the user is updated. If the user has no row, nothing is written, but
             ' the timer and flags below still change.
             For Each drw In pds.Tables("tblSMDashboardSetting").Select("strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
-                drw.Item("strSkin") = lstTheme.SelectedItem
+                drw.Item("strSkin") = SelectedSkinName()
                 drw.Item("ysnAutoRefresh") = chkAutoRefresh.Checked
                 drw.Item("intAutoRefreshMinute") = cboAutoRefreshMinute.Text
                 drw.Item("ysnRefreshTab") = chkRefreshTab.Checked
