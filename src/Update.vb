@@ -668,9 +668,6 @@ Module Update
                     'delete field
                     AccessData.DashboardDatabaseDeleteField(objConnection, "tblSMDashboardSetting", "intID")
 
-                    'delete strUserID columns
-                    AccessData.DashboardDatabaseDeleteField(objConnection, "tblSMDashboardPanelUser", "strUserID")
-
                     'add strUserName fields
                     AccessData.DashboardDatabaseAddField(objConnection, "tblSMDashboardPanel", "strUserName", "Text", "25", "", "")
                     AccessData.DashboardDatabaseAddField(objConnection, "tblSMDashboardPanelColumn", "strUserName", "Text", "25", "", "")
@@ -700,14 +697,18 @@ Module Update
                     AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMDashboardPanelTab", "pk_TabName")
                     AccessData.DashboardDatabaseAddPrimaryKey(objConnection, "tblSMDashboardPanelTab", "pk_ID", "intID")
                     AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMDashboardPanelUser", "pk_PanelName")
+                    'delete strUserID columns
+                    AccessData.DashboardDatabaseDeleteField(objConnection, "tblSMDashboardPanelUser", "strUserID")
                     AccessData.DashboardDatabaseAddPrimaryKey(objConnection, "tblSMDashboardPanelUser", "pk_ID", "intID")
 
                     AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMReport", "PrimaryKey")
+                    AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMReport", "pk_strReportName")
                     ' The report tables move from a name key to an intID key.
                     AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMReport", "intID")
                     AccessData.DashboardDatabaseAddPrimaryKey(objConnection, "tblSMReport", "pk_ID", "intID")
 
                     AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMReportGroup", "PrimaryKey")
+                    AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMReportGroup", "pk_strReportName")
                     AccessData.DashboardDatabaseDropIndex(objConnection, "tblSMReportGroup", "intID")
                     AccessData.DashboardDatabaseAddPrimaryKey(objConnection, "tblSMReportGroup", "pk_ID", "intID")
 
