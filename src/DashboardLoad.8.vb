@@ -28,10 +28,10 @@ Partial Module DashboardLoad
             DateTo = Today
             strFormat = "MM-dd-yyyy"
             strDateNew = Format(System.DateTime.Today, strFormat)
-            ' The fiscal year that contains today began last calendar year when today's month is
-            ' before the fiscal start month. With fiscal month 7 and today in month 3, intYear is
+            ' The fiscal year that contains today began last calendar year when today is before
+            ' the fiscal start month and day. With fiscal month 7 and today in month 3, intYear is
             ' last year.
-            If Today.Month < intMonth Then intYear = Today.Year - 1
+            If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then intYear = Today.Year - 1
 
 
             dTempDate = CDate("01-01-1900")
@@ -190,25 +190,22 @@ Partial Module DashboardLoad
                     DateTo = strDateNew
 
                 Case "Last Year"
-                    If Today.Month < intMonth Then
-                        ' Before the fiscal start month, the current fiscal year began last
-                        ' calendar year, so the previous one began two calendar years back. The
-                        ' "M-d-yyyy" string is converted to a date by the current culture.
-                        dTempDate = ((intMonth & "-") & (intDay & "-")) & System.DateTime.Today.Year - 2
+                    If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then
+                        ' Before the fiscal start, the current fiscal year began last
+                        ' calendar year, so the previous one began two calendar years back.
+                        dTempDate = New Date(System.DateTime.Today.Year - 2, intMonth, intDay)
                     Else
-                        dTempDate = ((intMonth & "-") & (intDay & "-")) & System.DateTime.Today.Year - 1
+                        dTempDate = New Date(System.DateTime.Today.Year - 1, intMonth, intDay)
                     End If
-                    ' The end is the start plus 364 days. From 7-1 this gives 6-30, or 6-29 when a
-                    ' Feb 29 falls between.
-                    date1 = DateAdd(Microsoft.VisualBasic.DateInterval.Day, 364, dTempDate)
+                    ' The end is the day before the next fiscal start, so from 7-1 it is 6-30.
+                    date1 = dTempDate.AddYears(1).AddDays(-1)
                     DateFrom = Format(dTempDate, strFormat)
                     DateTo = Format(date1, strFormat)
 
                 Case "Last Year to Date"
                     Dim strDateStart As String
-                    ' The start is the fiscal start in the previous calendar year, whatever the
-                    ' current month is.
-                    dTempDate = ((intMonth & "-") & (intDay & "-")) & System.DateTime.Today.Year - 1
+                    ' As in "Last Year", the start is the previous fiscal year's start.
+                    dTempDate = New Date(intYear - 1, intMonth, intDay)
                     strDateStart = Format(dTempDate, strFormat)
                     DateFrom = strDateStart
                     DateTo = strDateNew
