@@ -82,7 +82,7 @@ Public Class DateRange
                     Try
                         ' Without the placeholder in the query, the query runs unchanged and the
                         ' combobox keeps its current text.
-                        If strDataSource.Contains(strDateVariable) Then
+                        If strDateVariable.Length > 0 And strDataSource.Contains(strDateVariable) Then
                             Dim strDateWhere As String = ""
                             If strConnectionType = "SQL Server" Or strConnectionType = "SQL Server 6.5" Or _
                                 strConnectionType = "MySQL" Or strConnectionType = "DB2" Or strConnectionType = "Oracle" Then
@@ -140,7 +140,7 @@ Public Class DateRange
                 strDateCondition = Combobox.Text
                 ' Unlike the dashboard branch, this branch leaves the query untouched when the
                 ' condition is "None".
-                If strDateCondition <> "None" And strText.Contains(strDateVariable) Then
+                If strDateCondition <> "None" And strDateVariable.Length > 0 And strText.Contains(strDateVariable) Then
                     Dim strDateWhere As String = ""
                     If strConnectionType = "SQL Server" Or strConnectionType = "SQL Server 6.5" Or _
                         strConnectionType = "MySQL" Or strConnectionType = "DB2" Or strConnectionType = "Oracle" Then
