@@ -96,7 +96,7 @@ Partial Public Class PanelSetting
         Try
             ' This matches on both panel name and user. If no row matches, every control keeps its
             ' designer value. If several rows match, the last one wins.
-            For Each dr In ds.Tables("tblSMDashboardPanel").Select("strPanelName = '" & _gstrPanel & "' AND strUserName = '" & _gstrUserName & "'")
+            For Each dr In ds.Tables("tblSMDashboardPanel").Select("strPanelName = '" & Replace(_gstrPanel, "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                 txtPanelName.Text = dr("strPanelName").ToString
                 txtPanelNameDuplicate.Text = dr("strPanelNameDuplicate").ToString
                 cboClass.Text = dr("strClass").ToString
@@ -159,25 +159,25 @@ Partial Public Class PanelSetting
                 ' Grid and Pivot Grid keep separate column and format rows, told apart by strType.
                 ' Each view is sorted by intSort, so the editing grid shows the stored order.
                 grdColumn.DataSource = New DataView(ds.Tables("tblSMDashboardPanelColumn"), _
-                          "strPanelName = '" & txtPanelName.Text & "' AND strType = 'Grid'", "intSort Asc", DataViewRowState.CurrentRows)
+                          "strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strType = 'Grid'", "intSort Asc", DataViewRowState.CurrentRows)
                 setColumnGridOptions()
 
                 grdFormatCondition.DataSource = New DataView(ds.Tables("tblSMDashboardPanelFormat"), _
-                         "strPanelName = '" & txtPanelName.Text & "' AND strType = 'Grid'", "intSort Asc", DataViewRowState.CurrentRows)
+                         "strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strType = 'Grid'", "intSort Asc", DataViewRowState.CurrentRows)
                 setGridFormatOptions()
             ElseIf cboStyle.Text = "Pivot Grid" Then
                 grdColumn.DataSource = New DataView(ds.Tables("tblSMDashboardPanelColumn"), _
-                            "strPanelName = '" & txtPanelName.Text & "' AND strType = 'Pivot Grid'", "intSort Asc", DataViewRowState.CurrentRows)
+                            "strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strType = 'Pivot Grid'", "intSort Asc", DataViewRowState.CurrentRows)
                 setColumnGridOptions()
 
                 grdFormatCondition.DataSource = New DataView(ds.Tables("tblSMDashboardPanelFormat"), _
-                         "strPanelName = '" & txtPanelName.Text & "' AND strType = 'Pivot Grid'", "intSort Asc", DataViewRowState.CurrentRows)
+                         "strPanelName = '" & Replace(txtPanelName.Text, "'", "''") & "' AND strType = 'Pivot Grid'", "intSort Asc", DataViewRowState.CurrentRows)
                 setGridFormatOptions()
             Else 'Chart 
                 ' Chart rows are matched on _gstrPanel rather than txtPanelName. They are read in
                 ' intSort order, so a later row for the same axis overwrites an earlier one. Rows
                 ' with any other strAxis value are ignored.
-                For Each drStyle In ds.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & _gstrPanel & "' AND strType = 'Chart'", "intSort")
+                For Each drStyle In ds.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(_gstrPanel, "'", "''") & "' AND strType = 'Chart'", "intSort")
 
                     strAxis = drStyle("strAxis").ToString
                     If strAxis = "Series1AxisY" Then

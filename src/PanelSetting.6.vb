@@ -44,7 +44,7 @@ Partial Public Class PanelSetting
             If DashboardData._gblnNewPanel = False Then
                 ' An existing panel is looked up by its current stored name and the current user.
                 ' If nothing matches, (0) throws, the outer Catch logs it and nothing is saved.
-                drwPanel = dsPanel.Tables("tblSMDashboardPanel").Select("strPanelName = '" + _pstrPanel + "' AND strUserName = '" + DashboardData._gstrUserName + "'")(0)
+                drwPanel = dsPanel.Tables("tblSMDashboardPanel").Select("strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strUserName = '" + Replace(DashboardData._gstrUserName, "'", "''") + "'")(0)
             Else
                 ' The check compares names case-insensitively against every loaded panel row. It
                 ' runs only for new panels, so renaming an existing panel is not checked here.
@@ -275,7 +275,7 @@ Partial Public Class PanelSetting
                         ' a renamed panel still finds it. Only the first match is updated. When
                         ' the field combo is empty, this axis is skipped and any stored row stays
                         ' as it was.
-                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + _pstrPanel + "' AND strType = 'Chart' AND strAxis = 'Series1AxisX'", "intSort")
+                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strType = 'Chart' AND strAxis = 'Series1AxisX'", "intSort")
                             drwParent = drw
                             drwParent.Item("strPanelName") = strPanelNameNew
                             drwParent.Item("strColumn") = Me.cboFieldNameSeries1AxisX.Text
@@ -313,7 +313,7 @@ Partial Public Class PanelSetting
                     'Series1AxisY.
                     If Me.cboFieldNameSeries1AxisY.Text.Length > 0 Then
                         blnFound = False
-                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + _pstrPanel + "' AND strType = 'Chart' AND strAxis = 'Series1AxisY'", "strAlignment")
+                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strType = 'Chart' AND strAxis = 'Series1AxisY'", "strAlignment")
                             drwParent = drw
                             drwParent.Item("strPanelName") = strPanelNameNew
                             drwParent.Item("strColumn") = Me.cboFieldNameSeries1AxisY.Text
@@ -349,7 +349,7 @@ Partial Public Class PanelSetting
                     'Series2AxisX.
                     If Me.cboFieldNameSeries2AxisX.Text.Length > 0 Then
                         blnFound = False
-                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + _pstrPanel + "' AND strType = 'Chart' AND strAxis = 'Series2AxisX'", "intSort")
+                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strType = 'Chart' AND strAxis = 'Series2AxisX'", "intSort")
                             drwParent = drw
                             drwParent.Item("strPanelName") = strPanelNameNew
                             drwParent.Item("strColumn") = Me.cboFieldNameSeries2AxisX.Text
@@ -385,7 +385,7 @@ Partial Public Class PanelSetting
                     'Series2AxisY.
                     If Me.cboFieldNameSeries2AxisY.Text.Length > 0 Then
                         blnFound = False
-                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + _pstrPanel + "' AND strType = 'Chart' AND strAxis = 'Series2AxisY'", "intSort")
+                        For Each drw As DataRow In dtblPanelColumn.Select("strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strType = 'Chart' AND strAxis = 'Series2AxisY'", "intSort")
                             drwParent = drw
                             drwParent.Item("strPanelName") = strPanelNameNew
                             drwParent.Item("strColumn") = Me.cboFieldNameSeries2AxisY.Text
@@ -427,7 +427,7 @@ Partial Public Class PanelSetting
                 ' For system panels, the current user's assignment rows follow the panel to its
                 ' new name. They are found by the old name, so this must run before _pstrPanel is
                 ' updated.
-                For Each drwPanelUser In dsPanel.Tables("tblSMDashboardPanelUser").Select("strPanelName = '" + _pstrPanel + "' AND strUserName = '" + DashboardData._gstrUserName + "'")
+                For Each drwPanelUser In dsPanel.Tables("tblSMDashboardPanelUser").Select("strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strUserName = '" + Replace(DashboardData._gstrUserName, "'", "''") + "'")
                     drwPanelUser.Item("strPanelName") = Me.txtPanelName.EditValue
                 Next
             End If
@@ -449,8 +449,8 @@ Partial Public Class PanelSetting
                 'Refresh child column and format grids so primary key key can be obtained for the new master rows.
                 ds = DashboardData.DashboardDatabaseOpen("ALL", "")
                 ' The filter uses the panel style, matching the strType written to the rows above.
-                Me.grdColumn.DataSource = New DataView(ds.Tables("tblSMDashboardPanelColumn"), "strPanelName = '" + _pstrPanel + "' AND strType = '" + T + "'", "intSort Asc", DataViewRowState.CurrentRows)
-                Me.grdFormatCondition.DataSource = New DataView(ds.Tables("tblSMDashboardPanelFormat"), "strPanelName = '" + _pstrPanel + "' AND strType = '" + T + "'", "intSort Asc", DataViewRowState.CurrentRows)
+                Me.grdColumn.DataSource = New DataView(ds.Tables("tblSMDashboardPanelColumn"), "strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strType = '" + T + "'", "intSort Asc", DataViewRowState.CurrentRows)
+                Me.grdFormatCondition.DataSource = New DataView(ds.Tables("tblSMDashboardPanelFormat"), "strPanelName = '" + Replace(_pstrPanel, "'", "''") + "' AND strType = '" + T + "'", "intSort Asc", DataViewRowState.CurrentRows)
             End If
 
             If DashboardData._gblnClearLayoutEdit = True Then
