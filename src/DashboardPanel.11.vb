@@ -390,6 +390,8 @@ Partial Public Class DashboardPanel
                 ' the database, are logged here.
                 Log.UpdateLog(ex.Message, "")
 
+            Finally
+                If oleConnDashBoard IsNot Nothing Then oleConnDashBoard.Dispose()
             End Try
 
         Else
