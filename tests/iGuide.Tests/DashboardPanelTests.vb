@@ -297,6 +297,31 @@ Public Class DashboardPanelTests
         Assert.Equal("d>=20261201 AND d<=20261213", DashboardLoad.GetDateConditionXDBC("20261201 to 20261213", "d"))
         Assert.Contains(Format(t, "yyyy-MM-dd"), DashboardLoad.BuildDateCondition("Today", "d", "MySQL"))
         Assert.Contains(Format(t, "MM-dd-yyyy"), DashboardLoad.BuildDateCondition("Today", "d", "SQL Server"))
+        ' Yesterday is a single day.
+        Assert.Equal("d=#" & Format(t.AddDays(-1), "MM-dd-yyyy") & "#", DashboardLoad.BuildDateCondition("Yesterday", "d", "Sample"))
+    End Sub
+
+    <Fact>
+    Public Sub DateConditions_AFiscalYearStartingLaterThisMonth_BeganLastYear()
+        Dim t = Today
+        If t.Day = Date.DaysInMonth(t.Year, t.Month) Then Return
+        Configuration.FiscalYearMonth = t.Month
+        Configuration.FiscalYearDay = t.Day + 1
+        Try
+            Dim start = New Date(t.Year - 1, t.Month, t.Day + 1)
+            Assert.StartsWith("d>=#" & Format(start, "MM-dd-yyyy") & "#", DashboardLoad.BuildDateCondition("This Year", "d", "Sample"))
+            Assert.StartsWith("d>='" & Format(start, "yyyy-MM-dd") & "'", DashboardLoad.GetDateConditionSQL("This Year", "d", "MySQL"))
+            Assert.StartsWith("d>=#" & Format(start, "MM-dd-yyyy") & "#", DashboardLoad.GetDateConditionAccess("This Year to Date", "d", "MS Access"))
+            Assert.StartsWith("d>=" & Format(start, "yyyyMMdd"), DashboardLoad.GetDateConditionXDBC("This Year", "d"))
+            ' Last Year is the fiscal year before that one, and Last Year to Date starts with it too.
+            Dim before = "d>='" & Format(start.AddYears(-1), "MM-dd-yyyy") & "' AND d<='" & Format(start.AddDays(-1), "MM-dd-yyyy") & "'"
+            Assert.Equal(before, DashboardLoad.BuildDateCondition("Last Year", "d", "SQL Server"))
+            Assert.Equal(before, DashboardLoad.GetDateConditionSQL("Last Year", "d", "SQL Server"))
+            Assert.StartsWith("d>='" & Format(start.AddYears(-1), "MM-dd-yyyy") & "'", DashboardLoad.BuildDateCondition("Last Year to Date", "d", "SQL Server"))
+        Finally
+            Configuration.FiscalYearMonth = 1
+            Configuration.FiscalYearDay = 1
+        End Try
     End Sub
 
     <Fact>
@@ -305,6 +330,8 @@ Public Class DashboardPanelTests
         Assert.Equal("SELECT a FROM t WHERE b=1 GROUP BY a ORDER BY a", DashboardLoad.AddWhereClause("SELECT a FROM t GROUP BY a ORDER BY a", "b=1"))
         Assert.Equal("SELECT a FROM t WHERE b=1 ORDER BY a", DashboardLoad.AddWhereClause("SELECT a FROM t ORDER BY a", "b=1"))
         Assert.Equal("SELECT a FROM t WHERE b=1", DashboardLoad.AddWhereClause("SELECT a FROM t", "b=1"))
+        ' Conditions joined by OR are kept together, so the added one applies to each of them.
+        Assert.Equal("SELECT a FROM t WHERE b=1 AND (c=2 OR c=3) ORDER BY a", DashboardLoad.AddWhereClause("SELECT a FROM t WHERE c=2 OR c=3 ORDER BY a", "b=1"))
     End Sub
 
     <Fact>

@@ -150,6 +150,8 @@ Public Class ReportTests
         Assert.Contains("Duplicate Report Name", Answering(DialogResult.OK, AddressOf rsDuplicate.btnOk.PerformClick))
         Assert.Empty(Application.OpenForms.OfType(Of ReportDesigner)())
         Assert.True(rsDuplicate.Visible)
+        ' A second save is still a new report's, so it is refused again and no report is overwritten.
+        Assert.Contains("Duplicate Report Name", Answering(DialogResult.OK, AddressOf rsDuplicate.btnSave.PerformClick))
         Answering(DialogResult.No, AddressOf rsDuplicate.Close)
         Assert.Equal(layout, StoredReport("Table Report")("oleReport"))
         ' The sample report has no layout yet: the manager's Designer opens it on the Standard template.

@@ -40,6 +40,13 @@ Public Class StartTests
         Dim ds = DashboardData.DashboardDatabaseOpen("ALL")
         Assert.NotEmpty(ds.Tables("tblSMDashboardPanelUser").Select("strUserName = 'demo'"))
         Assert.Equal("demo", ds.Tables("tblSMDashboardSetting").Rows(0)("strDefaultUser"))
+        ' A further new user who takes the sample data gets its settings, its panels and one MySQL connection.
+        DashboardData._gstrUserName = "bob"
+        AccessData.AddNewUserData(True)
+        DashboardData._gstrUserName = "demo"
+        Assert.Equal(1, AccessData.GetDefaultValue("SELECT Count(*) AS n FROM tblSMDashboardConnection WHERE strUserName = 'bob' AND strConnectionName = 'MySQL'"))
+        Assert.Equal(1, AccessData.GetDefaultValue("SELECT Count(*) AS n FROM tblSMDashboardSetting WHERE strUserName = 'bob'"))
+        Assert.True(AccessData.GetDefaultValue("SELECT Count(*) AS n FROM tblSMDashboardPanelUser WHERE strUserName = 'bob'") > 0)
         DashboardData._gblnNewDatabase = False
     End Sub
 
