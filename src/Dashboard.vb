@@ -37,7 +37,7 @@ Public Class Dashboard
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim blnAutoRefresh As Boolean = False
-        Dim intTimeinSeconds As Integer = 15
+        Dim intRefreshMinutes As Integer = 15
 
         Try
             ' The size is read before the skin and theme calls and set back afterwards, so the
@@ -106,7 +106,7 @@ Public Class Dashboard
                 DashboardLoad._gblnRefreshTab = CBool(dr("ysnRefreshTab"))
 
                 blnAutoRefresh = CBool(dr("ysnAutoRefresh"))
-                intTimeinSeconds = CInt(dr("intAutoRefreshMinute"))
+                intRefreshMinutes = CInt(dr("intAutoRefreshMinute"))
 
                 DashboardLoad._gblnSaveGridLayout = CBool(dr("ysnSaveGridLayout"))
                 'load only the first/default user - required to load the default tab and refresh time
@@ -139,7 +139,7 @@ Public Class Dashboard
             If blnAutoRefresh = True Then
                 ' The stored value is minutes, so 15 gives 900000 ms. Values above 35791 overflow
                 ' Integer, and the outer Catch then ends Load.
-                DashboardLoad._timeRefresh.Interval = intTimeinSeconds * 60000
+                DashboardLoad._timeRefresh.Interval = intRefreshMinutes * 60000
                 AddHandler DashboardLoad._timeRefresh.Tick, AddressOf AutoRefresh
                 DashboardLoad._timeRefresh.Start()
             Else

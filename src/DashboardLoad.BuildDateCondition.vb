@@ -254,7 +254,7 @@ Partial Module DashboardLoad
 
                     Case "Last Quarter"
                         Dim intQuarter As Integer
-                        Dim dteThisQuarterLast As Date
+                        Dim dteLastQuarterLast As Date
                         Dim dteLastQuarterFirst As Date
 
                         intQuarter = DateAndTime.DatePart(DateInterval.Quarter, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
@@ -263,9 +263,9 @@ Partial Module DashboardLoad
                         ' of the previous year.
                         dteLastQuarterFirst = New Date(Date.Today.Year, (3 * intQuarter) - 2, 1).AddMonths(-3)
 
-                        dteThisQuarterLast = New Date(dteLastQuarterFirst.Year, dteLastQuarterFirst.Month + 2, 1).AddMonths(1).AddDays(-1)
+                        dteLastQuarterLast = New Date(dteLastQuarterFirst.Year, dteLastQuarterFirst.Month + 2, 1).AddMonths(1).AddDays(-1)
 
-                        strCondition = strDateField & ">=" & strDateIsolator & Format(dteLastQuarterFirst, strDateSQL) & strDateIsolator & " AND " & strDateField & "<=" & strDateIsolator & Format(dteThisQuarterLast, strDateSQL) & strDateIsolator
+                        strCondition = strDateField & ">=" & strDateIsolator & Format(dteLastQuarterFirst, strDateSQL) & strDateIsolator & " AND " & strDateField & "<=" & strDateIsolator & Format(dteLastQuarterLast, strDateSQL) & strDateIsolator
 
                     Case "Last Quarter to Date"
                         Dim intQuarter As Integer

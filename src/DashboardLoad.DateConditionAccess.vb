@@ -243,22 +243,22 @@ Partial Module DashboardLoad
 
 
                     Case "Last Quarter"
-                        Dim LastQuarter As Integer
-                        LastQuarter = DatePart(DateInterval.Quarter, System.DateTime.Now)
+                        Dim intQuarter As Integer
+                        intQuarter = DatePart(DateInterval.Quarter, System.DateTime.Now)
 
                         ' AddMonths(-3) moves quarter 1 back to month 10 of the previous year. The
                         ' begin month is then always 1, 4, 7 or 10, so Month + 2 stays within 12.
-                        Dim dtmBeginDate As DateTime = (New DateTime(Date.Today.Year, 3 * LastQuarter - 2, 1)).AddMonths(-3)
+                        Dim dtmBeginDate As DateTime = (New DateTime(Date.Today.Year, 3 * intQuarter - 2, 1)).AddMonths(-3)
                         Dim dtmEndDate As DateTime = ((DateAdd("m", 1, New DateTime(dtmBeginDate.Year, dtmBeginDate.Month + 2, 1))).AddDays(-1))
                         strNewDateCondition = strDateField & ">=#" & Format(dtmBeginDate, strDateFormat) _
                             & "# AND " & strDateField & "<=#" & Format(dtmEndDate, strDateFormat) & "#"
 
 
                     Case "Last Quarter to Date"
-                        Dim LastQuarter As Integer
-                        LastQuarter = DatePart(DateInterval.Quarter, System.DateTime.Now)
+                        Dim intQuarter As Integer
+                        intQuarter = DatePart(DateInterval.Quarter, System.DateTime.Now)
 
-                        Dim dtmBeginDate As DateTime = (New DateTime(Date.Today.Year, 3 * LastQuarter - 2, 1)).AddMonths(-3)
+                        Dim dtmBeginDate As DateTime = (New DateTime(Date.Today.Year, 3 * intQuarter - 2, 1)).AddMonths(-3)
 
                         strNewDateCondition = strDateField & ">=#" & Format(dtmBeginDate, strDateFormat) _
                             & "# AND " & strDateField & "<=#" & strNewDate & "#"

@@ -384,63 +384,63 @@ Partial Module DashboardLoad
     ''' in column 2 sets _gintTop2 to 200. Other column numbers leave the tops unchanged.
     ''' </summary>
     Public Sub DisposeDashboardPanel(ByVal strPanelName As String, ByVal intColumn As Integer, ByVal strStyle As String)
-        Dim chartSpendingCoverage As ChartControl
-        Dim gridSpendingCoverage As DevExpress.XtraGrid.GridControl
+        Dim chtPanel As ChartControl
+        Dim grdPanel As DevExpress.XtraGrid.GridControl
         Dim Panel As PanelControl
-        Dim pivotSpendingCoverage As PivotGridControl
+        Dim pvtPanel As PivotGridControl
         Try
             If strStyle = "Grid" Then
                 ' ControlCollection returns Nothing for an unknown key, so a missing control
                 ' raises on .Location. That is logged, and the host panel is then not disposed.
-                gridSpendingCoverage = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("grd" & strPanelName)
+                grdPanel = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("grd" & strPanelName)
                 If intColumn = 1 Then
-                    _gintTop1 = gridSpendingCoverage.Location.Y - 35
+                    _gintTop1 = grdPanel.Location.Y - 35
                 ElseIf intColumn = 2 Then
-                    _gintTop2 = gridSpendingCoverage.Location.Y - 35
+                    _gintTop2 = grdPanel.Location.Y - 35
                 ElseIf intColumn = 3 Then
-                    _gintTop3 = gridSpendingCoverage.Location.Y - 35
+                    _gintTop3 = grdPanel.Location.Y - 35
                 ElseIf intColumn = 4 Then
-                    _gintTop4 = gridSpendingCoverage.Location.Y - 35
+                    _gintTop4 = grdPanel.Location.Y - 35
                 ElseIf intColumn = 5 Then
-                    _gintTop5 = gridSpendingCoverage.Location.Y - 35
+                    _gintTop5 = grdPanel.Location.Y - 35
                 ElseIf intColumn = 6 Then
-                    _gintTop6 = gridSpendingCoverage.Location.Y - 35
+                    _gintTop6 = grdPanel.Location.Y - 35
                 End If
-                gridSpendingCoverage.Dispose()
+                grdPanel.Dispose()
             ElseIf strStyle = "Pivot Grid" Then
                 ' Pivot grids are looked up under the "grd" prefix, the same as grids. Charts use
                 ' "cht".
-                pivotSpendingCoverage = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("grd" & strPanelName)
+                pvtPanel = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("grd" & strPanelName)
                 If intColumn = 1 Then
-                    _gintTop1 = pivotSpendingCoverage.Location.Y - 35
+                    _gintTop1 = pvtPanel.Location.Y - 35
                 ElseIf intColumn = 2 Then
-                    _gintTop2 = pivotSpendingCoverage.Location.Y - 35
+                    _gintTop2 = pvtPanel.Location.Y - 35
                 ElseIf intColumn = 3 Then
-                    _gintTop3 = pivotSpendingCoverage.Location.Y - 35
+                    _gintTop3 = pvtPanel.Location.Y - 35
                 ElseIf intColumn = 4 Then
-                    _gintTop4 = pivotSpendingCoverage.Location.Y - 35
+                    _gintTop4 = pvtPanel.Location.Y - 35
                 ElseIf intColumn = 5 Then
-                    _gintTop5 = pivotSpendingCoverage.Location.Y - 35
+                    _gintTop5 = pvtPanel.Location.Y - 35
                 ElseIf intColumn = 6 Then
-                    _gintTop6 = pivotSpendingCoverage.Location.Y - 35
+                    _gintTop6 = pvtPanel.Location.Y - 35
                 End If
-                pivotSpendingCoverage.Dispose()
+                pvtPanel.Dispose()
             Else
-                chartSpendingCoverage = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("cht" & strPanelName)
+                chtPanel = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("cht" & strPanelName)
                 If intColumn = 1 Then
-                    _gintTop1 = chartSpendingCoverage.Location.Y - 35
+                    _gintTop1 = chtPanel.Location.Y - 35
                 ElseIf intColumn = 2 Then
-                    _gintTop2 = chartSpendingCoverage.Location.Y - 35
+                    _gintTop2 = chtPanel.Location.Y - 35
                 ElseIf intColumn = 3 Then
-                    _gintTop3 = chartSpendingCoverage.Location.Y - 35
+                    _gintTop3 = chtPanel.Location.Y - 35
                 ElseIf intColumn = 4 Then
-                    _gintTop4 = chartSpendingCoverage.Location.Y - 35
+                    _gintTop4 = chtPanel.Location.Y - 35
                 ElseIf intColumn = 5 Then
-                    _gintTop5 = chartSpendingCoverage.Location.Y - 35
+                    _gintTop5 = chtPanel.Location.Y - 35
                 ElseIf intColumn = 6 Then
-                    _gintTop6 = chartSpendingCoverage.Location.Y - 35
+                    _gintTop6 = chtPanel.Location.Y - 35
                 End If
-                chartSpendingCoverage.Dispose()
+                chtPanel.Dispose()
             End If
 
             Panel = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls("pnl" & strPanelName)

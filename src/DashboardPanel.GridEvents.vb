@@ -348,14 +348,14 @@ Partial Public Class DashboardPanel
                     itemHideFromGrouping.Visible = False
                 End If
 
-                Dim itemColumns As DXMenuItem = GetMenuItemByStringId(e.Menu, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnGroupBox)
-                If Not itemColumns Is Nothing Then
-                    itemColumns.Visible = False
+                Dim itemGroupBox As DXMenuItem = GetMenuItemByStringId(e.Menu, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnGroupBox)
+                If Not itemGroupBox Is Nothing Then
+                    itemGroupBox.Visible = False
                 End If
 
-                Dim itemSortLabel As DXMenuItem = GetMenuItemByStringId(e.Menu, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnClearSorting)
-                If Not itemSortLabel Is Nothing Then
-                    itemSortLabel.BeginGroup = True
+                Dim itemSortClear As DXMenuItem = GetMenuItemByStringId(e.Menu, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnClearSorting)
+                If Not itemSortClear Is Nothing Then
+                    itemSortClear.BeginGroup = True
                 End If
 
                 Dim popupMenu As GridViewColumnMenu = DirectCast(e.Menu, GridViewColumnMenu)

@@ -413,7 +413,7 @@ Partial Public Class DashboardPanel
     End Sub
 
     Private Sub gridOpenPanelSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim nRefresh As Double
+        Dim dblLoadTime As Double
         Dim strGrid As String
         Dim grd As Control
         Try
@@ -446,10 +446,9 @@ Partial Public Class DashboardPanel
 
             ' AccessibleDescription holds the grid's load time in milliseconds, for example "2350"
             ' shows as "Load Time: 2.35 Seconds".
-            nRefresh = CType(grd.AccessibleDescription, Double)
-            nRefresh = nRefresh / 1000
+            dblLoadTime = CType(grd.AccessibleDescription, Double) / 1000
 
-            PanelSetting.lblLoadTime.Text = "Load Time: " & nRefresh & " Seconds"
+            PanelSetting.lblLoadTime.Text = "Load Time: " & dblLoadTime & " Seconds"
 
         Catch ex As Exception
             UpdateLog(ex.Message, "")

@@ -40,18 +40,18 @@ Partial Public Class DashboardPanel
                 PrintPanelList.Add(menu.View.Name.Remove(0, 3))
 
                 'set-up detail panel
-                Dim strPanel As String = "grd" & menu.View.Name.Remove(0, 3)
-                Dim strPanel1 As String = "pnl" & menu.View.Name.Remove(0, 3)
-                Dim strcombo As String = "cbo" & menu.View.Name.Remove(0, 3)
+                Dim strGridName As String = "grd" & menu.View.Name.Remove(0, 3)
+                Dim strPanelName As String = "pnl" & menu.View.Name.Remove(0, 3)
+                Dim strComboName As String = "cbo" & menu.View.Name.Remove(0, 3)
                 ' Control names share the view's suffix after its first three characters, so a
                 ' view named "xxxSales" leads to "pnlSales", "cboSales" and "grdSales" on the
                 ' scrollable tab page.
-                _PanelCombo = CType(Dashboard.Controls("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls(strPanel1).Controls(strcombo), Global.DevExpress.XtraEditors.ComboBoxEdit)
+                _PanelCombo = CType(Dashboard.Controls("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls(strPanelName).Controls(strComboName), Global.DevExpress.XtraEditors.ComboBoxEdit)
                 PrintPanelListComboBox.Add(_PanelCombo.Text)
 
                 For Each _Panel In Dashboard.Controls("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls
                     If TypeOf (_Panel) Is GridControl Or TypeOf (_Panel) Is PivotGridControl Or TypeOf (_Panel) Is ChartControl Or TypeOf (_Panel) Is PanelControl Then
-                        If _Panel.Name = strPanel Then
+                        If _Panel.Name = strGridName Then
                             panelGrid = CType(_Panel, GridControl)
                             Exit For
                         End If

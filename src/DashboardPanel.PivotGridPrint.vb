@@ -18,20 +18,20 @@ Partial Public Class DashboardPanel
             intPrintCount = 0
             Dim pdl As New DevExpress.XtraPrinting.Link
             AddHandler pdl.CreateDetailArea, AddressOf panelSpacePivot_CreateDetailArea
-            Dim ctlComboBoxName10 As DevExpress.XtraEditors.ComboBoxEdit
+            Dim cboPanel As DevExpress.XtraEditors.ComboBoxEdit
             PrintPanelList.Add(_Pivot2.Name.Remove(0, 3))
             ' Names share the suffix after a three-character prefix, e.g. "pvtSales" gives
             ' "grdSales", "pnlSales" and "cboSales".
-            Dim ctlName11 As String = "grd" & _Pivot2.Name.Remove(0, 3)
-            Dim pnlName11 As String = "pnl" & _Pivot2.Name.Remove(0, 3)
-            Dim cboName11 As String = "cbo" & _Pivot2.Name.Remove(0, 3)
+            Dim strGridName As String = "grd" & _Pivot2.Name.Remove(0, 3)
+            Dim strPanelName As String = "pnl" & _Pivot2.Name.Remove(0, 3)
+            Dim strComboName As String = "cbo" & _Pivot2.Name.Remove(0, 3)
             ' A panel or combo that is not found throws, which is logged.
-            ctlComboBoxName10 = CType(Dashboard.Controls("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls(pnlName11).Controls(cboName11), DevExpress.XtraEditors.ComboBoxEdit)
-            PrintPanelListComboBox.Add(ctlComboBoxName10.Text)
+            cboPanel = CType(Dashboard.Controls("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls(strPanelName).Controls(strComboName), DevExpress.XtraEditors.ComboBoxEdit)
+            PrintPanelListComboBox.Add(cboPanel.Text)
             For Each c0 As Control In Dashboard.Controls("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls
                 If TypeOf c0 Is DevExpress.XtraPivotGrid.PivotGridControl Or TypeOf c0 Is DevExpress.XtraEditors.PanelControl Then
                     ' If no control matches, the empty grid created above is what gets printed.
-                    If c0.Name = ctlName11 Then
+                    If c0.Name = strGridName Then
                         _Pivot1 = CType(c0, DevExpress.XtraPivotGrid.PivotGridControl)
                         Exit For
                     End If
@@ -43,13 +43,13 @@ Partial Public Class DashboardPanel
             _compositeLink.Links.Add(pdl)
             _compositeLink.Links.Add(_objLinkPivot)
             Dim strFooterLeft As String = "Pages: [Page # of Pages #]"
-            Dim strFooterCenter As String = "iGuide Panel"
+            Dim strHeaderCenter As String = "iGuide Panel"
             Dim strFooterRight As String = "Date: [Date Printed]"
             ' The bracketed placeholders are filled in by the printing system: page numbers on the
             ' left, print date on the right.
             Dim ps As DevExpress.XtraPrinting.PageHeaderFooter = TryCast(_compositeLink.PageHeaderFooter, DevExpress.XtraPrinting.PageHeaderFooter)
             ps.Header.Content.Clear()
-            ps.Header.Content.AddRange(New String() {"", strFooterCenter, ""})
+            ps.Header.Content.AddRange(New String() {"", strHeaderCenter, ""})
             ps.Header.LineAlignment = DevExpress.XtraPrinting.BrickAlignment.Center
             ps.Header.Font = New Font("Tahoma", 12, FontStyle.Bold)
             ps.Footer.Content.Clear()

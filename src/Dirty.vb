@@ -87,17 +87,16 @@ Public Class Dirty
     Private Shared Sub SetDirty(ByVal sender As Object, ByVal e As EventArgs)
         Try
             IsDirty = True
-            ' The layout check treats sender as a GridView. For an editor sender, txt stays
+            ' The layout check treats sender as a GridView. For an editor sender, gvw stays
             ' Nothing, and the FocusedColumn access throws into the outer Catch.
             If blnCheckClearLayout Then
-                Dim dgv As Object = Nothing
-                Dim txt As DevExpress.XtraGrid.Views.Grid.GridView = Nothing
+                Dim gvw As DevExpress.XtraGrid.Views.Grid.GridView = Nothing
                 Try
-                    txt = sender
+                    gvw = sender
                 Catch ex As Exception
                     System.Console.Write(ex.Message)
                 End Try
-                Dim strName As String = txt.FocusedColumn.Name
+                Dim strName As String = gvw.FocusedColumn.Name
 
                 ' Only edits in these column-setting columns flag the layout for clearing. Other
                 ' cells just mark the screen dirty.

@@ -209,7 +209,7 @@ Module Functions
     Public Sub PrintPanel(ByVal strPanelName As String, ByVal strControlName As String)
 
         Try
-            Dim stlLink As New DevExpress.XtraPrintingLinks.CompositeLink(New DevExpress.XtraPrinting.PrintingSystem)
+            Dim compositeLink As New DevExpress.XtraPrintingLinks.CompositeLink(New DevExpress.XtraPrinting.PrintingSystem)
             Dim frmFrom As DevExpress.XtraEditors.XtraForm = Nothing
             Dim panelGrid As New DevExpress.XtraGrid.GridControl
             Dim PanelPivotGrid As New DevExpress.XtraPivotGrid.PivotGridControl
@@ -219,7 +219,7 @@ Module Functions
             Dim panelSpace As New DevExpress.XtraPrinting.Link
             AddHandler panelSpace.CreateDetailArea, AddressOf panelSpace_CreateDetailArea
             pstrControlName = strControlName
-            Dim strPanelNamePanelName As String = "pnl" & strPanelName
+            Dim strPanelControlName As String = "pnl" & strPanelName
             Dim strComboBoxName As String = "cbo" & strPanelName
             Dim pfrmForm As Form
             For Each pfrmForm In My.Application.OpenForms
@@ -230,7 +230,7 @@ Module Functions
             Next pfrmForm
             If strControlNameTag = "Dashboard" Then
                 Dim cboComboBox As DevExpress.XtraEditors.ComboBoxEdit
-                cboComboBox = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls(strPanelNamePanelName).Controls(strComboBoxName)
+                cboComboBox = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls(strPanelControlName).Controls(strComboBoxName)
                 pstrComboBoxText = cboComboBox.Text
                 Dim ctlControl As Control
                 For Each ctlControl In Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls
@@ -254,7 +254,7 @@ Module Functions
                 Next ctlControl
             Else
                 Dim cboComboBox As DevExpress.XtraEditors.ComboBoxEdit
-                cboComboBox = frmFrom.Controls("scrDrillDownScrollable").Controls(strPanelNamePanelName).Controls(strComboBoxName)
+                cboComboBox = frmFrom.Controls("scrDrillDownScrollable").Controls(strPanelControlName).Controls(strComboBoxName)
                 pstrComboBoxText = cboComboBox.Text
                 Dim ctlControl As Control
                 For Each ctlControl In frmFrom.Controls("scrDrillDownScrollable").Controls
@@ -275,39 +275,39 @@ Module Functions
                     End If
                 Next ctlControl
             End If
-            Dim compositeLink As New DevExpress.XtraPrinting.PrintableComponentLink
+            Dim linkPanel As New DevExpress.XtraPrinting.PrintableComponentLink
             If strControlType = "Grid" Then
-                compositeLink.Component = panelGrid
+                linkPanel.Component = panelGrid
             ElseIf strControlType = "Pivot Grid" Then
-                compositeLink.Component = PanelPivotGrid
+                linkPanel.Component = PanelPivotGrid
             Else
-                compositeLink.Component = panelChart
+                linkPanel.Component = panelChart
             End If
             ' The order in Links is the print order, so the title area comes before the panel.
-            stlLink.Links.Add(panelSpace)
-            stlLink.Links.Add(compositeLink)
+            compositeLink.Links.Add(panelSpace)
+            compositeLink.Links.Add(linkPanel)
             ' The bracketed texts are XtraPrinting page-info placeholders, filled in when the
             ' document is built.
-            Dim PageTop As String = "Pages: [Page # of Pages #]"
-            Dim PageHeader As String = "iGuide Panel"
-            Dim PageBottom As String = "Date: [Date Printed]"
-            Dim phfHeaderFooter As DevExpress.XtraPrinting.PageHeaderFooter = TryCast(stlLink.PageHeaderFooter, DevExpress.XtraPrinting.PageHeaderFooter)
+            Dim strFooterLeft As String = "Pages: [Page # of Pages #]"
+            Dim strHeaderCenter As String = "iGuide Panel"
+            Dim strFooterRight As String = "Date: [Date Printed]"
+            Dim phfHeaderFooter As DevExpress.XtraPrinting.PageHeaderFooter = TryCast(compositeLink.PageHeaderFooter, DevExpress.XtraPrinting.PageHeaderFooter)
             phfHeaderFooter.Header.Content.Clear()
             ' The three entries fill the left, center and right slots. The title is centered, with
             ' the page count at the bottom left and the print date at the bottom right.
-            phfHeaderFooter.Header.Content.AddRange(New String() {"", PageHeader, ""})
+            phfHeaderFooter.Header.Content.AddRange(New String() {"", strHeaderCenter, ""})
             phfHeaderFooter.Header.LineAlignment = DevExpress.XtraPrinting.BrickAlignment.Center
             phfHeaderFooter.Header.Font = New Font("Tahoma", 12, FontStyle.Bold)
             phfHeaderFooter.Footer.Content.Clear()
-            phfHeaderFooter.Footer.Content.AddRange(New String() {PageTop, "", PageBottom})
+            phfHeaderFooter.Footer.Content.AddRange(New String() {strFooterLeft, "", strFooterRight})
             phfHeaderFooter.Footer.LineAlignment = DevExpress.XtraPrinting.BrickAlignment.Center
             ' Margins are in hundredths of an inch, so 85 is 0.85 inch.
-            stlLink.Margins.Top = 85
-            stlLink.Margins.Bottom = 85
-            stlLink.Margins.Left = 50
-            stlLink.Margins.Right = 50
-            stlLink.Landscape = False
-            stlLink.ShowRibbonPreview(Dashboard.LookAndFeel.ActiveLookAndFeel)
+            compositeLink.Margins.Top = 85
+            compositeLink.Margins.Bottom = 85
+            compositeLink.Margins.Left = 50
+            compositeLink.Margins.Right = 50
+            compositeLink.Landscape = False
+            compositeLink.ShowRibbonPreview(Dashboard.LookAndFeel.ActiveLookAndFeel)
         Catch ex As Exception
             UpdateLog(ex.Message, "")
         End Try

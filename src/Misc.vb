@@ -97,9 +97,9 @@ Module Misc
     ''' </summary>
     Public Function FileBuff(ByVal FilePath As String) As Object
         'Creates a buff of byte() known as bytBuffer
-        Using hOFD = New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
-            Dim bytBuffer(hOFD.Length - 1) As Byte
-            hOFD.Read(bytBuffer, 0, hOFD.Length)
+        Using fsFile = New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Dim bytBuffer(fsFile.Length - 1) As Byte
+            fsFile.Read(bytBuffer, 0, fsFile.Length)
             Return bytBuffer
         End Using
     End Function

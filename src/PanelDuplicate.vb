@@ -8,12 +8,12 @@ Public Class PanelDuplicate
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Dim dsSecuritySave As New DataSet()
-        Dim dsSecurity As New DataSet()
+        Dim dsSave As New DataSet()
+        Dim dsSource As New DataSet()
         Dim intRecordsAffected As Integer
         Dim dr As DataRow = Nothing
         Dim drNew As DataRow = Nothing
-        Dim dblBonusNetworkID As Integer
+        Dim intNextID As Integer
         Dim Frm As Form
         Dim frmPanelSetting As PanelSetting
         Dim strPanelName As String
@@ -22,7 +22,7 @@ Public Class PanelDuplicate
 
         drNew = Nothing
         intRecordsAffected = 0
-        dblBonusNetworkID = 0
+        intNextID = 0
 
         Try
             For Each Frm In My.Application.OpenForms
@@ -33,12 +33,12 @@ Public Class PanelDuplicate
                     frmPanelSetting = Frm
                     _gblnNewPanel = True
                     strPanelName = txtNewPanelName.Text
-                    dsSecuritySave = DashboardDatabaseOpen("ALL", "")
-                    ' Source rows are read from this second copy, so rows added to dsSecuritySave
+                    dsSave = DashboardDatabaseOpen("ALL", "")
+                    ' Source rows are read from this second copy, so rows added to dsSave
                     ' never show up in the selections below.
-                    dsSecurity = DashboardDatabaseOpen("ALL", "")
+                    dsSource = DashboardDatabaseOpen("ALL", "")
 
-                    For Each dr In dsSecuritySave.Tables("tblSMDashboardPanel").Rows
+                    For Each dr In dsSave.Tables("tblSMDashboardPanel").Rows
                         strPanelNameTemp = dr.Item("strPanelName")
                         ' The name check ignores case and runs against every loaded panel row. On
                         ' a clash the dialog stays open and nothing is saved.
@@ -50,7 +50,7 @@ Public Class PanelDuplicate
                     Next
 
 
-                    dr = dsSecuritySave.Tables("tblSMDashboardPanel").NewRow()
+                    dr = dsSave.Tables("tblSMDashboardPanel").NewRow()
                     dr.Item("strPanelName") = strPanelName
                     ' Settings come from the editor's controls, not the stored row, so unsaved
                     ' edits in the editor carry over to the copy.
@@ -84,13 +84,13 @@ Public Class PanelDuplicate
                     dr.Item("strUserName") = _gstrUserName
 
                     ' _gblnNewPanel was set True above, so the row is always added.
-                    If _gblnNewPanel Then dsSecuritySave.Tables("tblSMDashboardPanel").Rows.Add(dr)
+                    If _gblnNewPanel Then dsSave.Tables("tblSMDashboardPanel").Rows.Add(dr)
 
                     frmPanelSetting.gvwFormatCondition.PostEditor()
                     frmPanelSetting.gvwColumn.PostEditor()
 
                     Try
-                        dtColumn = dsSecuritySave.Tables("tblSMDashboardPanelColumn")
+                        dtColumn = dsSave.Tables("tblSMDashboardPanelColumn")
 
                         With dtColumn
                             ' With intID as the key, Rows.Add throws ConstraintException if a
@@ -101,12 +101,12 @@ Public Class PanelDuplicate
                         ' Single quotes are doubled so names such as O'Brien still form a valid
                         ' filter expression. Only rows of the original panel that belong to the
                         ' current user are copied.
-                        dblBonusNetworkID = Math.Max(MaxID(dtColumn), MaxID(dsSecuritySave.Tables("tblSMDashboardPanelFormat")))
-                        For Each drOld In dsSecurity.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
+                        intNextID = Math.Max(MaxID(dtColumn), MaxID(dsSave.Tables("tblSMDashboardPanelFormat")))
+                        For Each drOld In dsSource.Tables("tblSMDashboardPanelColumn").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                             ' One counter supplies intID for both tables, in steps of 1,000,000.
                             ' It counts on from the highest intID already in either table, columns
                             ' first and then formats. Passing Integer.MaxValue would throw.
-                            dblBonusNetworkID = dblBonusNetworkID + 1000000
+                            intNextID = intNextID + 1000000
                             drNew = Nothing
                             drNew = dtColumn.NewRow
                             drNew.Item("strPanelName") = strPanelName
@@ -124,21 +124,21 @@ Public Class PanelDuplicate
                             drNew.Item("strType") = drOld.Item("strType")
                             drNew.Item("strArea") = drOld.Item("strArea")
                             drNew.Item("strAxis") = drOld.Item("strAxis")
-                            drNew.Item("intID") = dblBonusNetworkID
+                            drNew.Item("intID") = intNextID
                             drNew.Item("strUserName") = _gstrUserName
 
 
                             dtColumn.Rows.Add(drNew)
                         Next
 
-                        dtFormatCondition = dsSecuritySave.Tables("tblSMDashboardPanelFormat")
+                        dtFormatCondition = dsSave.Tables("tblSMDashboardPanelFormat")
 
                         With dtFormatCondition
                             .PrimaryKey = New DataColumn() {dtFormatCondition.Columns("intID")}
                         End With
 
-                        For Each drOld In dsSecurity.Tables("tblSMDashboardPanelFormat").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
-                            dblBonusNetworkID = dblBonusNetworkID + 1000000
+                        For Each drOld In dsSource.Tables("tblSMDashboardPanelFormat").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
+                            intNextID = intNextID + 1000000
                             drNew = Nothing
                             drNew = dtFormatCondition.NewRow
                             drNew.Item("strPanelName") = strPanelName
@@ -153,7 +153,7 @@ Public Class PanelDuplicate
                             drNew.Item("ysnVisible") = drOld.Item("ysnVisible")
                             drNew.Item("intSort") = drOld.Item("intSort")
                             drNew.Item("strType") = drOld.Item("strType")
-                            drNew.Item("intID") = dblBonusNetworkID
+                            drNew.Item("intID") = intNextID
                             drNew.Item("strUserName") = _gstrUserName
 
                             dtFormatCondition.Rows.Add(drNew)
@@ -165,7 +165,7 @@ Public Class PanelDuplicate
                         Throw
                     End Try
 
-                    DashboardDatabaseSave(dsSecuritySave, "ALL")
+                    DashboardDatabaseSave(dsSave, "ALL")
                     Frm.Close()
 
                     ' These are set before the new editor is constructed and shown.

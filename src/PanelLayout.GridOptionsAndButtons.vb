@@ -277,18 +277,18 @@ Partial Public Class PanelLayout
 
             Dim gc As GridControl = sender.GridControl
             Dim gv As GridView = TryCast(gc.FocusedView, GridView)
-            Dim intMostRoot As Integer = 0
+            Dim intMaxSort As Integer = 0
             Dim strPanelNameM As String
 
-            For intDefaultView As Integer = 0 To gv.DataRowCount - 1
+            For intRow As Integer = 0 To gv.DataRowCount - 1
 
-                strPanelNameM = gv.GetDataRow(intDefaultView).Item("strPanelName")
+                strPanelNameM = gv.GetDataRow(intRow).Item("strPanelName")
 
                 Try
                     ' A row whose intSort cannot be converted, such as a null value, is logged and
                     ' skipped rather than stopping the scan.
-                    If intMostRoot < CInt(gv.GetDataRow(intDefaultView).Item("intSort")) Then
-                        intMostRoot = gv.GetDataRow(intDefaultView).Item("intSort")
+                    If intMaxSort < CInt(gv.GetDataRow(intRow).Item("intSort")) Then
+                        intMaxSort = gv.GetDataRow(intRow).Item("intSort")
                     End If
                 Catch ex As Exception
                     UpdateLog(ex.Message, "")
@@ -299,7 +299,7 @@ Partial Public Class PanelLayout
             ' New panels go to the bottom of their column: sorts 1, 2 and 5 give 6, and an empty
             ' column gives 1. Because the scan starts at 0, negative sort values never raise the
             ' result.
-            sender.SetFocusedRowCellValue("intSort", intMostRoot + 1)
+            sender.SetFocusedRowCellValue("intSort", intMaxSort + 1)
             sender.SetFocusedRowCellValue("strTabName", strTab)
             sender.SetFocusedRowCellValue("strUserName", _gstrUserName)
 

@@ -38,8 +38,8 @@ Partial Public Class PanelSetting
             If e.Column.FieldName = "strValue2" Then
                 ' Reads the display text, not the raw value, so the match depends on the condition
                 ' column showing exactly "Between".
-                Dim strFor As String = gvwFormatCondition.GetRowCellDisplayText(e.RowHandle, gvwFormatCondition.Columns("strCondition"))
-                If strFor = "Between" Then Exit Sub
+                Dim strCondition As String = gvwFormatCondition.GetRowCellDisplayText(e.RowHandle, gvwFormatCondition.Columns("strCondition"))
+                If strCondition = "Between" Then Exit Sub
                 If DashboardLoad._gstrSkin = "braneTra Blue" Then
                     e.Appearance.BackColor = Color.FromArgb(&HC8, &HDF, &HFF)
                 ElseIf DashboardLoad._gstrSkin = "Caramel" Then
@@ -160,11 +160,11 @@ Partial Public Class PanelSetting
             ' Only the column header menu is changed; the other grid menus are left as they are.
             If e.MenuType = GridMenuType.Column Then
                 Dim menu As GridViewColumnMenu = CType(e.Menu, GridViewColumnMenu)
-                Dim itemPagePageSetup As New DXMenuItem("Print Panel", New EventHandler(AddressOf MenuPrintPanel))
+                Dim itemPrintPanel As New DXMenuItem("Print Panel", New EventHandler(AddressOf MenuPrintPanel))
                 ' The menu is stored in Tag so the print handler can find the view it was opened
                 ' from.
-                itemPagePageSetup.Tag = e.Menu
-                menu.Items.Add(itemPagePageSetup)
+                itemPrintPanel.Tag = e.Menu
+                menu.Items.Add(itemPrintPanel)
 
                 Dim miAutoFilterRow As DXMenuItem = GetMenuItemByStringId(e.Menu, GridStringId.MenuColumnAutoFilterRow)
                 If Not miAutoFilterRow Is Nothing Then
@@ -217,9 +217,9 @@ Partial Public Class PanelSetting
             Dim strControlPanel, strControlCombo As String
             strControlPanel = "pnl" & ((CType(menu.View, BaseView)).Name.Remove(0, 3))
             strControlCombo = "cbo" & ((CType(menu.View, BaseView)).Name.Remove(0, 3))
-            Dim linkMotherView As New PrintableComponentLink()
-            linkMotherView.Component = Me.grdFormatCondition
-            linkMain.Links.Add(linkMotherView)
+            Dim linkFormatGrid As New PrintableComponentLink()
+            linkFormatGrid.Component = Me.grdFormatCondition
+            linkMain.Links.Add(linkFormatGrid)
 
             ' Bracketed text is replaced by XtraPrinting with page numbers and the print date when
             ' the document is built.

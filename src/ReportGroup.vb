@@ -172,7 +172,7 @@ Public Class ReportGroup : Inherits _base
   End Sub
 
   Public Sub GroupSort(ByVal gv As GridView, ByVal blnUp As Boolean)
-    Dim adder As Integer = 1
+    Dim intDirection As Integer = 1
     Try
       With gv
         CType(.GridControl, GridControl).Focus()
@@ -184,7 +184,7 @@ Public Class ReportGroup : Inherits _base
         oldIndex = .FocusedRowHandle
 
         If blnUp Then
-          adder = -1
+          intDirection = -1
           ' The first row cannot move up, and below, the last row cannot move down.
           If oldIndex <= 0 Then
             Exit Sub
@@ -196,7 +196,7 @@ Public Class ReportGroup : Inherits _base
         End If
 
         oldRow = .GetDataRow(oldIndex)
-        swapRow = .GetDataRow(oldIndex + adder)
+        swapRow = .GetDataRow(oldIndex + intDirection)
 
         sort1 = oldRow("intSort")
         sort2 = swapRow("intSort")
@@ -208,7 +208,7 @@ Public Class ReportGroup : Inherits _base
 
         ' Focus follows the moved row to its new position, so repeated clicks keep moving the same
         ' group.
-        .FocusedRowHandle = oldIndex + adder
+        .FocusedRowHandle = oldIndex + intDirection
         .RefreshData()
         .RefreshRow(.FocusedRowHandle)
       End With

@@ -79,7 +79,7 @@ Public Class ReportManager
             End If
 
             'highlight the report if the variable had a value added before the refresh
-            Dim llEachAccountInst As Integer
+            Dim intRow As Integer
             Dim roReportRowView As DataRowView
             Dim strReportName As String = ""
             ' Restores focus to the report chosen before the refresh, matched on column 0 of each
@@ -87,13 +87,13 @@ Public Class ReportManager
             ' focused. Loop indexes serve as row handles because the view has no grouping.
             If Not (_gstrSelectedReport.Length = 0) Then
 
-                For llEachAccountInst = 0 To gvwReport.DataRowCount - 1
-                    roReportRowView = gvwReport.GetRow(llEachAccountInst)
+                For intRow = 0 To gvwReport.DataRowCount - 1
+                    roReportRowView = gvwReport.GetRow(intRow)
                     strReportName = roReportRowView(0)
                     If strReportName = _gstrSelectedReport Then
-                        gvwReport.FocusedRowHandle = llEachAccountInst
-                        gvwReport.MakeRowVisible(llEachAccountInst, True)
-                        gvwReport.SelectRow(llEachAccountInst)
+                        gvwReport.FocusedRowHandle = intRow
+                        gvwReport.MakeRowVisible(intRow, True)
+                        gvwReport.SelectRow(intRow)
 
                     End If
 

@@ -84,27 +84,27 @@ Partial Public Class ReportSetting
 
     Private Sub repColumnComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim stcol As String = ""
-            Dim sddatatype As String = "Text"
-            stcol = sender.EditValue
+            Dim strColumn As String = ""
+            Dim strDataType As String = "Text"
+            strColumn = sender.EditValue
 
             ' A column not found in the list keeps the "Text" type.
             For Each list As DashboardLoad.ColumnList In DashboardLoad._ColumnList
-                If list.ColumnName = stcol Then
-                    sddatatype = list.ColumnType
+                If list.ColumnName = strColumn Then
+                    strDataType = list.ColumnType
                     Exit For
                 End If
             Next
 
-            _View.SetRowCellValue(_View.FocusedRowHandle, "strColumn", stcol)
+            _View.SetRowCellValue(_View.FocusedRowHandle, "strColumn", strColumn)
 
             ' Date columns start with the "All Dates" condition and all others with "="; both
             ' branches store the type.
-            If sddatatype = "Date" Then
-                _View.SetRowCellValue(_View.FocusedRowHandle, "strDataType", sddatatype)
+            If strDataType = "Date" Then
+                _View.SetRowCellValue(_View.FocusedRowHandle, "strDataType", strDataType)
                 _View.SetRowCellValue(_View.FocusedRowHandle, "strCondition", "All Dates")
             Else
-                _View.SetRowCellValue(_View.FocusedRowHandle, "strDataType", sddatatype)
+                _View.SetRowCellValue(_View.FocusedRowHandle, "strDataType", strDataType)
                 _View.SetRowCellValue(_View.FocusedRowHandle, "strCondition", "=")
             End If
 
@@ -115,11 +115,11 @@ Partial Public Class ReportSetting
 
     Private Sub repDataTypeComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim lphase As String
-            lphase = sender.EditValue
+            Dim strDataType As String
+            strDataType = sender.EditValue
 
             ' Applies the same default condition rule when the type is chosen directly.
-            If lphase = "Date" Then
+            If strDataType = "Date" Then
                 _View.SetRowCellValue(_View.FocusedRowHandle, "strCondition", "All Dates")
             Else
                 _View.SetRowCellValue(_View.FocusedRowHandle, "strCondition", "=")
@@ -142,7 +142,7 @@ Partial Public Class ReportSetting
     ''' and 2 with sort 2 and 3 become 3 and 2 on a move down.
     ''' </summary>
     Sub FilterGridSort(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal blnUp As Boolean)
-        Dim int As Integer = 1
+        Dim intDirection As Integer = 1
 
         Try
             Dim intTarget As Integer
@@ -150,14 +150,14 @@ Partial Public Class ReportSetting
 
             intTarget = view.FocusedRowHandle
             If blnUp Then
-                int = -1
+                intDirection = -1
                 ' The top row cannot move up.
                 If intTarget <= 0 Then Exit Sub
             Else
                 ' The last row cannot move down.
                 If intTarget >= view.DataRowCount - 1 Then Exit Sub
             End If
-            intAdj = intTarget + int
+            intAdj = intTarget + intDirection
 
             Dim objRow As System.Data.DataRow = view.GetDataRow(intTarget)
             Dim objAdj As System.Data.DataRow = view.GetDataRow(intAdj)
@@ -170,7 +170,7 @@ Partial Public Class ReportSetting
             objAdj("intSort") = intTEMP
 
             ' Focus follows the moved row to its new position.
-            view.FocusedRowHandle = intTarget + int
+            view.FocusedRowHandle = intTarget + intDirection
             view.RefreshData()
             view.RefreshRow(view.FocusedRowHandle)
 
