@@ -39,7 +39,6 @@ Public Module DashboardData
     Public _gstPreviousRelease As String = ""
 
     'Condition Filter
-    'MOU-134711 12/22/2011
     Public _gstrConditionFilter As String = ""
     ''' <summary>
     ''' Gets the connection string for the database connection selected.
@@ -113,7 +112,6 @@ Public Module DashboardData
                     strConnString = "Server=" & strDSN & ";Database=" & strDatabase & ";UID=" & strUSER & ";PWD=" & strPWD & ""
                     'SQL Server
                 Case "SQL Server", "SQL Server 6.5", "Acu4GL SQL"
-                    'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
                     If _gblnWinAuth = True Then
                         ' Integrated Security ignores the stored user and password.
                         strConnString = "Server=" & strDSN & ";Database=" & strDatabase & ";Integrated Security=True"
@@ -159,7 +157,7 @@ Public Module DashboardData
         ' its rows. intTop 0 means no limit. Any failure returns Nothing.
         Dim ds1 As DataSet
         Dim dt1 As DataTable
-        Dim intTimeout As Integer                           'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
+        Dim intTimeout As Integer
         ' "Sample" stays the type when no connection row matches the name for the current user. An
         ' unknown name therefore runs the query against SampleData.ddb instead of failing.
         Dim strDataType As String = "Sample"
@@ -171,7 +169,6 @@ Public Module DashboardData
             ds1 = New DataSet
 
             'get datatype
-            'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
             intTimeout = 30
             ' ds must already hold tblSMDashboardConnection for the current user, and it is used
             ' only for this lookup. If the table is missing, the With target is Nothing and the
@@ -188,13 +185,11 @@ Public Module DashboardData
             End With
             'Get database connection string.
 
-            'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
             Select Case strDataType
                 Case "XDBC"
                     ' Each branch stores the built string in the global, and GetDataTable reads it
                     ' later. Whichever panel ran last decides what the global holds.
                     _gstrConnString = GetConnectionString(strConnectionName)
-                    'MOU-92512 dispose the XDBC call after use - start 01-25-2012
                     Using Connection As New OdbcConnection(_gstrConnString)
                         Connection.ConnectionTimeout = intTimeout
                         Using Command As New OdbcCommand()
@@ -240,7 +235,6 @@ Public Module DashboardData
                             End Using 'Adapter
                         End Using 'Command
                     End Using 'Connection
-                    'MOU-92512 dispose the XDBC call after use - end 01-25-2012
                 Case "SQL Server", "SQL Server 6.5", "Acu4GL SQL"
                     '************************************
                     _gstrConnString = GetConnectionString(strConnectionName)
@@ -250,7 +244,6 @@ Public Module DashboardData
                                 Adapter.SelectCommand = New SqlCommand
                                 Adapter.SelectCommand.Connection = Connection
 
-                                'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
                                 Command.CommandTimeout = intTimeout
                                 ''''''''''''''''''''''''''''''
                                 Command.Connection = Connection
@@ -274,8 +267,7 @@ Public Module DashboardData
                                         ' that into "SELECT TOP 5 * FROM t".
                                         If Mid(strCommandText, 8, 3) = "TOP" Then
                                             For i As Integer = 11 To strCommandText.Length - 1
-                                                Dim instr4 As String = strCommandText.Chars(i).ToString
-                                                If instr4 = " " Then
+                                                If strCommandText.Chars(i) = " "c Then
                                                     strCommandText = strCommandText.Remove(7, i - 6)
                                                     Exit For
                                                 End If
@@ -307,7 +299,6 @@ Public Module DashboardData
                                 Adapter.SelectCommand.Connection = Connection
                                 Command.Connection = Connection
 
-                                'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
                                 Command.CommandTimeout = intTimeout
                                 ''''''''''''''''''''''''''''''
                                 'Assign the SQL command to the command oject.
@@ -318,8 +309,7 @@ Public Module DashboardData
                                     ' the same fixed positions and worked example.
                                     If Mid(strCommandText, 8, 3) = "TOP" Then
                                         For i As Integer = 11 To strCommandText.Length - 1
-                                            Dim instr4 As String = strCommandText.Chars(i).ToString
-                                            If instr4 = " " Then
+                                            If strCommandText.Chars(i) = " "c Then
                                                 strCommandText = strCommandText.Remove(7, i - 6)
                                                 Exit For
                                             End If
@@ -436,7 +426,6 @@ Public Module DashboardData
                 Case Is = "Sample"
                     'sample data (used for demo purpose only)
                     Try
-                        'MOU-133312 handle connection and query timeout in samples - 11/09/2011
                         Using Connection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\SampleData.ddb")
                             Using Command As New OleDbCommand()
                                 Using Adapter As New OleDbDataAdapter()
@@ -455,8 +444,7 @@ Public Module DashboardData
                                         ' same TOP syntax as MS Access.
                                         If Mid(strCommandText, 8, 3) = "TOP" Then
                                             For i As Integer = 11 To strCommandText.Length - 1
-                                                Dim instr4 As String = strCommandText.Chars(i).ToString
-                                                If instr4 = " " Then
+                                                If strCommandText.Chars(i) = " "c Then
                                                     strCommandText = strCommandText.Remove(7, i - 6)
                                                     Exit For
                                                 End If
@@ -960,7 +948,6 @@ Public Module DashboardData
                 Case "XDBC"
                     strConnString = "DSN=" & strDSN & ";UID=" & strUSER & ";PWD=" & strPWD & ";"
                     Try
-                        'MOU-92512 dispose the XDBC call after use start -01-25-2012
                         Using xdbcConnection As OdbcConnection = New OdbcConnection(strConnString)
                             ' The XDBC test always waits at most 15 seconds, whatever timeout is
                             ' stored on the connection row.
@@ -980,7 +967,6 @@ Public Module DashboardData
                             End If
                             xdbcConnection.Close()
                         End Using
-                        'MOU-92512 dispose the XDBC call after use - end - 01-25-2012
                     Catch ex As Exception
                         Call Beep()
                         MessageBox.Show("Connection to XDBC failed." & vbCrLf & vbCrLf & _
@@ -1137,7 +1123,6 @@ Public Module DashboardData
     ''' <remarks></remarks>
     Public Function GetDataTable(ByVal strSQL As String, ByRef objDT As DataTable) As Boolean
 
-        'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
         Dim intTimeout As Integer = 0
         ' This runs strSQL over ODBC with whatever _gstrConnString last held, so it expects an
         ' ODBC-form string there. It logs and returns False on any failure.
@@ -1145,7 +1130,6 @@ Public Module DashboardData
             Dim cnn As New OdbcConnection(_gstrConnString)
             Dim adoDataAdapter As New OdbcDataAdapter(strSQL, cnn)
             Try
-                'MOU-126442 Remove hardcoded timeout value, use user defined timeout value instead - 11/02/2011
                 If IsNothing(objDT) Then objDT = New DataTable
                 ' A Nothing table is created just above. An existing table is filled in place, so
                 ' its rows are kept, and the key information added below lets rows with a matching
@@ -1297,16 +1281,16 @@ Public Module DashboardData
     Public Function MaxValOfIntArray(ByRef TheArray As Object) As Integer
         ' This returns the largest element as an Integer, for a zero-based array. For {3, 9, 9, 2}
         ' it keeps index 1 and returns 9.
-        Dim MaxVal As Integer = 0
+        Dim intMaxIndex As Integer = 0
 
         ' The comparison is outside the Try, so elements that cannot be compared raise to the
         ' caller. Only the final conversion is guarded, and it gives 0 when it fails or the array
         ' is empty.
         For i As Integer = 1 To UBound(TheArray)
-            If TheArray(i) > TheArray(MaxVal) Then MaxVal = i
+            If TheArray(i) > TheArray(intMaxIndex) Then intMaxIndex = i
         Next i
         Try
-            Return CInt(TheArray(MaxVal))
+            Return CInt(TheArray(intMaxIndex))
         Catch
             Return 0
         End Try
@@ -1319,7 +1303,6 @@ Public Module DashboardData
     ''' <remarks>No changes are made to date values contained in ICT nor Work Order programs.</remarks>
     Public Function UpdateDateFormat(dt As DataTable) As DataTable
 
-        'MOU-78685
         Dim dat As DateTime
         ' This converts each column whose first-row value is eight digits that parse as yyyyMMdd
         ' into a DateTime column of the same name. The table is changed in place and the same
@@ -1395,7 +1378,7 @@ Public Module DashboardData
         Dim strResults As New ArrayList
         Dim arrSplitResults() As String
         Dim strTemp As String = ""
-        Dim intOutPut As Integer = 0
+        Dim intPiece As Integer = 0
         Try
             Dim indexOfFrom As Integer
             strTemp = ""
@@ -1419,7 +1402,7 @@ Public Module DashboardData
                 strQuery = strQuery.Replace(c, "")
             Next
 
-            intOutPut = 0
+            intPiece = 0
             ' For example, "SELECT a AS x, CAST(b AS FLOAT) AS y FROM t" becomes "a AS x, CASTb AS
             ' FLOAT AS y ". That splits into "a", "x, CASTb", "FLOAT" and "y ". Piece 0 is the
             ' first column's expression and is skipped, and every later piece begins with an
@@ -1429,24 +1412,24 @@ Public Module DashboardData
 
                 For i As Integer = 0 To arrValue.Length - 1
                     ' Cutting at the first comma keeps only the alias, so "x, CASTb" becomes "x".
-                    ' The cut is written back into the array and read below through intOutPut,
+                    ' The cut is written back into the array and read below through intPiece,
                     ' which always matches the index of arrValue.
                     If arrValue(i) = "," Then
-                        arrSplitResults(intOutPut) = arrValue.Substring(0, i)
+                        arrSplitResults(intPiece) = arrValue.Substring(0, i)
                         Exit For
                     End If
 
                 Next
 
-                If intOutPut > 0 Then
-                    strTemp = TrimStringSpaces(arrSplitResults(intOutPut))
+                If intPiece > 0 Then
+                    strTemp = TrimStringSpaces(arrSplitResults(intPiece))
                     ' The comparison is case-sensitive after trimming, so only an upper-case FLOAT
                     ' is dropped. The example above ends as x and y.
                     If strTemp <> "FLOAT" Then
                         strResults.Add(strTemp)
                     End If
                 End If
-                intOutPut += 1
+                intPiece += 1
             Next
 
             ' This runs only when no alias was kept. "SELECT a, b FROM t" gives a and b, while
