@@ -122,7 +122,7 @@ Public Class DashboardDrillDown
             TextBrick1.Rect = New RectangleF(10, 5, 375, 40)
             TextBrick1.BackColor = System.Drawing.Color.White
             TextBrick1.BorderColor = System.Drawing.Color.White
-            TextBrick1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+            TextBrick1.ForeColor = System.Drawing.Color.FromArgb(64, 64, 64)
             TextBrick1.Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
 
             TextBrick1.HorzAlignment = DevExpress.Utils.HorzAlignment.Near

@@ -15,7 +15,6 @@ Imports System.Web.Mail.SmtpMail
 Imports System.data
 Imports iGuide.DashboardData
 Imports iGuide.Log
-Imports iGuide.ImportData
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 

@@ -164,17 +164,17 @@ Partial Public Class DashboardPanel
                 ' In drill-down mode the controls live on DashboardLoad._frm, and the query
                 ' settings come from text boxes in the same scrollable container rather than from
                 ' the panel table. Only the first series is reloaded here.
-                panelCombobox = CType(CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item(strPanelName).Controls(strComboBox), DevExpress.XtraEditors.ComboBoxEdit)
-                panelChart = CType(CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item(strChartName), DevExpress.XtraCharts.ChartControl)
-                strDataSource = CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtDataSource").Text
-                Dim strWhereClause As String = CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtWhereClause").Text
-                Dim strConnectionName As String = CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtConnectionName").Text
+                panelCombobox = CType(DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item(strPanelName).Controls(strComboBox), DevExpress.XtraEditors.ComboBoxEdit)
+                panelChart = CType(DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item(strChartName), DevExpress.XtraCharts.ChartControl)
+                strDataSource = DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtDataSource").Text
+                Dim strWhereClause As String = DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtWhereClause").Text
+                Dim strConnectionName As String = DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtConnectionName").Text
                 ' CInt fails on empty or non-numeric text. The outer Catch then logs it, and the
                 ' save at the end is skipped.
-                intRowsReturned = CInt(CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtRowsReturned").Text)
-                strDateVariable = CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtDateVariable").Text
-                strDBtype = CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtConnectionType").Text
-                strDateFieldName = CType(DashboardLoad._frm, System.Windows.Forms.Form).Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtDateFieldName").Text
+                intRowsReturned = CInt(DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtRowsReturned").Text)
+                strDateVariable = DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtDateVariable").Text
+                strDBtype = DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtConnectionType").Text
+                strDateFieldName = DashboardLoad._frm.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item("txtDateFieldName").Text
                 strDateCondition = panelCombobox.Text
 
                 ' Unlike the dashboard branch, every condition except None goes to the dialect
@@ -267,7 +267,7 @@ Partial Public Class DashboardPanel
             End If
 
             Dim panelChart As ChartControl
-            panelChart = CType(CType(My.Forms.Dashboard.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item(panelName), DevExpress.XtraCharts.ChartControl), DevExpress.XtraCharts.ChartControl)
+            panelChart = CType(My.Forms.Dashboard.Controls.Item("tabDashboard").Controls(DashboardLoad._gstrTabPage).Controls(DashboardLoad._gstrScrollable).Controls.Item(panelName), DevExpress.XtraCharts.ChartControl)
             ' The chart's AccessibleDescription holds the load time in milliseconds. For example,
             ' "2500" is shown as 2.5 seconds. Empty or non-numeric text throws, and the label is
             ' left unchanged.

@@ -376,7 +376,6 @@ Partial Public Class DashboardPanel
                     itemClearGroup.Enabled = False
                 End If
 
-                popupMenu = DirectCast(e.Menu, GridViewColumnMenu)
                 Dim itemPrintPanel As DXMenuItem = New DXMenuItem("Print Panel", New EventHandler(AddressOf Menu_PrintPanel), My.Resources.PrintMenu)
                 itemPrintPanel.Tag = e.Menu
                 itemPrintPanel.BeginGroup = True

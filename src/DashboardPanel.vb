@@ -31,7 +31,7 @@ Partial Public Class DashboardPanel
     Private _gridSelected As GridControl
     Private _gridViewMouseMove As GridView
     Private _NewRowHandle As Integer
-    Private _gridHoverRowHandle As Integer = Integer.MinValue
+    Private _gridHoverRowHandle As Integer = DevExpress.XtraGrid.GridControl.InvalidRowHandle
 
     Private _ToolTip1 As New ToolTipController
 

@@ -156,8 +156,7 @@ Module Functions
     ''' </summary>
     Public Sub RefreshPanel(ByVal strPanelName As String)
         Try
-            Dim dts As New DataSet
-            dts = DashboardData.DashboardDatabaseOpen("ALL", "")
+            Dim dts As DataSet = DashboardData.DashboardDatabaseOpen("ALL", "")
             Dim pintColumnCount As Integer
             Dim dr As DataRow
             Dim drUser As DataRow

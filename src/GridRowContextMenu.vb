@@ -35,10 +35,10 @@ Public Class GridRowContextMenu
         Try
             ' Walks four parents up from the grid control to reach the hosting form. If that cast
             ' fails, the two-level fallback is tried. If both fail, frm stays Nothing.
-            frm = CType(CType(CType(CType(CType(CType(View, GridView).GridControl, System.Windows.Forms.Control).Parent, System.Windows.Forms.Control).Parent, System.Windows.Forms.Control).Parent, System.Windows.Forms.Control).Parent, XtraForm)
+            frm = CType(View.GridControl.Parent.Parent.Parent.Parent, XtraForm)
         Catch ex As Exception
             Try
-                frm = CType(CType(CType(CType(View, GridView).GridControl, System.Windows.Forms.Control).Parent, System.Windows.Forms.Control).Parent, XtraForm)
+                frm = CType(View.GridControl.Parent.Parent, XtraForm)
             Catch exf As Exception
 
             End Try
@@ -206,7 +206,7 @@ Public Class GridRowContextMenu
     Private Sub PanelPrint()
         Try
             _gstrPanel = View.Name.Remove(0, 3)
-            Dim strControl As String = CType(CType(View, GridView).GridControl, System.Windows.Forms.Control).Name
+            Dim strControl As String = View.GridControl.Name
             PrintPanel(_gstrPanel, strControl)
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")

@@ -107,7 +107,6 @@ Public Class PanelDuplicate
                             ' It counts on from the highest intID already in either table, columns
                             ' first and then formats. Passing Integer.MaxValue would throw.
                             intNextID = intNextID + 1000000
-                            drNew = Nothing
                             drNew = dtColumn.NewRow
                             drNew.Item("strPanelName") = strPanelName
                             drNew.Item("strColumn") = drOld.Item("strColumn")
@@ -139,7 +138,6 @@ Public Class PanelDuplicate
 
                         For Each drOld In dsSource.Tables("tblSMDashboardPanelFormat").Select("strPanelName = '" & Replace(CStr(frmPanelSetting.txtPanelName.EditValue), "'", "''") & "' AND strUserName = '" & Replace(_gstrUserName, "'", "''") & "'")
                             intNextID = intNextID + 1000000
-                            drNew = Nothing
                             drNew = dtFormatCondition.NewRow
                             drNew.Item("strPanelName") = strPanelName
                             drNew.Item("strColumn") = drOld.Item("strColumn")

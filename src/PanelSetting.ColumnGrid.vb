@@ -106,8 +106,8 @@ Partial Public Class PanelSetting
                 .OptionsView.EnableAppearanceEvenRow = False
                 .OptionsView.EnableAppearanceOddRow = False
 
-                .Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
-                .Appearance.OddRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                .Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(240, 255, 255)
+                .Appearance.OddRow.BackColor = System.Drawing.Color.FromArgb(240, 255, 255)
 
                 .Appearance.HorzLine.BackColor = Color.LightGray
                 .Appearance.VertLine.BackColor = Color.LightGray
@@ -423,8 +423,8 @@ Partial Public Class PanelSetting
                 .OptionsView.EnableAppearanceEvenRow = False
                 .OptionsView.EnableAppearanceOddRow = False
 
-                .Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
-                .Appearance.OddRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                .Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(240, 255, 255)
+                .Appearance.OddRow.BackColor = System.Drawing.Color.FromArgb(240, 255, 255)
 
                 .Appearance.HorzLine.BackColor = Color.LightGray
                 .Appearance.VertLine.BackColor = Color.LightGray

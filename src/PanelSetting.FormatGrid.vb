@@ -21,7 +21,6 @@ Imports DevExpress.XtraRichEdit
 Imports DevExpress.XtraRichEdit.API.Native
 Imports DevExpress.XtraRichEdit.Commands
 Imports DevExpress.XtraRichEdit.Commands.Internal
-Imports iGuide.iGuideLogin
 Imports System.Data
 #End Region
 Partial Public Class PanelSetting

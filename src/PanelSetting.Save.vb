@@ -50,7 +50,7 @@ Partial Public Class PanelSetting
                 ' runs only for new panels, so renaming an existing panel is not checked here.
                 For Each row As DataRow In dsPanel.Tables("tblSMDashboardPanel").Rows
                     strPanelNameNew = row.Item("strPanelName")
-                    If CStr(strPanelNameNew).ToLower = Me.txtPanelName.Text.ToLower Then
+                    If strPanelNameNew.ToLower = Me.txtPanelName.Text.ToLower Then
                         Beep()
                         MsgBox("A panel already exists with this name." + vbCrLf + vbCrLf + _
                                "Please enter a unique Panel Name and try to save it again.", MsgBoxStyle.OkOnly, "Duplicate Panel Name")

@@ -111,7 +111,6 @@ Public Class ReportDuplicate
                         For Each drFilter In CType(frmReportSetting.grdFilter.DataSource, DataView).ToTable().Rows
                             item = Val(dtFilter.Compute("Max(intID)", "").ToString) + 1
 
-                            dr = Nothing
                             dr = dtFilter.NewRow()
                             dr("strReportName") = strNewReportName
                             dr("strColumn") = drFilter("strColumn")

@@ -576,8 +576,7 @@ Public Class ReportManager
                 xrtDesignTool.Report.Name = strReportName
                 xrtDesignTool.Report.DisplayName = strReportName
 
-                Dim DSReportQuery As New DataSet
-                DSReportQuery = DashboardData.DashboardDatabaseOpen("tblSMDashboardConnection", "")
+                Dim DSReportQuery As DataSet = DashboardData.DashboardDatabaseOpen("tblSMDashboardConnection", "")
                 Dim dtDashboardData As DataTable
                 dtDashboardData = GetDashboardData(DSReportQuery, strDataSource, strConnectionName, 10, "Setting", True)
                 'Temporary to remove the application warning when the report designer closes
@@ -619,8 +618,7 @@ Public Class ReportManager
                 _gstrReport = strReportName
 
                 Try
-                    Dim DSReportQuery As New DataSet
-                    DSReportQuery = DashboardData.DashboardDatabaseOpen("tblSMDashboardConnection", "")
+                    Dim DSReportQuery As DataSet = DashboardData.DashboardDatabaseOpen("tblSMDashboardConnection", "")
                     Dim dtDashboardData As DataTable
                     dtDashboardData = GetDashboardData(DSReportQuery, strDataSource, strConnectionName, 10, "Design", True)
                     'Temporary to remove the application warning when the report designer closes

@@ -6,7 +6,6 @@ Imports DevExpress.Utils.Menu
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraReports
 Imports DevExpress.XtraPrinting
-Imports iGuide.iDataReporting
 Imports DevExpress.XtraPivotGrid
 Imports System.Data.OleDb
 
