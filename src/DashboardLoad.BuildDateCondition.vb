@@ -72,11 +72,12 @@ Partial Module DashboardLoad
                 intYear = Today.Year - 1 ' Fiscal Year has not begun yet, so start with last years date.
             End If
 
-            ' A value starting with a digit is taken as an explicit range. Its first ten
+            ' A value starting with a digit, other than "2 Days Ago", is taken as an explicit
+            ' range. Its first ten
             ' characters are the low bound and its last ten the high bound. They are inserted as
             ' given, not reformatted to strDateSQL, so the caller must already supply the
             ' database's date format. Single quotes are doubled.
-            If IsNumeric(Left(strDateCondition, 1)) = True Then
+            If IsNumeric(Left(strDateCondition, 1)) = True And strDateCondition <> "2 Days Ago" Then
                 strCondition = strDateField & ">=" & strDateIsolator & Replace(Left(strDateCondition, 10), "'", "''") & strDateIsolator & " AND " & strDateField & "<=" & strDateIsolator & Replace(Right(strDateCondition, 10), "'", "''") & strDateIsolator
             Else
                 Select Case strDateCondition

@@ -44,9 +44,10 @@ Partial Module DashboardLoad
             End If
 
 
-            ' An explicit range is recognised only by a leading digit. The first 10 and last 10
+            ' An explicit range is recognised only by a leading digit ("2 Days Ago" aside). The
+            ' first 10 and last 10
             ' characters are taken as the two dates, and anything between them is ignored.
-            If IsNumeric(Left(strDateCondition, 1)) Then
+            If IsNumeric(Left(strDateCondition, 1)) And strDateCondition <> "2 Days Ago" Then
                 strNewDateCondition = strDateField & ">=#" & Left(strDateCondition, 10) & "# AND " _
                   & strDateField & "<=#" & Right(strDateCondition, 10) & "#"
 

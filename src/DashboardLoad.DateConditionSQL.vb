@@ -55,7 +55,7 @@ Partial Module DashboardLoad
             dtEndDate = CDate("01-01-2100")
             strEndID = Format(dtEndDate, sqlDateFormat)
             'look for dates already in the where clause and update them with a correct date condition
-            If IsNumeric(Left(strDateCondition, 1)) Then
+            If IsNumeric(Left(strDateCondition, 1)) And strDateCondition <> "2 Days Ago" Then
                 ' A leading digit means two dates from an earlier condition. The first 10
                 ' characters become the lower bound and the last 10 the upper bound. They are
                 ' escaped because they are placed inside quoted literals.

@@ -55,7 +55,7 @@ Partial Module DashboardLoad
             End If
 
             'set custom date filter
-            If IsNumeric(Left(strDateCondition, 1)) Then
+            If IsNumeric(Left(strDateCondition, 1)) And strDateCondition <> "2 Days Ago" Then
                 strCurrentDateFilter = strDateField & ">=" & Left(strDateCondition, 8) & " AND " & strDateField & "<=" & Right(strDateCondition, 8) & ""
             Else
                 Select Case strDateCondition

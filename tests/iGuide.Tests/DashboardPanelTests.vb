@@ -297,8 +297,10 @@ Public Class DashboardPanelTests
         Assert.Equal("d>=20261201 AND d<=20261213", DashboardLoad.GetDateConditionXDBC("20261201 to 20261213", "d"))
         Assert.Contains(Format(t, "yyyy-MM-dd"), DashboardLoad.BuildDateCondition("Today", "d", "MySQL"))
         Assert.Contains(Format(t, "MM-dd-yyyy"), DashboardLoad.BuildDateCondition("Today", "d", "SQL Server"))
-        ' Yesterday is a single day.
+        ' Yesterday and 2 Days Ago are single days.
         Assert.Equal("d=#" & Format(t.AddDays(-1), "MM-dd-yyyy") & "#", DashboardLoad.BuildDateCondition("Yesterday", "d", "Sample"))
+        Assert.Equal("d='" & Format(t.AddDays(-2), "MM-dd-yyyy") & "'", DashboardLoad.BuildDateCondition("2 Days Ago", "d", "SQL Server"))
+        Assert.Equal("d=" & Format(t.AddDays(-2), "yyyyMMdd"), DashboardLoad.GetDateConditionXDBC("2 Days Ago", "d"))
     End Sub
 
     <Fact>
