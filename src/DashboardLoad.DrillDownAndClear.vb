@@ -141,16 +141,7 @@ Partial Module DashboardLoad
                                 ' first.
                                 _strDataSource = _strDataSource.Replace(strDateVariable, strDateCondition1)
                             Else
-                                ' With no date condition, "WHERE <variable>" is removed from the
-                                ' query, but only in these three casings. The length check keeps a
-                                ' bare "WHERE " from being stripped when no variable is set.
-                                If _strDataSource.Contains("WHERE " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("WHERE " & strDateVariable, "")
-                                ElseIf _strDataSource.Contains("Where " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("Where " & strDateVariable, "")
-                                ElseIf _strDataSource.Contains("where " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("where " & strDateVariable, "")
-                                End If
+                                _strDataSource = RemoveDateWhere(_strDataSource, strDateVariable)
                             End If
 
                             ' In Visual Basic a string compared with Nothing is treated as an
@@ -266,20 +257,8 @@ Partial Module DashboardLoad
                                 ' WhereClause is added only to the first query.
                                 _strDataSource2 = _strDataSource2.Replace(strDateVariable, strDateCondition1)
                             Else
-                                If _strDataSource.Contains("WHERE " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("WHERE " & strDateVariable, "")
-                                ElseIf _strDataSource.Contains("Where " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("Where " & strDateVariable, "")
-                                ElseIf _strDataSource.Contains("where " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource = _strDataSource.Replace("where " & strDateVariable, "")
-                                End If
-                                If _strDataSource2.Contains("WHERE " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource2 = _strDataSource2.Replace("WHERE " & strDateVariable, "")
-                                ElseIf _strDataSource2.Contains("Where " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource2 = _strDataSource2.Replace("Where " & strDateVariable, "")
-                                ElseIf _strDataSource2.Contains("where " & strDateVariable) Then
-                                    If strDateVariable.Length > 0 Then _strDataSource2 = _strDataSource2.Replace("where " & strDateVariable, "")
-                                End If
+                                _strDataSource = RemoveDateWhere(_strDataSource, strDateVariable)
+                                _strDataSource2 = RemoveDateWhere(_strDataSource2, strDateVariable)
                             End If
 
 
@@ -373,6 +352,16 @@ Partial Module DashboardLoad
         End Try
 
     End Sub
+
+    ' With no date condition, "WHERE <variable>" is removed from the query, but only in these
+    ' three casings. Without a variable nothing is removed, so a bare "WHERE " stays.
+    Private Function RemoveDateWhere(ByVal strSql As String, ByVal strDateVariable As String) As String
+        If strDateVariable.Length = 0 Then Return strSql
+        For Each strWhere As String In {"WHERE ", "Where ", "where "}
+            If strSql.Contains(strWhere & strDateVariable) Then Return strSql.Replace(strWhere & strDateVariable, "")
+        Next
+        Return strSql
+    End Function
 
 #End Region
 
