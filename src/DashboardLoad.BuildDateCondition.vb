@@ -67,7 +67,7 @@ Partial Module DashboardLoad
             strToday = Format(Date.Today, strDateSQL)
 
             ' The month and day are compared with the fiscal start month and day. intYear feeds
-            ' the This Year cases and Last Year to Date.
+            ' the This Year, Last Year and Last Year to Date cases.
             If Today.Month < intFiscalYearMonth Or (Today.Month = intFiscalYearMonth And Today.Day < intFiscalYearDay) Then
                 intYear = Today.Year - 1 ' Fiscal Year has not begun yet, so start with last years date.
             End If
@@ -280,13 +280,10 @@ Partial Module DashboardLoad
                     Case "Last Year"
                         Dim dtmLast As Date
 
-                        If Today.Month < intFiscalYearMonth Or (Today.Month = intFiscalYearMonth And Today.Day < intFiscalYearDay) Then
-                            ' The fiscal start is built from its parts, so it does not depend on
-                            ' the culture. An invalid day for the month throws and is caught below.
-                            dtmDate = New Date(Date.Today.Year - 2, intFiscalYearMonth, intFiscalYearDay)
-                        Else
-                            dtmDate = New Date(Date.Today.Year - 1, intFiscalYearMonth, intFiscalYearDay)
-                        End If
+                        ' The fiscal year before the current one, built from its parts, so it does
+                        ' not depend on the culture. An invalid day for the month throws and is
+                        ' caught below.
+                        dtmDate = New Date(intYear - 1, intFiscalYearMonth, intFiscalYearDay)
 
                         ' The last day is the day before the same date a year later.
                         dtmLast = dtmDate.AddYears(1).AddDays(-1)

@@ -190,13 +190,8 @@ Partial Module DashboardLoad
                     DateTo = strDateNew
 
                 Case "Last Year"
-                    If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then
-                        ' Before the fiscal start, the current fiscal year began last
-                        ' calendar year, so the previous one began two calendar years back.
-                        dTempDate = New Date(System.DateTime.Today.Year - 2, intMonth, intDay)
-                    Else
-                        dTempDate = New Date(System.DateTime.Today.Year - 1, intMonth, intDay)
-                    End If
+                    ' The fiscal year before the one that contains today.
+                    dTempDate = New Date(intYear - 1, intMonth, intDay)
                     ' The end is the day before the next fiscal start, so from 7-1 it is 6-30.
                     date1 = dTempDate.AddYears(1).AddDays(-1)
                     DateFrom = Format(dTempDate, strFormat)

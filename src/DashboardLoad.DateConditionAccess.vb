@@ -266,13 +266,9 @@ Partial Module DashboardLoad
 
 
                     Case "Last Year"
-                        If DateAndTime.Today.Month < intFiscalYearMonth OrElse (DateAndTime.Today.Month = intFiscalYearMonth AndAlso DateAndTime.Today.Day < intFiscalYearDay) Then
-                            ' The date is built from its parts, so no culture parsing is
-                            ' involved.
-                            dtmNewDate = New Date(Date.Today.Year - 2, intFiscalYearMonth, intFiscalYearDay)
-                        Else
-                            dtmNewDate = New Date(Date.Today.Year - 1, intFiscalYearMonth, intFiscalYearDay)
-                        End If
+                        ' The fiscal year before intFiscalYear. The date is built from its parts,
+                        ' so no culture parsing is involved.
+                        dtmNewDate = New Date(intFiscalYear - 1, intFiscalYearMonth, intFiscalYearDay)
                         ' The year ends the day before the next fiscal start, so leap years are handled.
                         Dim dtmEndDate As Date = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Year, 1, dtmNewDate))
                         strNewDateCondition = strDateField & ">=#" & Format(dtmNewDate, strDateFormat) & "# AND " _

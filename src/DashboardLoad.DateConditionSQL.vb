@@ -270,13 +270,9 @@ Partial Module DashboardLoad
                         Return strNewWhere
 
                     Case "Last Year"
-                        If Today.Month < intMonth OrElse (Today.Month = intMonth AndAlso Today.Day < intDay) Then
-                            ' This takes the fiscal year before the current one. It uses the same
-                            ' test as intYear, so it starts one year before "This Year".
-                            dtStartDate = New Date(Date.Today.Year - 2, intMonth, intDay)
-                        Else
-                            dtStartDate = New Date(Date.Today.Year - 1, intMonth, intDay)
-                        End If
+                        ' This takes the fiscal year before the current one, so it starts one year
+                        ' before "This Year".
+                        dtStartDate = New Date(intYear - 1, intMonth, intDay)
 
                         ' One year after the start, less one day, gives the inclusive end. For example,
                         ' 07-01-2022 runs to 06-30-2023. A leap year keeps its extra day.

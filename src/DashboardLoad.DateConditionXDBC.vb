@@ -168,24 +168,15 @@ Partial Module DashboardLoad
                         dateA = New Date(System.DateTime.Today.Year, 1, 1).AddMonths((3 * intDayA) - 3)
                         strCurrentDateFilter = strDateField & ">=" & dateA.Year & Format(dateA.Month, "00") & Format(dateA.Day, "00") & " AND " & strDateField & "<=" & strSqlToday
                     Case "Last Year"
-                        ' Before the fiscal start, the current fiscal year began last
-                        ' calendar year, so the previous one began two years back.
-                        If Today.Month < intFY_Month OrElse (Today.Month = intFY_Month AndAlso Today.Day < intFY_Day) Then
-                            dateA = New Date(System.DateTime.Today.Year - 2, intFY_Month, intFY_Day)
-                        Else
-                            dateA = New Date(System.DateTime.Today.Year - 1, intFY_Month, intFY_Day)
-                        End If
+                        ' The fiscal year before the current one, which began in strFY_Year.
+                        dateA = New Date(CInt(strFY_Year) - 1, intFY_Month, intFY_Day)
                         ' Adding one year and subtracting one day gives the day before the next
                         ' fiscal start; a start of 0701 ends at 0630 the next year.
                         dateB = dateA.AddYears(1).AddDays(-1)
                         strSqlToday = dateB.Year & Format(dateB.Month, "00") & Format(dateB.Day, "00")
                         strCurrentDateFilter = strDateField & ">=" & dateA.Year & strFY_Month & strFY_Day & " AND " & strDateField & "<=" & strSqlToday
                     Case "Last Year to Date"
-                        If Today.Month < intFY_Month OrElse (Today.Month = intFY_Month AndAlso Today.Day < intFY_Day) Then
-                            dateA = New Date(System.DateTime.Today.Year - 2, intFY_Month, intFY_Day)
-                        Else
-                            dateA = New Date(System.DateTime.Today.Year - 1, intFY_Month, intFY_Day)
-                        End If
+                        dateA = New Date(CInt(strFY_Year) - 1, intFY_Month, intFY_Day)
                         strCurrentDateFilter = strDateField & ">=" & dateA.Year & strFY_Month & strFY_Day & " AND " & strDateField & "<=" & strSqlToday
                 End Select
             End If

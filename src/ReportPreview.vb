@@ -63,9 +63,9 @@ Partial Public Class ReportPreview
                 strDateFormat = "MM-dd-yyyy"
                 strToDate = Format(Date.Today, strDateFormat)
 
-                ' Before the fiscal start month and day, the current fiscal year began last calendar year.
-                ' Example: fiscal month 7, day 1, today in March of year Y gives 07-01-(Y-1) to
-                ' 06-30-Y.
+                ' Before the fiscal start month and day, the current fiscal year began last
+                ' calendar year. Example: fiscal month 7, day 1, today in March of year Y gives
+                ' 07-01-(Y-1) to 06-30-Y.
                 If Today.Month < intFiscalYearMonth OrElse (Today.Month = intFiscalYearMonth AndAlso Today.Day < intFiscalYearDay) Then
                     intFiscalYearYear = Today.Year - 1
                 End If
@@ -244,14 +244,9 @@ Partial Public Class ReportPreview
                         Dim dtmStartOfLastYear As Date
                         Dim dtmEndOfLastYear As Date
 
-                        ' The fiscal year before the current one. Before the fiscal start it
-                        ' starts in Today.Year - 2, otherwise in Today.Year - 1. The end is the
-                        ' day before the start's next anniversary, so a 366-day year is covered.
-                        If Today.Month < intFiscalYearMonth OrElse (Today.Month = intFiscalYearMonth AndAlso Today.Day < intFiscalYearDay) Then
-                            dtmStartOfLastYear = New Date(Date.Today.Year - 2, intFiscalYearMonth, intFiscalYearDay)
-                        Else
-                            dtmStartOfLastYear = New Date(Date.Today.Year - 1, intFiscalYearMonth, intFiscalYearDay)
-                        End If
+                        ' The fiscal year before the current one. The end is the day before the
+                        ' start's next anniversary, so a 366-day year is covered.
+                        dtmStartOfLastYear = New Date(intFiscalYearYear - 1, intFiscalYearMonth, intFiscalYearDay)
                         dtmEndOfLastYear = dtmStartOfLastYear.AddYears(1).AddDays(-1)
 
                         txtDateFrom.EditValue = Format(dtmStartOfLastYear, strDateFormat)
