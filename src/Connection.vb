@@ -346,6 +346,8 @@ Public Class Connection
                 For Each drChanges In ds.Tables("tblSMDashboardPanel").Select("strConnectionName = '" & Replace(_pstrConnectionName, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                     drChanges("strConnectionName") = txtConnectionName.Text
                 Next
+                ' Later saves must find the row by its new name.
+                _pstrConnectionName = txtConnectionName.Text
 
             Else
                 Dim drNew As DataRow

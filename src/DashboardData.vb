@@ -1331,10 +1331,12 @@ Public Module DashboardData
                         ' is appended, so a converted column moves to the end of the column order.
                         dt.Columns.Add("SortDate", GetType(System.DateTime))
                         For Each rw In dt.Rows
-                            If DateTime.TryParseExact(rw(col), "yyyyMMdd", CultureInfo.CurrentCulture, DateTimeStyles.AdjustToUniversal, dat) Then
+                            ' A later value that is no date, such as a zero date, a blank or a
+                            ' null, is left empty.
+                            If DateTime.TryParseExact(rw(col).ToString, "yyyyMMdd", CultureInfo.CurrentCulture, DateTimeStyles.AdjustToUniversal, dat) Then
                                 rw("SortDate") = dat
                             Else
-                                rw("SortDate") = rw(col)
+                                rw("SortDate") = DBNull.Value
                             End If
                         Next
                         ' The original column is removed before the rename because its name must

@@ -15,8 +15,8 @@ Partial Public Class DashboardPanel
 
     ''' <summary>
     ''' Imports each downloaded panel's XML into the local dashboard dataset, then places it on its
-    ''' default tab. Returns False when no rows are passed in, or when a panel's XML yields no
-    ''' tables or no rows.
+    ''' default tab. Returns True when all are placed, and False when no rows are passed in, when a
+    ''' panel's XML yields no tables or no rows, or on an error.
     ''' </summary>
     Public Function ImportDownloadedPanel(ByVal dtPanelsDownloaded As DataTable) As Boolean
 
@@ -384,6 +384,7 @@ Partial Public Class DashboardPanel
                 PanelTab.UpdateTabs()
                 DashboardClear()
                 LoadDashboard("Dashboard_Load_All", "")
+                Return True
             Catch ex As Exception
 
                 ' Errors outside the per-panel handlers, such as opening the connection or loading

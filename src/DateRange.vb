@@ -16,9 +16,8 @@ Public Class DateRange
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Try
-            ' frmName is fixed, so this lookup always walks the Dashboard tab path, whatever
-            ' txtFormName holds.
-            Dim frmName As String = "Dashboard"
+            ' txtFormName tells the Dashboard tab path from the drill-down form's, as in btnOk.
+            Dim frmName As String = txtFormName.Text
             Dim pnlName As String = txtPanel.Text
             Dim cboName As String = txtComboBox.Text
             Dim Combobox As ComboBoxEdit
@@ -26,6 +25,9 @@ Public Class DateRange
                 ' If any name in this chain is missing, the result is Nothing and the next line
                 ' throws. The handler logs it and skips Close, so the dialog stays open.
                 Combobox = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls(pnlName).Controls(cboName)
+                Combobox.Text = txtOriginalDateCondition.Text
+            Else
+                Combobox = _frm.Controls("scrDrillDownScrollable").Controls(pnlName).Controls(cboName)
                 Combobox.Text = txtOriginalDateCondition.Text
             End If
             Me.Close()

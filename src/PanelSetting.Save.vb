@@ -24,7 +24,7 @@ Partial Public Class PanelSetting
         Dim drwPanel As DataRow
         Dim drwPanelUser As DataRow
 
-        ' Any failure past this point is only logged, with no message shown to the user.
+        ' Any failure past this point is logged and shown to the user.
         Try
             'Validate connection selection.
             If Me.cboConnectionName.Text = "" Then
@@ -68,7 +68,7 @@ Partial Public Class PanelSetting
             drwPanel.Item("strCaption") = Me.txtCaption.EditValue
             drwPanel.Item("strDatasource") = Me.cboDataSource.EditValue
             drwPanel.Item("strDateCondition") = Me.cboDateCondition.EditValue
-            drwPanel.Item("strDateCondition") = Me.cboDateCondition2.EditValue
+            drwPanel.Item("strDateCondition2") = Me.cboDateCondition2.EditValue
             drwPanel.Item("strDateFieldName") = Me.cboDateFieldName.EditValue
             drwPanel.Item("strDateFieldName2") = Me.cboDateFieldName2.EditValue
             drwPanel.Item("strDateVariable") = Me.cboDateVariable.EditValue
@@ -463,6 +463,7 @@ Partial Public Class PanelSetting
             End If
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
+            MsgBox("There was an error saving the Panel." & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.OkOnly, "Error Saving Panel")
         End Try
 
     End Sub

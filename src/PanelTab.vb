@@ -239,7 +239,7 @@ Public Class PanelTab
     Private Sub btnOk_Click(sender As System.Object, e As System.EventArgs) Handles btnOk.Click
         Try
             ' UpdateTabs reads the tabs back from the database, so it has to run after SaveTabs.
-            ' SaveTabs logs its own errors, so UpdateTabs runs even when the save failed.
+            ' SaveTabs logs and shows its own errors, so UpdateTabs runs even when the save failed.
             SaveTabs()
             UpdateTabs()
 
@@ -452,6 +452,7 @@ Public Class PanelTab
             DashboardDatabaseSave(_ds, "ALL")
         Catch ex As Exception
             Log.UpdateLog(ex.Message, "")
+            MsgBox("There was an error saving the Tabs." & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.OkOnly, "Error Saving Tabs")
         End Try
     End Sub
 End Class

@@ -129,6 +129,8 @@ Public Class ReportDuplicate
                     Catch ex As Exception
 
                         Log.UpdateLog(ex.Message, "")
+                        ' Passed on, so nothing is saved and the error is shown below.
+                        Throw
                     Finally
 
                     End Try

@@ -38,16 +38,17 @@ Partial Public Class ReportSetting
             For Each drCurrent In dsReportData.Tables("tblSMReport").Select("strReportName = '" & Replace(strReportName, "'", "''") & "' AND strUserName = '" & Replace(DashboardData._gstrUserName, "'", "''") & "'")
                 strConnectionName = drCurrent("strConnectionName")
                 strDataSource = drCurrent("strDataSource")
-                bteReportOle = DirectCast(drCurrent("oleReport"), Byte())
+                bteReportOle = TryCast(drCurrent("oleReport"), Byte())
                 Exit For
             Next
 
             ' Kept as the template when the template combo holds none of the three known names.
             xtraReportTemplate = New XtraReport_Standard
 
-            ' A stored layout longer than one byte takes the saved-report path. An empty array
-            ' (upper bound -1) or a single byte (upper bound 0) builds from the template instead.
-            If bteReportOle.GetUpperBound(0) > 0 Then
+            ' A stored layout longer than one byte takes the saved-report path. No layout (no row
+            ' or a null one), an empty array (upper bound -1) or a single byte (upper bound 0)
+            ' builds from the template instead.
+            If bteReportOle IsNot Nothing AndAlso bteReportOle.GetUpperBound(0) > 0 Then
                 'Database version
                 ms = New System.IO.MemoryStream(bteReportOle)
                 xtraReportTemplate = XtraReport.FromStream(ms, True)

@@ -51,6 +51,11 @@ Public Class ConnectionTests
         Dim intRows As Integer = DashboardData.GetDashboardData(ds, "SELECT strRegion, dblAmount FROM tblSales", "Maria").Rows.Count
         Assert.True(intRows > 0)
         Assert.Equal(intRows, DashboardData.GetDashboardData(ds, "SELECT strRegion, dblAmount FROM tblSales", "MariaODBC").Rows.Count)
+        ' XDBC's yyyyMMdd text becomes a date column; a later zero date is left empty.
+        Dim dtDates As DataTable = DashboardData.GetDashboardData(ds, "SELECT '20240305' AS strDate UNION ALL SELECT '00000000'", "MariaODBC")
+        Assert.Equal(GetType(DateTime), dtDates.Columns("strDate").DataType)
+        Assert.Equal(New Date(2024, 3, 5), dtDates.Rows(0)("strDate"))
+        Assert.True(IsDBNull(dtDates.Rows(1)("strDate")))
 
         ' A rename, then a move: the prompt saves it, and the other row shows its own credentials.
         frm.txtConnectionName.Text = "MariaDSN"
@@ -67,6 +72,13 @@ Public Class ConnectionTests
         frm.BindingNavigatorMovePreviousItem.PerformClick()
         Assert.Equal("60", frm.cboTimeout.Text)
         Assert.Equal(60, Stored("Maria")("intTimeout"))
+        ' A rename saved, then a second save: the second finds the row by its new name.
+        frm.txtConnectionName.Text = "Maria2"
+        Answering(DialogResult.OK, AddressOf frm.btnSave.PerformClick)
+        frm.txtConnectionName.Text = "Maria"
+        Answering(DialogResult.OK, AddressOf frm.btnSave.PerformClick)
+        Assert.NotNull(Stored("Maria"))
+        Assert.Null(Stored("Maria2"))
 
         ' Maria's panel is on the Home tab, so Maria stays; MariaDSN goes.
         Execute("INSERT INTO tblSMDashboardPanel (strPanelName, strConnectionName, strUserName) VALUES ('Sales', 'Maria', 'demo')")

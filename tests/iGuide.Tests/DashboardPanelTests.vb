@@ -189,6 +189,8 @@ Public Class DashboardPanelTests
     <Fact>
     Public Sub DrillDown_ACustomerRowOpensItsInvoicesAndCloseEndsTheWindow()
         NewDashboard(True)
+        ' A date condition on the customers panel gives the drill-down its date combo.
+        Execute("UPDATE tblSMDashboardPanel SET strDateCondition = 'All Dates' WHERE strPanelName = 'SAMPLE Top Customers'")
         Dim frm = Open()
         Dim grd As GridControl = Ctl(frm, "Home", "grdSAMPLE Top Customers")
         Dim strCustomer = Rows(grd)(1)("strCustomerID").ToString
@@ -197,6 +199,13 @@ Public Class DashboardPanelTests
         Dim invoices As GridControl = drill.scrDrillDownScrollable.Controls("grdSAMPLE Top Invoices")
         Assert.NotEmpty(Rows(invoices))
         Assert.All(Rows(invoices), Sub(r) Assert.Equal(strCustomer, r("strCustomerID")))
+        ' Custom, then Cancel, puts the drill-down's combo back and closes the range dialog.
+        Dim cbo As ComboBoxEdit = drill.scrDrillDownScrollable.Controls("pnlSAMPLE Top Invoices").Controls("cboSAMPLE Top Invoices")
+        cbo.SelectedItem = "Custom"
+        Dim range = Application.OpenForms.OfType(Of DateRange)().Single()
+        range.btnCancel.PerformClick()
+        Assert.True(range.IsDisposed)
+        Assert.Equal("All Dates", cbo.Text)
         drill.btnClose.PerformClick()
         Assert.True(drill.IsDisposed)
         frm.Close()

@@ -47,7 +47,7 @@ Public Class PanelSettingTests
         frm.txtPanelName.Text = "Second Try"
         frm.btnSave.PerformClick()
         Answering(DialogResult.No, AddressOf frm.Close)
-        Assert.Equal(1, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'Second Try'"))
+        Assert.Equal(1, Count("SELECT Count(*) FROM tblSMDashboardPanel WHERE strPanelName = 'Second Try' AND strDateCondition = 'This Year' AND strDateCondition2 = 'This Year'"))
         Assert.Equal(2, Count("SELECT Count(*) FROM tblSMDashboardPanelColumn WHERE strPanelName = 'Second Try'"))
     End Sub
 

@@ -160,6 +160,16 @@ Public Class ReportTests
         Dim d As ReportDesigner = Application.OpenForms.OfType(Of ReportDesigner)().Single()
         Assert.IsType(Of XtraReport_Standard)(d.XrDesignMdiController.ActiveDesignPanel.Report)
         d.Close()
+        ' So does the Designer of a report's settings window, for a report saved with no layout (as
+        ' OK leaves one whose query did not run).
+        Execute("UPDATE tblSMReport SET oleReport = NULL WHERE strReportName = 'SAMPLE Customer Invoices'")
+        Reports._gstrReport = "SAMPLE Customer Invoices"
+        Dim rsSample As New ReportSetting
+        rsSample.Show()
+        rsSample.btnReportDesigner.PerformClick()
+        d = Application.OpenForms.OfType(Of ReportDesigner)().Single()
+        Assert.IsType(Of XtraReport_Standard)(d.XrDesignMdiController.ActiveDesignPanel.Report)
+        d.Close()
     End Sub
 
     <Fact>
