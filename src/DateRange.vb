@@ -22,14 +22,13 @@ Public Class DateRange
             Dim cboName As String = txtComboBox.Text
             Dim Combobox As ComboBoxEdit
             If frmName = "Dashboard" Then
-                ' If any name in this chain is missing, the result is Nothing and the next line
-                ' throws. The handler logs it and skips Close, so the dialog stays open.
+                ' If any name in either chain is missing, the result is Nothing and the assignment
+                ' below throws. The handler logs it and skips Close, so the dialog stays open.
                 Combobox = Dashboard.Controls("tabDashboard").Controls(_gstrTabPage).Controls(_gstrScrollable).Controls(pnlName).Controls(cboName)
-                Combobox.Text = txtOriginalDateCondition.Text
             Else
                 Combobox = _frm.Controls("scrDrillDownScrollable").Controls(pnlName).Controls(cboName)
-                Combobox.Text = txtOriginalDateCondition.Text
             End If
+            Combobox.Text = txtOriginalDateCondition.Text
             Me.Close()
         Catch ex As Exception
             UpdateLog(ex.Message, "")
